@@ -1,0 +1,4 @@
+using System.Reflection;
+
+[assembly: AssemblyTitle("Interop.AlmeFen")]
+[assembly: AssemblyVersion("4.0.0.0")]

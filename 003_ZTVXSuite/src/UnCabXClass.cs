@@ -1,0 +1,47 @@
+using System;
+using System.Runtime.InteropServices;
+
+namespace ZTVXSuite
+{
+	/// <summary>
+	/// COM import of the CAB extractor; DispIds must match the type library, and Extract here uses
+	/// 208.
+	/// </summary>
+	[Guid("6FC47896-520C-4278-A05D-6FE26392345C")]
+	[ClassInterface(ClassInterfaceType.None)]
+	[ComSourceInterfaces(typeof(ZTVXSuite.IUnCabXEvents))]
+	[ComImport()]
+	[TypeLibType(38)]
+	public class UnCabXClass : IUnCabX, UnCabX, IUnCabXEvents_Event
+	{
+		[DispId(208)]
+		public virtual extern int Extract();
+		[return: MarshalAs(UnmanagedType.BStr)]
+		[DispId(217)]
+		public virtual extern string ArcTypeName();
+		[return: MarshalAs(UnmanagedType.BStr)]
+		[DispId(221)]
+		public virtual extern string GetFileType([In, MarshalAs(UnmanagedType.BStr)] string FileName);
+		[DispId(-552)]
+		public virtual extern void AboutBox();
+		[DispId(281)]
+		public virtual extern int Count();
+		[return: MarshalAs(UnmanagedType.BStr)]
+		[DispId(284)]
+		public virtual extern string GetZtvStr([In] int Code);
+		[return: MarshalAs(UnmanagedType.BStr)]
+		[DispId(286)]
+		public virtual extern string ExtractToString();
+		/// <summary>
+		/// Returned as a VARIANT object; the caller casts it to the expected type.
+		/// </summary>
+		[return: MarshalAs(UnmanagedType.Struct)]
+		[DispId(287)]
+		public virtual extern object ExtractToMem();
+		/// <summary>
+		/// Ptr is an int, so the address passed must fit in 32 bits.
+		/// </summary>
+		[DispId(271)]
+		public virtual extern void ExtractToPointer([In, MarshalAs(UnmanagedType.BStr)] string FName, [In] int Ptr);
+	}
+}

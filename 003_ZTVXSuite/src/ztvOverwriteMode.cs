@@ -1,0 +1,17 @@
+#pragma warning disable 1591
+
+namespace ZTVXSuite
+{
+    using System;
+    using System.Runtime.InteropServices;
+
+    /// <summary>
+    /// omOverwrite is 0, so the default overwrites.
+    /// </summary>
+    [Guid("DC921E32-830B-4F9D-BCCF-428BECCBC225")]
+    public enum ztvOverwriteMode
+    {
+        omOverwrite,
+        omSkip
+    }
+}
