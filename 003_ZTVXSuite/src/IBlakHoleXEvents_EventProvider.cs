@@ -6,7 +6,7 @@ namespace ZTVXSuite
     /// is looked up on the first add and released when the last helper is removed, so an instance
     /// can connect and disconnect many times over its life.
     /// </summary>
-    internal sealed class IBlakHoleXEvents_EventProvider : IBlakHoleXEvents_Event, System.IDisposable
+    internal sealed partial class IBlakHoleXEvents_EventProvider : IBlakHoleXEvents_Event, System.IDisposable
     {
         private System.Runtime.InteropServices.ComTypes.IConnectionPointContainer m_ConnectionPointContainer;
         /// <summary>

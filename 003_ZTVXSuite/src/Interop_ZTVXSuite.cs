@@ -272,7 +272,7 @@ namespace ZTVXSuite
     /// Keeps one COM connection per subscribed handler on the IUnBhXEvents connection point of the
     /// wrapped object, and releases the connection point when the last handler is removed.
     /// </summary>
-    internal sealed class IUnBhXEvents_EventProvider : IUnBhXEvents_Event, IDisposable
+    internal sealed partial class IUnBhXEvents_EventProvider : IUnBhXEvents_Event, IDisposable
     {
         private IConnectionPointContainer m_ConnectionPointContainer;
         private System.Collections.ArrayList m_aEventSinkHelpers;

@@ -255,7 +255,7 @@ namespace ZTVXSuite
     /// The GZipX coclass has the same member set as BlakHoleX, but each member has its own DispId.
     /// </summary>
     [ComImport, ClassInterface((short) 0), TypeLibType((short) 0x26), ComSourceInterfaces("ZTVXSuite.IGZipXEvents\0\0"), Guid("7DC6BC68-03A0-4C69-8B66-0A1746E8B6D5")]
-    public class GZipXClass : IGZipX, GZipX, IGZipXEvents_Event
+    public partial class GZipXClass : IGZipX, GZipX, IGZipXEvents_Event
     {
         [DispId(0xc9), MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern int Compress();

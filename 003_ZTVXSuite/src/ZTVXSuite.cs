@@ -9,6 +9,7 @@ using System.Threading;
 
 namespace ZTVXSuite
 {
+#if GZIPX_VARIANT // a variant of the GZipX types that the provider, sink helper and wrappers do not fit
     /// <summary>
     /// Runtime-created wrapper for the component's class. It carries the same Guid as GZipX_Class,
     /// and its extern members are dispatched by the runtime to the COM object.
@@ -28,6 +29,7 @@ namespace ZTVXSuite
         [DispId(1)]
         public virtual extern string GetRelativePathToFile([In] string bstrFolder, [In] string bstrFile);
     }
+#endif
     /// <summary>
     /// ComEventInterface ties the source interface IGZipXEvents to IGZipXEvents_EventProvider, so
     /// subscribing to these events on the COM object goes through that provider.
@@ -62,6 +64,7 @@ namespace ZTVXSuite
     public interface GZipX_Class : IGZipX
     {
     }
+#if GZIPX_VARIANT // a variant of the GZipX types that the provider, sink helper and wrappers do not fit
     /// <summary>
     /// Dual interface of the component. Its Guid and DispIds are what the component is called by,
     /// so they must stay as they are.
@@ -134,6 +137,7 @@ namespace ZTVXSuite
         [DispId(14)]
         void OnExcludeFile([MarshalAs(UnmanagedType.BStr), In] string FileName, ref bool Exclude);
     }
+#endif
     internal sealed partial class IGZipXEvents_EventProvider : IGZipXEvents_Event, IDisposable
     {
         private IConnectionPointContainer m_ConnectionPointContainer;
@@ -1036,6 +1040,7 @@ namespace ZTVXSuite
             this.m_ConnectionPointContainer = (IConnectionPointContainer) TargetObject;
         }
     }
+#if GZIPX_VARIANT // a variant of the GZipX types that the provider, sink helper and wrappers do not fit
     /// <summary>
     /// Event delegates must keep the same parameters, order and passing modes as the matching
     /// IGZipXEvents method, because each handler receives exactly those arguments.
@@ -1086,6 +1091,7 @@ namespace ZTVXSuite
     [Guid("038E6C6C-27EC-4443-B6C9-10FFF3069D93")]
     [ComVisible(false)]
     public delegate void IGZipXEvents_OnRecurseDirEventHandler([MarshalAs(UnmanagedType.BStr), In] string Folder);
+#endif
     /// <summary>
     /// Values cross the COM boundary as numbers. Reordering or renumbering the members changes the
     /// answer the component receives.

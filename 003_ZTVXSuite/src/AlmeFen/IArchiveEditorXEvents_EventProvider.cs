@@ -1,4 +1,4 @@
-namespace AlmeFen
+namespace ZTVXSuite
 {
     internal sealed partial class IArchiveEditorXEvents_EventProvider : IArchiveEditorXEvents_Event, System.IDisposable
     {

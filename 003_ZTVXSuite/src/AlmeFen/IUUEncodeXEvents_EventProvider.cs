@@ -1,4 +1,4 @@
-namespace AlmeFen
+namespace ZTVXSuite
 {
     [global::System.Runtime.InteropServices.ComVisibleAttribute(false)]
     internal sealed partial class IUUEncodeXEvents_EventProvider : IUUEncodeXEvents_Event, global::System.IDisposable

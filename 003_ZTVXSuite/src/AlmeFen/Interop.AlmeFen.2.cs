@@ -1,4 +1,4 @@
-namespace AlmeFen
+namespace ZTVXSuite
 {
     using System;
     using System.Runtime.InteropServices;

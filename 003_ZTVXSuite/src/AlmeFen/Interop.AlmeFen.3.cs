@@ -1,4 +1,4 @@
-namespace AlmeFen {
+namespace ZTVXSuite {
     
     
     /// <summary>
@@ -6,21 +6,21 @@ namespace AlmeFen {
     /// </summary>
     [System.Runtime.InteropServices.TypeLibTypeAttribute(System.Runtime.InteropServices.TypeLibTypeFlags.FHidden)]
     [System.Runtime.InteropServices.ClassInterfaceAttribute(System.Runtime.InteropServices.ClassInterfaceType.None)]
-    public sealed class IZipSplitGlueXEvents_SinkHelper : AlmeFen.IZipSplitGlueXEvents {
+    public sealed class IZipSplitGlueXEvents_SinkHelper : ZTVXSuite.IZipSplitGlueXEvents {
         
-        public AlmeFen.IZipSplitGlueXEvents_OnFileExistsEventHandler m_OnFileExistsDelegate;
+        public ZTVXSuite.IZipSplitGlueXEvents_OnFileExistsEventHandler m_OnFileExistsDelegate;
         
-        public AlmeFen.IZipSplitGlueXEvents_OnNextVolumeEventHandler m_OnNextVolumeDelegate;
+        public ZTVXSuite.IZipSplitGlueXEvents_OnNextVolumeEventHandler m_OnNextVolumeDelegate;
         
-        public AlmeFen.IZipSplitGlueXEvents_OnGetFileCountEventHandler m_OnGetFileCountDelegate;
+        public ZTVXSuite.IZipSplitGlueXEvents_OnGetFileCountEventHandler m_OnGetFileCountDelegate;
 
-        public AlmeFen.IZipSplitGlueXEvents_OnActivateEventHandler m_OnActivateDelegate;
+        public ZTVXSuite.IZipSplitGlueXEvents_OnActivateEventHandler m_OnActivateDelegate;
         
-        public AlmeFen.IZipSplitGlueXEvents_OnDeactivateEventHandler m_OnDeactivateDelegate;
+        public ZTVXSuite.IZipSplitGlueXEvents_OnDeactivateEventHandler m_OnDeactivateDelegate;
         
-        public AlmeFen.IZipSplitGlueXEvents_OnErrorEventHandler m_OnErrorDelegate;
+        public ZTVXSuite.IZipSplitGlueXEvents_OnErrorEventHandler m_OnErrorDelegate;
         
-        public AlmeFen.IZipSplitGlueXEvents_OnElapsedTimeEventHandler m_OnElapsedTimeDelegate;
+        public ZTVXSuite.IZipSplitGlueXEvents_OnElapsedTimeEventHandler m_OnElapsedTimeDelegate;
         
         /// <summary>
         /// Connection-point cookie, 0 until an advise returns one; it is what an unadvise needs to
@@ -32,7 +32,7 @@ namespace AlmeFen {
         /// If no handler is set, overwriteMode goes back to the component unchanged, so its own
         /// default overwrite choice applies.
         /// </summary>
-        public void OnFileExists(string fileName, System.DateTime fileDate, ref AlmeFen.ztvOverwriteMode overwriteMode) {
+        public void OnFileExists(string fileName, System.DateTime fileDate, ref ZTVXSuite.ztvOverwriteMode overwriteMode) {
             if ((this.m_OnFileExistsDelegate != null)) {
                 m_OnFileExistsDelegate(fileName, fileDate, ref overwriteMode);
                 return;
