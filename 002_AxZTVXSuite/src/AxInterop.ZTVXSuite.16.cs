@@ -6,7 +6,7 @@ namespace AxZTVXSuite
     /// </summary>
     [System.Windows.Forms.AxHost.ClsidAttribute("{df3f4780-c2ae-4b69-bef3-523862e661f4}")]
     [System.ComponentModel.DesignTimeVisibleAttribute(true)]
-    public class AxUnZooX : System.Windows.Forms.AxHost
+    public class AxUnZooX : AxHost
     {
         
         /// <summary>
@@ -26,7 +26,7 @@ namespace AxZTVXSuite
         /// This holds the connection-point link between the control and the event multicaster.
         /// DetachSink disconnects it. It remains null if CreateSink failed.
         /// </summary>
-        private System.Windows.Forms.AxHost.ConnectionPointCookie cookie;
+        private AxHost.ConnectionPointCookie cookie;
         
         /// <summary>
         /// The CLSID string passed to the base constructor is the same value as the ClsidAttribute
@@ -736,7 +736,7 @@ namespace AxZTVXSuite
                 this.eventMulticaster = new AxZTVXSuite.AxUnZooXEventMulticaster(this);
                 // This line requires ocx to be set, which means AttachInterfaces must already have
                 // succeeded. If ocx is null, construction throws and the catch below absorbs it.
-                this.cookie = new System.Windows.Forms.AxHost.ConnectionPointCookie(this.ocx, this.eventMulticaster, typeof(ZTVXSuite.IUnZooXEvents));
+                this.cookie = new AxHost.ConnectionPointCookie(this.ocx, this.eventMulticaster, typeof(ZTVXSuite.IUnZooXEvents));
             }
             catch (System.Exception )
             {

@@ -9,6 +9,7 @@ using ZTVXSuite;
 
 namespace AxZTVXSuite
 {
+#if DUPLICATE_MULTICASTER // a copy of AxTurboSearchXEventMulticaster (AxTurboSearchX.2.cs) that does not implement ITurboSearchXEvents
     // --------------------------------------------------------------------
     /// <summary>
     /// Encapsulates eventing in a separate object, to hide those implementation
@@ -127,6 +128,7 @@ namespace AxZTVXSuite
             parent.RaiseOnOnElapsedTime(sender, e);
         }
     }
+#endif
 
     // --------------------------------------------------------------------
     [AxHost.Clsid("{1e9db500-6031-495a-a075-ce0eeaab6baa}")]
@@ -1085,7 +1087,7 @@ namespace AxZTVXSuite
         }
                 
         // --------------------------------------------------        
-        internal void RaiseOnOnNestedTarFile(System.Object sender, ZTVXSuite.ITurboSearchXEvents_OnNestedTarFileEvent e) 
+        internal void RaiseOnOnNestedTarFile(System.Object sender, ITurboSearchXEvents_OnNestedTarFileEvent e) 
         {
             // An event with no subscribers is skipped, so component events that nobody handles are
             // dropped without error.
@@ -1095,7 +1097,7 @@ namespace AxZTVXSuite
             }
         }
 
-        internal void RaiseOnOnError(System.Object sender, ZTVXSuite.ITurboSearchXEvents_OnErrorEvent e) 
+        internal void RaiseOnOnError(System.Object sender, ITurboSearchXEvents_OnErrorEvent e) 
         {
             if (onErrorEvent != null)
             {
@@ -1111,7 +1113,7 @@ namespace AxZTVXSuite
             }
         }
 
-        internal void RaiseOnOnChangeDir(System.Object sender, ZTVXSuite.ITurboSearchXEvents_OnChangeDirEvent e) 
+        internal void RaiseOnOnChangeDir(System.Object sender, ITurboSearchXEvents_OnChangeDirEvent e) 
         {
             if (onChangeDirEvent != null)
             {
@@ -1119,7 +1121,7 @@ namespace AxZTVXSuite
             }
         }
 
-        internal void RaiseOnOnChangeSearchFile(System.Object sender, ZTVXSuite.ITurboSearchXEvents_OnChangeSearchFileEvent e) 
+        internal void RaiseOnOnChangeSearchFile(System.Object sender, ITurboSearchXEvents_OnChangeSearchFileEvent e) 
         {
             if (onChangeSearchFileEvent != null)
             {
@@ -1135,7 +1137,7 @@ namespace AxZTVXSuite
             }
         }
 
-        internal void RaiseOnOnExcludeFile(System.Object sender, ZTVXSuite.ITurboSearchXEvents_OnExcludeFileEvent e) 
+        internal void RaiseOnOnExcludeFile(System.Object sender, ITurboSearchXEvents_OnExcludeFileEvent e) 
         {
             if (onExcludeFileEvent != null)
             {
@@ -1143,7 +1145,7 @@ namespace AxZTVXSuite
             }
         }
 
-        internal void RaiseOnOnGetZipFirstDisk(System.Object sender, ZTVXSuite.ITurboSearchXEvents_OnGetZipFirstDiskEvent e) 
+        internal void RaiseOnOnGetZipFirstDisk(System.Object sender, ITurboSearchXEvents_OnGetZipFirstDiskEvent e) 
         {
             if (onGetZipFirstDiskEvent != null)
             {
@@ -1151,7 +1153,7 @@ namespace AxZTVXSuite
             }
         }
 
-        internal void RaiseOnOnGetZipNextDisk(System.Object sender, ZTVXSuite.ITurboSearchXEvents_OnGetZipNextDiskEvent e) 
+        internal void RaiseOnOnGetZipNextDisk(System.Object sender, ITurboSearchXEvents_OnGetZipNextDiskEvent e) 
         {
             if (onGetZipNextDiskEvent != null)
             {
@@ -1159,7 +1161,7 @@ namespace AxZTVXSuite
             }
         }
 
-        internal void RaiseOnOnGetZipLastDisk(System.Object sender, ZTVXSuite.ITurboSearchXEvents_OnGetZipLastDiskEvent e) 
+        internal void RaiseOnOnGetZipLastDisk(System.Object sender, ITurboSearchXEvents_OnGetZipLastDiskEvent e) 
         {
             if (onGetZipLastDiskEvent != null)
             {
@@ -1167,7 +1169,7 @@ namespace AxZTVXSuite
             }
         }
 
-        internal void RaiseOnOnMatch(System.Object sender, ZTVXSuite.ITurboSearchXEvents_OnMatchEvent e) 
+        internal void RaiseOnOnMatch(System.Object sender, ITurboSearchXEvents_OnMatchEvent e) 
         {
             if (onMatchEvent != null)
             {
@@ -1175,7 +1177,7 @@ namespace AxZTVXSuite
             }
         }
 
-        internal void RaiseOnOnMatchInFile(System.Object sender, ZTVXSuite.ITurboSearchXEvents_OnMatchInFileEvent e) 
+        internal void RaiseOnOnMatchInFile(System.Object sender, ITurboSearchXEvents_OnMatchInFileEvent e) 
         {
             if (onMatchInFileEvent != null)
             {
@@ -1183,7 +1185,7 @@ namespace AxZTVXSuite
             }
         }
 
-        internal void RaiseOnOnSearchBegin(System.Object sender, ZTVXSuite.ITurboSearchXEvents_OnSearchBeginEvent e) 
+        internal void RaiseOnOnSearchBegin(System.Object sender, ITurboSearchXEvents_OnSearchBeginEvent e) 
         {
             if (onSearchBeginEvent != null)
             {
@@ -1191,7 +1193,7 @@ namespace AxZTVXSuite
             }
         }
 
-        internal void RaiseOnOnSearchEnd(System.Object sender, ZTVXSuite.ITurboSearchXEvents_OnSearchEndEvent e) 
+        internal void RaiseOnOnSearchEnd(System.Object sender, ITurboSearchXEvents_OnSearchEndEvent e) 
         {
             if (onSearchEndEvent != null)
             {
@@ -1199,7 +1201,7 @@ namespace AxZTVXSuite
             }
         }
 
-        internal void RaiseOnOnFinish(System.Object sender, ZTVXSuite.ITurboSearchXEvents_OnFinishEvent e) 
+        internal void RaiseOnOnFinish(System.Object sender, ITurboSearchXEvents_OnFinishEvent e) 
         {
             if (onFinishEvent != null)
             {
@@ -1212,7 +1214,7 @@ namespace AxZTVXSuite
         /// visible to the component only if that type carries the value back, and the wrapper does
         /// not copy anything.
         /// </summary>
-        internal void RaiseOnOnGetPassword(System.Object sender, ZTVXSuite.ITurboSearchXEvents_OnGetPasswordEvent e) 
+        internal void RaiseOnOnGetPassword(System.Object sender, ITurboSearchXEvents_OnGetPasswordEvent e) 
         {
             if (onGetPasswordEvent != null)
             {
@@ -1220,7 +1222,7 @@ namespace AxZTVXSuite
             }
         }
 
-        internal void RaiseOnOnNextVolume(System.Object sender, ZTVXSuite.ITurboSearchXEvents_OnNextVolumeEvent e) 
+        internal void RaiseOnOnNextVolume(System.Object sender, ITurboSearchXEvents_OnNextVolumeEvent e) 
         {
             if (onNextVolumeEvent != null)
             {
@@ -1228,7 +1230,7 @@ namespace AxZTVXSuite
             }
         }
 
-        internal void RaiseOnOnProgress(System.Object sender, ZTVXSuite.ITurboSearchXEvents_OnProgressEvent e) 
+        internal void RaiseOnOnProgress(System.Object sender, ITurboSearchXEvents_OnProgressEvent e) 
         {
             if (onProgressEvent != null)
             {
@@ -1236,7 +1238,7 @@ namespace AxZTVXSuite
             }
         }
 
-        internal void RaiseOnOnElapsedTime(System.Object sender, ZTVXSuite.ITurboSearchXEvents_OnElapsedTimeEvent e) 
+        internal void RaiseOnOnElapsedTime(System.Object sender, ITurboSearchXEvents_OnElapsedTimeEvent e) 
         {
             if (onElapsedTimeEvent != null)
             {

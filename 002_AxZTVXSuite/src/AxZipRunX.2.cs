@@ -3,7 +3,6 @@ namespace AxZTVXSuite
     using System;
     using System.Windows.Forms;
     using System.Runtime.InteropServices;
-    using AxHost = System.Windows.Forms.AxHost;
     using ZTVXSuite;
 
     /// <summary>

@@ -9,7 +9,7 @@ namespace AxZTVXSuite
     /// </summary>
     [System.Windows.Forms.AxHost.ClsidAttribute("{3684991a-258f-4383-a8c2-bda4866c8b41}")]
     [System.ComponentModel.DesignTimeVisible(true)]
-    public class AxZipSearchX : System.Windows.Forms.AxHost
+    public class AxZipSearchX : AxHost
     {
 
         /// <summary>
@@ -24,7 +24,7 @@ namespace AxZTVXSuite
         /// </summary>
         AxZipSearchXEventMulticaster eventMulticaster;
 
-        System.Windows.Forms.AxHost.ConnectionPointCookie cookie;
+        AxHost.ConnectionPointCookie cookie;
 
         public event System.EventHandler OnActivate;
         public event IZipSearchXEvents_OnChangeDirEventHandler OnChangeDir;
@@ -716,7 +716,7 @@ namespace AxZTVXSuite
                 // The cookie holds the event connection; DetachSink needs it to disconnect. If
                 // construction threw, cookie stays null and the later Disconnect call throws
                 // inside its own try block.
-                cookie = new System.Windows.Forms.AxHost.ConnectionPointCookie(ocx, eventMulticaster, typeof(ZTVXSuite.IZipSearchXEvents));
+                cookie = new AxHost.ConnectionPointCookie(ocx, eventMulticaster, typeof(ZTVXSuite.IZipSearchXEvents));
             }
             catch (System.Exception ) {
             }

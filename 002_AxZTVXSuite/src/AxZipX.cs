@@ -13,7 +13,7 @@ namespace AxZTVXSuite
 
     [System.ComponentModel.DesignTimeVisibleAttribute(true)]
     [System.Windows.Forms.AxHost.ClsidAttribute("{6A52FD1E-5D2E-4A91-AADA-7F40D2DCAC06}")]
-    public class AxZipX : System.Windows.Forms.AxHost
+    public class AxZipX : AxHost
     {
         /// <summary>
         /// Null until AttachInterfaces succeeds. Never assign it anywhere else, because the null
@@ -31,7 +31,7 @@ namespace AxZTVXSuite
         /// Needed by DetachSink to break the connection made in CreateSink. It is null if
         /// CreateSink failed.
         /// </summary>
-        private System.Windows.Forms.AxHost.ConnectionPointCookie cookie;
+        private AxHost.ConnectionPointCookie cookie;
 
         /// <summary>
         /// Hosts the control identified by the CLSID above and forwards every member to the IZipX
@@ -1241,7 +1241,7 @@ namespace AxZTVXSuite
                 this.eventMulticaster = new AxZipXEventMulticaster(this);
                 // The cookie links the control's IZipXEvents connection point to the multicaster.
                 // Without it, none of the events declared on this class are ever raised.
-                this.cookie = new System.Windows.Forms.AxHost.ConnectionPointCookie(this.ocx, this.eventMulticaster, typeof(ZTVXSuite.IZipXEvents));
+                this.cookie = new AxHost.ConnectionPointCookie(this.ocx, this.eventMulticaster, typeof(ZTVXSuite.IZipXEvents));
             }
             catch (Exception)
             {

@@ -1,4 +1,4 @@
-using STDVCLib;
+using StdVCL;
 using Microsoft.Win32;
 using System.Windows.Forms;
 namespace AxZTVXSuite

@@ -2,7 +2,6 @@ namespace AxZTVXSuite
 {
     using System;
     using System.Windows.Forms;
-    using AxHost = System.Windows.Forms.AxHost;
 
     
     /// <summary>

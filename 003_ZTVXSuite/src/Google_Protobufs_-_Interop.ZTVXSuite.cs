@@ -202,7 +202,7 @@ namespace ZTVXSuite {
     [System.Runtime.InteropServices.ComImport()]
     [System.Runtime.InteropServices.TypeLibType(((short)(4160)))]
     [System.Runtime.InteropServices.Guid("CC490795-917C-4CB2-AC9F-C8BC6B80827D")]
-    public interface IUnTarX {
+    public partial interface IUnTarX {
         
         /// <summary>
         /// The int result is returned by value as the component reports it. Its meaning is not

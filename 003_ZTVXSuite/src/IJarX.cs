@@ -11,7 +11,7 @@ namespace ZTVXSuite
 	[TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
 	[ComImport]
 	[Guid("F64D987D-2010-493C-87CA-C69154B69B53")]
-	public interface IJarX
+	public partial interface IJarX
 	{
 		/// <summary>
 		/// InternalCall means the runtime routes each call through the COM interop stub; these

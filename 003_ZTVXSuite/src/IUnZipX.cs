@@ -13,7 +13,7 @@ namespace ZTVXSuite
 	[Guid("1B09406c-31d2-4477-af7f-7c2771a66b80")]
 	[InterfaceType(ComInterfaceType.InterfaceIsDual)]
 	[TypeLibType(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FDispatchable)]
-	public interface IUnZipX
+	public partial interface IUnZipX
 	{
 	[DispId(0xd4)]
 	int Extract();

@@ -9,7 +9,7 @@ namespace ZTVXSuite
 	/// 0xd4 there, so entries cannot be copied between the two interfaces.
 	/// </summary>
 	[ComImport, InterfaceType(ComInterfaceType.InterfaceIsDual), TypeLibType(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FDispatchable), Guid("7181ac97-2fbe-47ab-a3be-c823653099b8")]
-	public interface IUnZooX
+	public partial interface IUnZooX
 	{
 	[DispId(210)]
 	int Extract();

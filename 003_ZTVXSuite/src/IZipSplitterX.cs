@@ -11,7 +11,7 @@ namespace ZTVXSuite
     /// </summary>
     [ComImport, Guid("E74030F3-F5D0-49CD-B76A-C5EAA6937A77"),
      TypeLibType(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FDispatchable)]
-    public interface IZipSplitterX
+    public partial interface IZipSplitterX
     {
         [DispId(202)]
         int Compress();

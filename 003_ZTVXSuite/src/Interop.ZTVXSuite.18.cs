@@ -14,7 +14,7 @@ namespace ZTVXSuite
     public interface IZTVX {
     }
     
-    public interface IZipRunX {
+    public partial interface IZipRunX {
     }
 }
 

@@ -184,7 +184,7 @@ namespace ZTVXSuite
     [System.Runtime.InteropServices.ComImportAttribute()]
     [System.Runtime.InteropServices.TypeLibTypeAttribute(((short)(4160)))]
     [System.Runtime.InteropServices.GuidAttribute("25FDAD41-93F0-47E6-A9F5-A9D017508289")]
-    public interface IArchiveEditorX
+    public partial interface IArchiveEditorX
     {
         [System.Runtime.InteropServices.DispIdAttribute(201)]
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]

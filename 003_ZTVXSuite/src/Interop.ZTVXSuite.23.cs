@@ -20,7 +20,7 @@ namespace ZTVXSuite
     /// change, whatever the DispIds say.
     /// </summary>
     [ComImport, TypeLibType((short) 0x1040), Guid("382794DD-162B-405B-B68D-A752EA148E54")]
-    public interface IFindFileX
+    public partial interface IFindFileX
     {
         /// <summary>
         /// DispId 0xca is also used by OnDeactivate on the event interface. That is allowed because
@@ -155,7 +155,7 @@ namespace ZTVXSuite
     /// vtable and must not be changed.
     /// </summary>
     [ComImport, Guid("D809BEC4-6AB8-4E10-ADE8-B4CF80331D0C"), TypeLibType((short) 0x1040)]
-    public interface IGZipX
+    public partial interface IGZipX
     {
         /// <summary>
         /// Compress returns an int status, while Find returns nothing. Results of a search

@@ -206,7 +206,7 @@ namespace ZTVXSuite
     [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     [Guid("D9B84CBA-F188-4FBB-A2D9-1270A873BC0A")]
     [ComImport()]
-    public interface ILhaX
+    public partial interface ILhaX
     {
         /// <summary>
         /// Returns an int result from the component. Its meaning is defined by the component.

@@ -106,7 +106,7 @@ namespace ZTVXSuite
     /// order and the DispIds must stay as they are.
     /// </summary>
     [ComImport, Guid("4064D514-A6CB-42A1-8AD0-5F3E6119130D"), TypeLibType(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FDispatchable)]
-    public interface IMakeCabX
+    public partial interface IMakeCabX
     {
         [DispId(0xdf), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         int Compress();

@@ -34,7 +34,7 @@ namespace ZTVXSuite
     [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     [Guid("56B6426E-E90C-444F-A6A8-B87A9D8459F2")]
     [ComImport()]
-    public interface IMakeSFXX
+    public partial interface IMakeSFXX
     {
         
         [DispId(201)]
@@ -142,7 +142,7 @@ namespace ZTVXSuite
     [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     [Guid("756C67F6-9C14-4E5F-8FE4-4865E9E268AA")]
     [ComImport()]
-    public interface ITarX
+    public partial interface ITarX
     {
         
         /// <summary>

@@ -15,7 +15,7 @@ namespace ZTVXSuite
 	[ComImport]
 	[Guid ("966CDE4C-0E50-4C19-A1D4-3259B8AAE03A")]
 	[TypeLibType (TypeLibTypeFlags.FDual|TypeLibTypeFlags.FDispatchable)]
-	public interface IUnAceX
+	public partial interface IUnAceX
 	{
 		/// <summary>
 		/// The DispIds differ between the three archive interfaces (Extract is 211 here, 210 and
@@ -128,7 +128,7 @@ namespace ZTVXSuite
 	[ComImport]
 	[TypeLibType (TypeLibTypeFlags.FDual|TypeLibTypeFlags.FDispatchable)]
 	[Guid ("6F9CCBD6-1DC4-494D-A64A-266E950A76A5")]
-	public interface IUnArcX
+	public partial interface IUnArcX
 	{
 		[DispId (210)]
 		int Extract ();
@@ -205,7 +205,7 @@ namespace ZTVXSuite
 	[ComImport]
 	[TypeLibType (TypeLibTypeFlags.FDual|TypeLibTypeFlags.FDispatchable)]
 	[Guid ("64B836C6-2E4B-4A62-8B14-4CDE6616C30B")]
-	public interface IUnArjX
+	public partial interface IUnArjX
 	{
 		[DispId (212)]
 		int Extract ();

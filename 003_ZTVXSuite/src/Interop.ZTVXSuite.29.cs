@@ -72,7 +72,7 @@ namespace ZTVXSuite
     /// COMException.
     /// </summary>
     [ComImport, Guid("EAFF9393-87B6-414C-8696-BCB3502B8FBD"), TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
-    public interface IUnGZipX
+    public partial interface IUnGZipX
     {
         /// <summary>
         /// DispId -552 is the standard DISPID_ABOUTBOX.
@@ -153,7 +153,7 @@ namespace ZTVXSuite
     /// so the two interfaces cannot share ids.
     /// </summary>
     [ComImport, Guid("A4225E60-4B32-4E1F-9262-B2CA19AB407E"), TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
-    public interface IUnJarX
+    public partial interface IUnJarX
     {
         [DispId(-552), MethodImpl(MethodImplOptions.InternalCall)]
         void AboutBox();

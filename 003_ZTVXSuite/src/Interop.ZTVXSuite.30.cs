@@ -136,7 +136,7 @@ namespace ZTVXSuite
 	[ComImport]
 	[Guid("B18C7542-8CA3-4BD4-B0F4-49B5DED979B1")]
 	[TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
-	public interface IUnLhaX
+	public partial interface IUnLhaX
 	{
 		[DispId(210)]
 		[MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
@@ -252,7 +252,7 @@ namespace ZTVXSuite
 	[ComImport]
 	[Guid("B995B129-06D8-4F2C-85F9-9DB4B59C710E")]
 	[TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
-	public interface IUnRarX
+	public partial interface IUnRarX
 	{
 		[DispId(211)]
 		[MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]

@@ -35,7 +35,7 @@ namespace ZTVXSuite
     [Guid("614D0B66-A190-4136-8E6C-0E6AE352A5B9")]
     [TypeLibType(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FDispatchable)]
     [ComImport()]
-    public interface IZipTVX
+    public partial interface IZipTVX
     {
         [DispId(201)]
         [return: MarshalAs(UnmanagedType.Interface)]

@@ -11,7 +11,7 @@ namespace ZTVXSuite
     [ComImportAttribute()]
     [GuidAttribute("5B327F17-38CB-4D0B-B7E6-1ACB1B5B280B")]
     [TypeLibTypeAttribute(((short)(4160)))]
-    public interface IZipX
+    public partial interface IZipX
     {
         
         [DispIdAttribute(221)]

@@ -14,7 +14,7 @@ namespace ZTVXSuite
     [System.Runtime.InteropServices.TypeLibType((short)38)]
     [System.Runtime.InteropServices.ComSourceInterfaces("ZTVXSuite.IUnJarXEvents\0\0")]
     [System.Runtime.InteropServices.ClassInterface((short)0)]
-    public class UnJarXClass : ZTVXSuite.IUnJarX, ZTVXSuite.UnJarX, ZTVXSuite.IUnJarXEvents_Event
+    public partial class UnJarXClass : ZTVXSuite.IUnJarX, ZTVXSuite.UnJarX, ZTVXSuite.IUnJarXEvents_Event
     {
         /// <summary>
         /// Dispatch IDs belong to each component and are not shared across the classes here.
@@ -95,7 +95,7 @@ namespace ZTVXSuite
     [System.Runtime.InteropServices.TypeLibType((short)38)]
     [System.Runtime.InteropServices.ComSourceInterfaces("ZTVXSuite.IUnLhaXEvents\0\0")]
     [System.Runtime.InteropServices.ClassInterface((short)0)]
-    public class UnLhaXClass : ZTVXSuite.IUnLhaX, ZTVXSuite.UnLhaX, ZTVXSuite.IUnLhaXEvents_Event
+    public partial class UnLhaXClass : ZTVXSuite.IUnLhaX, ZTVXSuite.UnLhaX, ZTVXSuite.IUnLhaXEvents_Event
     {
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [return: System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)]
@@ -141,7 +141,7 @@ namespace ZTVXSuite
     [System.Runtime.InteropServices.TypeLibType((short)38)]
     [System.Runtime.InteropServices.ComSourceInterfaces("ZTVXSuite.IUnRarXEvents\0\0")]
     [System.Runtime.InteropServices.ClassInterface((short)0)]
-    public class UnRarXClass : ZTVXSuite.IUnRarX, ZTVXSuite.UnRarX, ZTVXSuite.IUnRarXEvents_Event
+    public partial class UnRarXClass : ZTVXSuite.IUnRarX, ZTVXSuite.UnRarX, ZTVXSuite.IUnRarXEvents_Event
     {
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [return: System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)]
@@ -217,7 +217,7 @@ namespace ZTVXSuite
     [System.Runtime.InteropServices.TypeLibType((short)38)]
     [System.Runtime.InteropServices.ComSourceInterfaces("ZTVXSuite.IUnTarXEvents\0\0")]
     [System.Runtime.InteropServices.ClassInterface((short)0)]
-    public class UnTarXClass : ZTVXSuite.IUnTarX, ZTVXSuite.UnTarX, ZTVXSuite.IUnTarXEvents_Event
+    public partial class UnTarXClass : ZTVXSuite.IUnTarX, ZTVXSuite.UnTarX, ZTVXSuite.IUnTarXEvents_Event
     {
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [return: System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)]
@@ -263,7 +263,7 @@ namespace ZTVXSuite
     [System.Runtime.InteropServices.TypeLibType((short)38)]
     [System.Runtime.InteropServices.ComSourceInterfaces("ZTVXSuite.IUnZipXEvents\0\0")]
     [System.Runtime.InteropServices.ClassInterface((short)0)]
-    public class UnZipXClass : ZTVXSuite.IUnZipX, ZTVXSuite.UnZipX, ZTVXSuite.IUnZipXEvents_Event
+    public partial class UnZipXClass : ZTVXSuite.IUnZipX, ZTVXSuite.UnZipX, ZTVXSuite.IUnZipXEvents_Event
     {
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [return: System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)]
@@ -340,7 +340,7 @@ namespace ZTVXSuite
     [System.Runtime.InteropServices.TypeLibType((short)38)]
     [System.Runtime.InteropServices.ComSourceInterfaces("ZTVXSuite.IUnZooXEvents\0\0")]
     [System.Runtime.InteropServices.ClassInterface((short)0)]
-    public class UnZooXClass : ZTVXSuite.IUnZooX, ZTVXSuite.UnZooX, ZTVXSuite.IUnZooXEvents_Event
+    public partial class UnZooXClass : ZTVXSuite.IUnZooX, ZTVXSuite.UnZooX, ZTVXSuite.IUnZooXEvents_Event
     {
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [return: System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)]
@@ -442,7 +442,7 @@ namespace ZTVXSuite
     [System.Runtime.InteropServices.TypeLibType((short)38)]
     [System.Runtime.InteropServices.ComSourceInterfaces("ZTVXSuite.IZipRunXEvents\0\0")]
     [System.Runtime.InteropServices.ClassInterface((short)0)]
-    public class ZipRunXClass : ZTVXSuite.IZipRunX, ZTVXSuite.ZipRunX, ZTVXSuite.IZipRunXEvents_Event
+    public partial class ZipRunXClass : ZTVXSuite.IZipRunX, ZTVXSuite.ZipRunX, ZTVXSuite.IZipRunXEvents_Event
     {
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [return: System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)]

@@ -16,7 +16,7 @@ namespace ZTVXSuite
     [System.Runtime.InteropServices.ClassInterfaceAttribute(System.Runtime.InteropServices.ClassInterfaceType.None)]
     [System.Runtime.InteropServices.GuidAttribute("3684991A-258F-4383-A8C2-BDA4866C8B41")]
     [System.Runtime.InteropServices.TypeLibTypeAttribute(System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate | System.Runtime.InteropServices.TypeLibTypeFlags.FLicensed | System.Runtime.InteropServices.TypeLibTypeFlags.FControl)]
-    public class ZipSearchXClass : ZTVXSuite.IZipSearchX, ZTVXSuite.ZipSearchX, ZTVXSuite.IZipSearchXEvents_Event
+    public partial class ZipSearchXClass : ZTVXSuite.IZipSearchX, ZTVXSuite.ZipSearchX, ZTVXSuite.IZipSearchXEvents_Event
     {
         
         // Methods
@@ -111,7 +111,7 @@ namespace ZTVXSuite
     [System.Runtime.InteropServices.GuidAttribute("29FFCDD5-17AA-443D-BA69-BAE29D056DB7")]
     [System.Runtime.InteropServices.TypeLibTypeAttribute(System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate | System.Runtime.InteropServices.TypeLibTypeFlags.FLicensed | System.Runtime.InteropServices.TypeLibTypeFlags.FControl)]
     [System.Runtime.InteropServices.ClassInterfaceAttribute(System.Runtime.InteropServices.ClassInterfaceType.None)]
-    public class ZipSplitGlueXClass : ZTVXSuite.IZipSplitGlueX, ZTVXSuite.ZipSplitGlueX, ZTVXSuite.IZipSplitGlueXEvents_Event
+    public partial class ZipSplitGlueXClass : ZTVXSuite.IZipSplitGlueX, ZTVXSuite.ZipSplitGlueX, ZTVXSuite.IZipSplitGlueXEvents_Event
     {
         
         // Methods
@@ -146,7 +146,7 @@ namespace ZTVXSuite
     [System.Runtime.InteropServices.GuidAttribute("E5F6FE1C-26B9-4898-B5E2-89F3A4C0CA46")]
     [System.Runtime.InteropServices.TypeLibTypeAttribute(System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate | System.Runtime.InteropServices.TypeLibTypeFlags.FLicensed | System.Runtime.InteropServices.TypeLibTypeFlags.FControl)]
     [System.Runtime.InteropServices.ClassInterfaceAttribute(System.Runtime.InteropServices.ClassInterfaceType.None)]
-    public class ZipSplitterXClass : ZTVXSuite.IZipSplitterX, ZTVXSuite.ZipSplitterX, ZTVXSuite.IZipSplitterXEvents_Event
+    public partial class ZipSplitterXClass : ZTVXSuite.IZipSplitterX, ZTVXSuite.ZipSplitterX, ZTVXSuite.IZipSplitterXEvents_Event
     {
         
         // Methods
@@ -290,7 +290,7 @@ namespace ZTVXSuite
     [System.Runtime.InteropServices.GuidAttribute("2C898BC6-1593-423A-9BCE-E1FD6E945F4B")]
     [System.Runtime.InteropServices.TypeLibTypeAttribute(System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate | System.Runtime.InteropServices.TypeLibTypeFlags.FLicensed | System.Runtime.InteropServices.TypeLibTypeFlags.FControl)]
     [System.Runtime.InteropServices.ClassInterfaceAttribute(System.Runtime.InteropServices.ClassInterfaceType.None)]
-    public class ZipTVXClass : ZTVXSuite.IZipTVX, ZTVXSuite.ZipTVX, ZTVXSuite.IZipTVXEvents_Event
+    public partial class ZipTVXClass : ZTVXSuite.IZipTVX, ZTVXSuite.ZipTVX, ZTVXSuite.IZipTVXEvents_Event
     {
         
         // Methods

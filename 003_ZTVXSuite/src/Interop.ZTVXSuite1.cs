@@ -10,7 +10,7 @@ namespace ZTVXSuite
     [ComImport()]
     [Guid("491EA504-2ED1-421F-97C0-94A966E97B8E")]
     [TypeLibType(4160)]
-    public interface ITurboSearchX
+    public partial interface ITurboSearchX
     {
         
         /// <summary>

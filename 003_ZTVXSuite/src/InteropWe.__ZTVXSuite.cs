@@ -123,7 +123,7 @@ namespace ZTVXSuite
     [ComImport()]
     [Guid("FD22325F-8344-41AD-A1FC-85F380650C78")]
     [TypeLibType(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FDispatchable)]
-    public interface IZipSearchX {
+    public partial interface IZipSearchX {
         
         [DispId(202)]
         [MethodImpl(MethodImplOptions.InternalCall)]
@@ -311,7 +311,7 @@ namespace ZTVXSuite
     [ComImport()]
     [Guid("965DDE22-9D00-45DC-A934-226F34083290")]
     [TypeLibType(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FDispatchable)]
-    public interface IZipSplitGlueX {
+    public partial interface IZipSplitGlueX {
 
         /// <summary>
         /// The int returned by GlueArchive can be passed to GetZtvStr to get its message text.

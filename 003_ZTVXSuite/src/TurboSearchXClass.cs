@@ -12,7 +12,7 @@ namespace ZTVXSuite
 	[ComSourceInterfaces(typeof(ZTVXSuite.ITurboSearchXEvents))]
 	[ComImport()]
 	[TypeLibType(38)]
-	public class TurboSearchXClass : ITurboSearchX, TurboSearchX, ITurboSearchXEvents_Event
+	public partial class TurboSearchXClass : ITurboSearchX, TurboSearchX, ITurboSearchXEvents_Event
 	{
 		[DispId(201)]
 		public virtual extern void Search();

@@ -12,7 +12,7 @@ namespace ZTVXSuite
 	[ComSourceInterfaces(typeof(ZTVXSuite.IUUEncodeXEvents))]
 	[ComImport()]
 	[TypeLibType(38)]
-	public class UUEncodeXClass : IUUEncodeX, UUEncodeX, IUUEncodeXEvents_Event
+	public partial class UUEncodeXClass : IUUEncodeX, UUEncodeX, IUUEncodeXEvents_Event
 	{
 		[DispId(212)]
 		public virtual extern int Compress();

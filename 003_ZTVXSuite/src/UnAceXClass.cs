@@ -12,7 +12,7 @@ namespace ZTVXSuite
 	[ComSourceInterfaces(typeof(ZTVXSuite.IUnAceXEvents))]
 	[ComImport()]
 	[TypeLibType(38)]
-	public class UnAceXClass : IUnAceX, UnAceX, IUnAceXEvents_Event
+	public partial class UnAceXClass : IUnAceX, UnAceX, IUnAceXEvents_Event
 	{
 		[DispId(211)]
 		public virtual extern int Extract();

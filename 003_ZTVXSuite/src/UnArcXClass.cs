@@ -12,7 +12,7 @@ namespace ZTVXSuite
 	[ComSourceInterfaces(typeof(ZTVXSuite.IUnArcXEvents))]
 	[ComImport()]
 	[TypeLibType(38)]
-	public class UnArcXClass : IUnArcX, UnArcX, IUnArcXEvents_Event
+	public partial class UnArcXClass : IUnArcX, UnArcX, IUnArcXEvents_Event
 	{
 		[DispId(210)]
 		public virtual extern int Extract();

@@ -12,7 +12,7 @@ namespace ZTVXSuite
 	[ComSourceInterfaces(typeof(ZTVXSuite.IUnArjXEvents))]
 	[ComImport()]
 	[TypeLibType(38)]
-	public class UnArjXClass : IUnArjX, UnArjX, IUnArjXEvents_Event
+	public partial class UnArjXClass : IUnArjX, UnArjX, IUnArjXEvents_Event
 	{
 		[DispId(212)]
 		public virtual extern int Extract();

@@ -12,7 +12,7 @@ namespace ZTVXSuite
 	[ComSourceInterfaces(typeof(ZTVXSuite.IUnBhXEvents))]
 	[ComImport()]
 	[TypeLibType(38)]
-	public class UnBhXClass : IUnBhX, UnBhX, IUnBhXEvents_Event
+	public partial class UnBhXClass : IUnBhX, UnBhX, IUnBhXEvents_Event
 	{
 		[DispId(211)]
 		public virtual extern int Extract();

@@ -12,7 +12,7 @@ namespace ZTVXSuite
 	[ComSourceInterfaces(typeof(ZTVXSuite.IUnCabXEvents))]
 	[ComImport()]
 	[TypeLibType(38)]
-	public class UnCabXClass : IUnCabX, UnCabX, IUnCabXEvents_Event
+	public partial class UnCabXClass : IUnCabX, UnCabX, IUnCabXEvents_Event
 	{
 		[DispId(208)]
 		public virtual extern int Extract();

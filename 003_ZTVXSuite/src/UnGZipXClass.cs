@@ -12,7 +12,7 @@ namespace ZTVXSuite
 	[ComSourceInterfaces(typeof(ZTVXSuite.IUnGZipXEvents))]
 	[ComImport()]
 	[TypeLibType(38)]
-	public class UnGZipXClass : IUnGZipX, UnGZipX, IUnGZipXEvents_Event
+	public partial class UnGZipXClass : IUnGZipX, UnGZipX, IUnGZipXEvents_Event
 	{
 		[DispId(212)]
 		public virtual extern int Extract();

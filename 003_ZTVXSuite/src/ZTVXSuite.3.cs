@@ -12,7 +12,7 @@ namespace ZTVXSuite
     /// IArc2ArcXEvents_Event.
     /// </summary>
     [ComImport, ClassInterface((short) 0), ComSourceInterfaces("ZTVXSuite.IArc2ArcXEvents\0\0"), TypeLibType((short) 0x26), Guid("7E815D7F-B381-440C-AF9C-FFAE5B4619F8")]
-    public class Arc2ArcXClass : IArc2ArcX, Arc2ArcX, IArc2ArcXEvents_Event
+    public partial class Arc2ArcXClass : IArc2ArcX, Arc2ArcX, IArc2ArcXEvents_Event
     {
         /// <summary>
         /// DispId -552 is the standard DISPID_ABOUTBOX that ActiveX containers use for the
@@ -48,7 +48,7 @@ namespace ZTVXSuite
     /// activation fails.
     /// </summary>
     [ComImport, ComSourceInterfaces("ZTVXSuite.IArchiveEditorXEvents\0\0"), ClassInterface((short) 0), Guid("87B58F71-22A7-43DC-AFC2-52F086164567"), TypeLibType((short) 0x26)]
-    public class ArchiveEditorXClass : IArchiveEditorX, ArchiveEditorX, IArchiveEditorXEvents_Event
+    public partial class ArchiveEditorXClass : IArchiveEditorX, ArchiveEditorX, IArchiveEditorXEvents_Event
     {
         [MethodImpl(MethodImplOptions.InternalCall), DispId(-552)]
         public virtual extern void AboutBox();
@@ -144,7 +144,7 @@ namespace ZTVXSuite
     /// is 0xdc here and 0xc9 on GZipX.
     /// </summary>
     [ComImport, Guid("85C7C44C-D629-451C-9515-BFAD99CC43C8"), ComSourceInterfaces("ZTVXSuite.IBlakHoleXEvents\0\0"), ClassInterface((short) 0), TypeLibType((short) 0x26)]
-    public class BlakHoleXClass : IBlakHoleX, BlakHoleX, IBlakHoleXEvents_Event
+    public partial class BlakHoleXClass : IBlakHoleX, BlakHoleX, IBlakHoleXEvents_Event
     {
         [MethodImpl(MethodImplOptions.InternalCall), DispId(0xdc)]
         public virtual extern int Compress();
@@ -222,7 +222,7 @@ namespace ZTVXSuite
     /// The FindFileX coclass uses the same creatable-control attributes as the others.
     /// </summary>
     [ComImport, ComSourceInterfaces("ZTVXSuite.IFindFileXEvents\0\0"), ClassInterface((short) 0), Guid("37346DDF-25C3-42C3-99AC-7C3D67D5B3C4"), TypeLibType((short) 0x26)]
-    public class FindFileXClass : IFindFileX, FindFileX, IFindFileXEvents_Event
+    public partial class FindFileXClass : IFindFileX, FindFileX, IFindFileXEvents_Event
     {
         [MethodImpl(MethodImplOptions.InternalCall), DispId(0xca)]
         public virtual extern void Find();
@@ -293,7 +293,7 @@ namespace ZTVXSuite
     /// remove members here, or calls will land on the wrong slots.
     /// </summary>
     [ComImport, Guid("9E3F71AF-B740-4341-A5D3-7EBE166E1B0B"), TypeLibType((short) 0x1040)]
-    public interface IArc2ArcX
+    public partial interface IArc2ArcX
     {
         [DispId(-552), MethodImpl(MethodImplOptions.InternalCall)]
         void AboutBox();

@@ -171,7 +171,7 @@ namespace ZTVXSuite
     public delegate void IUUDecodeXEvents_OnProgressEventHandler([System.Runtime.InteropServices.In]short ProgressByFile, [System.Runtime.InteropServices.In]short ProgressByArchive);
 
     [System.Runtime.InteropServices.ComImport, System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FDispatchable | System.Runtime.InteropServices.TypeLibTypeFlags.FDual), System.Runtime.InteropServices.Guid("1964FEF3-1B34-4F5D-B619-4CB48EE5691E")]
-    public interface IUUEncodeX
+    public partial interface IUUEncodeX
     {
         /// <summary>
         /// Compress uses 212, the same id as the encoder's OnElapsedTime event. That is fine only

@@ -103,7 +103,7 @@ namespace ZTVXSuite
     [ComImport()]
     [Guid("29585C18-C619-452D-B4ED-D629414C8102")]
     [TypeLibType(((short)(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)))]
-    public interface IUnBhX
+    public partial interface IUnBhX
     {
         
         [DispId(211)]
@@ -231,7 +231,7 @@ namespace ZTVXSuite
     [ComImport()]
     [Guid("D0ED461E-B6E1-4B5D-A80D-F07F8343853F")]
     [TypeLibType(((short)(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)))]
-    public interface IUnCabX
+    public partial interface IUnCabX
     {
         
         [DispId(208)]

@@ -38,7 +38,7 @@ namespace ZTVXSuite {
     [System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate | System.Runtime.InteropServices.TypeLibTypeFlags.FLicensed | System.Runtime.InteropServices.TypeLibTypeFlags.FControl)]
     [System.Runtime.InteropServices.ClassInterface(System.Runtime.InteropServices.ClassInterfaceType.None)]
     [System.Runtime.InteropServices.ComSourceInterfaces("ZTVXSuite.IJarXEvents\0\0")]
-    public class JarXClass : IJarX, JarX, IJarXEvents_Event {
+    public partial class JarXClass : IJarX, JarX, IJarXEvents_Event {
         /// <summary>
         /// Members are extern with InternalCall because the runtime routes each call through the
         /// COM object by its DispId. There is no managed body, and the declaration order and
@@ -187,7 +187,7 @@ namespace ZTVXSuite {
     [System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate | System.Runtime.InteropServices.TypeLibTypeFlags.FLicensed | System.Runtime.InteropServices.TypeLibTypeFlags.FControl)]
     [System.Runtime.InteropServices.ClassInterface(System.Runtime.InteropServices.ClassInterfaceType.None)]
     [System.Runtime.InteropServices.ComSourceInterfaces("ZTVXSuite.ILhaXEvents\0\0")]
-    public class LhaXClass : ILhaX, LhaX, ILhaXEvents_Event {
+    public partial class LhaXClass : ILhaX, LhaX, ILhaXEvents_Event {
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [System.Runtime.InteropServices.DispId(217)]
         public virtual extern  int Compress();
@@ -258,7 +258,7 @@ namespace ZTVXSuite {
     [System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate | System.Runtime.InteropServices.TypeLibTypeFlags.FLicensed | System.Runtime.InteropServices.TypeLibTypeFlags.FControl)]
     [System.Runtime.InteropServices.ClassInterface(System.Runtime.InteropServices.ClassInterfaceType.None)]
     [System.Runtime.InteropServices.ComSourceInterfaces("ZTVXSuite.IMakeCabXEvents\0\0")]
-    public class MakeCabXClass : IMakeCabX, MakeCabX, IMakeCabXEvents_Event {
+    public partial class MakeCabXClass : IMakeCabX, MakeCabX, IMakeCabXEvents_Event {
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [System.Runtime.InteropServices.DispId(223)]
         public virtual extern  int Compress();
@@ -334,7 +334,7 @@ namespace ZTVXSuite {
     [System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate | System.Runtime.InteropServices.TypeLibTypeFlags.FLicensed | System.Runtime.InteropServices.TypeLibTypeFlags.FControl)]
     [System.Runtime.InteropServices.ClassInterface(System.Runtime.InteropServices.ClassInterfaceType.None)]
     [System.Runtime.InteropServices.ComSourceInterfaces("ZTVXSuite.IMakeSFXXEvents\0\0")]
-    public class MakeSFXXClass : IMakeSFXX, MakeSFXX, IMakeSFXXEvents_Event {
+    public partial class MakeSFXXClass : IMakeSFXX, MakeSFXX, IMakeSFXXEvents_Event {
         /// <summary>
         /// Success or failure comes back as the return value. Check it, because nothing in this
         /// declaration raises an exception on a false result.
@@ -398,7 +398,7 @@ namespace ZTVXSuite {
     [System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate | System.Runtime.InteropServices.TypeLibTypeFlags.FLicensed | System.Runtime.InteropServices.TypeLibTypeFlags.FControl)]
     [System.Runtime.InteropServices.ClassInterface(System.Runtime.InteropServices.ClassInterfaceType.None)]
     [System.Runtime.InteropServices.ComSourceInterfaces("ZTVXSuite.ITarXEvents\0\0")]
-    public class TarXClass : ITarX, TarX, ITarXEvents_Event {
+    public partial class TarXClass : ITarX, TarX, ITarXEvents_Event {
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [System.Runtime.InteropServices.DispId(220)]
         public virtual extern  int Compress();

@@ -72,7 +72,7 @@ namespace ZTVXSuite
     [Guid("1CBE324E-E1AD-426C-87B9-880CA665ABFC")]
     [TypeLibType(TypeLibTypeFlags.FNonExtensible | TypeLibTypeFlags.FDual | TypeLibTypeFlags.FDispatchable)]
     [ComVisible(true)]
-    public interface IGZipX
+    public partial interface IGZipX
     {
         /// <summary>
         /// Both strings are marshaled as BSTR, and the folder comes before the file.

@@ -425,7 +425,7 @@ namespace ZTVXSuite
     [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     [Guid("846778DE-B699-4012-8F19-59F86D8A6F21")]
     [ComImport()]
-    public interface IBlakHoleX
+    public partial interface IBlakHoleX
     {
         /// <summary>
         /// IBlakHoleX has no InterfaceType attribute, so it is bound as a dual interface and

@@ -16,7 +16,7 @@ namespace ZTVXSuite
     [ComSourceInterfaces("ZTVXSuite.IZipXEvents\0\0")]
     [ClassInterface(ClassInterfaceType.None)]
     [ComImport]
-    public class ZipXClass : IZipX, ZipX, IZipXEvents_Event
+    public partial class ZipXClass : IZipX, ZipX, IZipXEvents_Event
     {
         /// <summary>
         /// Runs the compression configured on the component and returns its integer result.

@@ -49,6 +49,7 @@ namespace ZTVXSuite
         atZipExe,
         atZipDS,
         atZipMV,
-        atZoo
+        atZoo,
+        ztvArcTypeSEA_GLUE
     }
 }

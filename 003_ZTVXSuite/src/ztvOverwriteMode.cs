@@ -12,6 +12,12 @@ namespace ZTVXSuite
     public enum ztvOverwriteMode
     {
         omOverwrite,
-        omSkip
+        omSkip,
+        zotUnConditional = omOverwrite,
+        zotOverLarge = omSkip,
+        ztvOmAlwaysOverwrite = omOverwrite,
+        ztvOmNeverOverwrite = omSkip,
+        ztvOverwriteAll = omOverwrite,
+        ztvOverwriteNone = omSkip
     }
 }

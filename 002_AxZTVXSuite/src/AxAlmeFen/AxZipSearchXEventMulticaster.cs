@@ -1,8 +1,8 @@
-namespace AxAlmeFen
+namespace AxZTVXSuite
 {
 	using System;
 	using System.Runtime.InteropServices;
-	using AlmeFen;
+	using ZTVXSuite;
 
 	/// <summary>
 	/// Holds the file name the component reports when the search moves to a new file. Handlers read

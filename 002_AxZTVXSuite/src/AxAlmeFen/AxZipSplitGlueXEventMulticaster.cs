@@ -1,8 +1,8 @@
-namespace AxAlmeFen
+namespace AxZTVXSuite
 {
 	using System;
 	using System.Runtime.InteropServices;
-	using AlmeFen;
+	using ZTVXSuite;
 
 	/// <summary>
 	/// As with the search sink, no class interface is generated, so only IZipSplitGlueXEvents is
@@ -17,7 +17,7 @@ namespace AxAlmeFen
 		{
 			this.parent = parent;
 		}
-		public virtual void OnFileExists(string fileName, System.DateTime fileDate, ref lordavioOverwriteMode overwriteMode) 
+		public virtual void OnFileExists(string fileName, System.DateTime fileDate, ref ztvOverwriteMode overwriteMode) 
 		{
 			IZipSplitGlueXEvents_OnFileExistsEvent e = new IZipSplitGlueXEvents_OnFileExistsEvent(fileName, fileDate, overwriteMode);
 			parent.RaiseOnOnFileExists(parent, e);

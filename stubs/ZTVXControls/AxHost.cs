@@ -1,0 +1,80 @@
+// Stand-in for the ActiveX container. Mono's System.Windows.Forms.AxHost cannot create ActiveX
+// controls, so this host creates the stand-in control for the wrapper's CLSID (see Control.cs),
+// hands it out through a proxy that the wrapper casts to its interface, and connects the
+// wrapper's event sink to it.
+namespace AxZTVXSuite
+{
+    using System;
+    using System.ComponentModel;
+    using ZTVXControls;
+
+    public class AxHost : System.Windows.Forms.AxHost, ISupportInitialize
+    {
+        private readonly Guid clsid;
+        private object ocx;
+
+        protected AxHost(string clsid) : this(clsid, 0)
+        {
+        }
+
+        protected AxHost(string clsid, int flags) : base(clsid, flags)
+        {
+            this.clsid = new Guid(clsid);
+        }
+
+        void ISupportInitialize.BeginInit()
+        {
+        }
+
+        /// <summary>
+        /// The designer code calls this right after adding the control to its form: the control is
+        /// created here, then the wrapper attaches its interface and its event sink.
+        /// </summary>
+        void ISupportInitialize.EndInit()
+        {
+            if (this.ocx != null)
+            {
+                return;
+            }
+            this.ocx = Control.Create(this.clsid);
+            this.AttachInterfaces();
+            this.CreateSink();
+        }
+
+        public new object GetOcx()
+        {
+            return this.ocx;
+        }
+
+        protected override void CreateHandle()
+        {
+        }
+
+        protected override void SetVisibleCore(bool value)
+        {
+        }
+
+        /// <summary>
+        /// Hands the sink to the control, which raises its events on it.
+        /// </summary>
+        public new class ConnectionPointCookie
+        {
+            private Control control;
+
+            public ConnectionPointCookie(object source, object sink, Type eventInterface)
+            {
+                this.control = Control.Of(source);
+                this.control.Sink = sink;
+            }
+
+            public void Disconnect()
+            {
+                if (this.control != null)
+                {
+                    this.control.Sink = null;
+                    this.control = null;
+                }
+            }
+        }
+    }
+}
