@@ -20,7 +20,7 @@ Partial Public Class AddToFavorites
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         Favorit = New Favorites
         Favorit.Add(txtAdd.Text, txtDescription.Text)
-        Dispose()
+        Close()
 
     End Sub
 
@@ -31,7 +31,7 @@ Partial Public Class AddToFavorites
             Favorit = New Favorites
             Favorit.Add(oldDir, oldDesc)
         End If
-        Dispose()
+        Close()
     End Sub
 
     Private Sub Setpath()

@@ -42,7 +42,7 @@ Public Class ArchivePropertiesForm
     End Sub
 
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
 
 #End Region

@@ -14,7 +14,7 @@ Public Class CompressShellForm
     ''' <summary>
     ''' Must be assigned before AddFiles or Compress is called.
     ''' </summary>
-    Private FilesToArchive As FileArray
+    Private FilesToArchive As New FileArray
     Public DefArchName As String
 
     Public Sub New()
@@ -24,10 +24,17 @@ Public Class CompressShellForm
         InitializeComponent()
 
         'Add any initialization after the InitializeComponent() call
+        Zip = CompressMethods("Zip")
+        BH = CompressMethods("Bh")
+        Lha = CompressMethods("Lha")
+        Cab = CompressMethods("Cab")
+        Gz = CompressMethods("Gz")
+        Tar = CompressMethods("Tar")
+        Jar = CompressMethods("Jar")
 
     End Sub
 
-    Private WithEvents Browser As _ArchiveBrowser
+    Private WithEvents Browser As New _ArchiveBrowser
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         Dispose()
@@ -134,7 +141,7 @@ Public Class CompressShellForm
 
     Private Sub btnPass_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPass.Click
         Dim SetPass As New frmSetPassword
-        SetPass.EncryptProperty = cmbCompress.SelectedIndex
+        SetPass.EncryptProperty = cmbZEncrypt.SelectedIndex
         SetPass.ShowDialog()
     End Sub
 

@@ -19,6 +19,7 @@ Public Class FavouriteFoldersForm
         Dim Name, Path As String
         Dim ArchItem As System.Windows.Forms.ListViewItem
         For Each Fil As String In ArchArray
+            Fil = Fil.Replace("/", "\")
             Name = Fil.Substring(Fil.LastIndexOf("\") + 1)
             ' Path keeps the trailing backslash so the double-click handler rebuilds the full path
             ' by plain concatenation; "C:\a\b.zip" gives Name "b.zip" and Path "C:\a\".
@@ -88,12 +89,12 @@ Public Class FavouriteFoldersForm
     End Sub
 
     Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub ResultList_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ResultList.DoubleClick
         RaiseEvent LoadArchive(ResultList.FocusedItem.SubItems(1).Text + ResultList.FocusedItem.Text)
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub ResultList_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles ResultList.ColumnClick

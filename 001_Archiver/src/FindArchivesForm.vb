@@ -72,6 +72,19 @@ Public Class FindArchivesForm
         isScanning = False
     End Sub
 
+    'OK starts a search for the chosen mask on its own thread, or stops the one running
+    Private Sub bOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If isScanning Then
+            StopSearch()
+        Else
+            isScanning = True
+            PrepareToSearch()
+            SearchThread = New Threading.Thread(AddressOf Searcher.Search)
+            SearchThread.IsBackground = True
+            SearchThread.Start(cbExtensions.Text)
+        End If
+    End Sub
+
     Private Sub bOptions_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bOptions.Click
         'tworzenie formatki Opcji
         optionsForm = New SearchOptionsForm(Searcher)
@@ -108,7 +121,7 @@ Public Class FindArchivesForm
             StopSearch()
         Else
             Searcher.Dispose()
-            Dispose()
+            Close()
         End If
     End Sub
 

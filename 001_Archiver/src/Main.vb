@@ -184,7 +184,7 @@ Module Main
                             End If
                         Next
                         fname = spath + fname + ".zip"
-                        CompArch.DefArchName = fname
+                        CompArch.DefArchName = FileWithoutExt(fname)
 
                         CompArch.SetArchiveName(fname)
 
@@ -235,7 +235,7 @@ Module Main
                             End If
                         Next
                         fname = spath + fname + ".zip"
-                        CompArch.DefArchName = fname
+                        CompArch.DefArchName = FileWithoutExt(fname)
 
                         CompArch.SetArchiveName(fname)
 
@@ -400,7 +400,7 @@ Module Main
         Dim key As RegistryKey
         ' Each level under Applications\Archiver.exe is opened again from the root with write
         ' access before its child is created.
-        key = RegRoot.OpenSubKey("Applications", True).CreateSubKey("Archiver.exe")
+        key = RegRoot.CreateSubKey("Applications").CreateSubKey("Archiver.exe")
         key.SetValue("", "")
         key = RegRoot.OpenSubKey("Applications", True).OpenSubKey("Archiver.exe", True).CreateSubKey("shell")
         key.SetValue("", "")
@@ -419,6 +419,7 @@ Module Main
 
     Public Sub UninstallShellMenu()
         Shell_Menu.ShellMenu.UnregisterMenu()
+        Registry.ClassesRoot.DeleteSubKeyTree("Applications\Archiver.exe", False)
     End Sub
 
 End Module

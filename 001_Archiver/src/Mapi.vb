@@ -129,7 +129,7 @@ Public Class Mapi
         ' Recipients sit back to back, sz bytes apart; in a 32-bit process sz is 24, so three
         ' recipients fill 72 bytes at offsets 0, 24 and 48.
         AllocRecips = Marshal.AllocHGlobal(recpts.Count * sz)
-        Dim p As Integer = AllocRecips.ToInt32
+        Dim p As Long = AllocRecips.ToInt64
         Dim i As Integer
         For i = 0 To recpts.Count - 1
             Dim mrd As MapiRecipDesc = recpts(i)
@@ -155,7 +155,7 @@ Public Class Mapi
         Dim mfd As New MapiFileDesc
         ' -1 tells MAPI not to place the attachment within the note text.
         mfd.position = -1
-        Dim runptr As Integer = sa.ToInt32
+        Dim runptr As Long = sa.ToInt64
         Dim i As Integer
         For i = 0 To attachs.Count - 1
             Dim file As String = attachs(i)
@@ -185,7 +185,7 @@ Public Class Mapi
         End If
 
         If lastMsg.recips <> IntPtr.Zero Then
-            Dim ptr As Integer = CType(lastMsg.recips, Integer)
+            Dim ptr As Long = CType(lastMsg.recips, Long)
             For i = 0 To lastMsg.recipCount - 1
                 Marshal.DestroyStructure(CType(ptr, IntPtr), t)
                 ptr = ptr + sz
@@ -196,7 +196,7 @@ Public Class Mapi
         If lastMsg.files <> IntPtr.Zero Then
             t = GetType(MapiFileDesc)
             sz = Marshal.SizeOf(t)
-            Dim ptr As Integer = CType(lastMsg.files, IntPtr).ToInt32
+            Dim ptr As Long = CType(lastMsg.files, IntPtr).ToInt64
             For i = 0 To lastMsg.fileCount - 1
                 Marshal.DestroyStructure(CType(ptr, IntPtr), t)
                 ptr = ptr + sz
@@ -293,7 +293,7 @@ Public Class Mapi
     ' MAPI32 API functions used in this class
     '
     Private Declare Function MAPILogon Lib "MAPI32.DLL" Alias "MAPILogon" _
-    (ByVal hwnd As IntPtr, ByVal prf As String, ByVal pw As String, _
+    (ByVal hwnd As IntPtr, <MarshalAs(UnmanagedType.LPStr)> ByVal prf As String, <MarshalAs(UnmanagedType.LPStr)> ByVal pw As String, _
     ByVal flg As Integer, ByVal rsv As Integer, _
     ByRef sess As IntPtr) As Integer
 

@@ -206,7 +206,7 @@ Module ModuleGUI
     ''' <summary>
     ''' Auto picks the ANSI or Unicode DeleteFile export; True means the file was deleted.
     ''' </summary>
-    Public Declare Auto Function DeleteF Lib "KERNEL32.DLL" Alias "DeleteFile" (ByRef a As String) As Boolean
+    Public Declare Auto Function DeleteF Lib "KERNEL32.DLL" Alias "DeleteFile" (ByVal a As String) As Boolean
 
     ''' <summary>
     ''' Class Used to Manage Icons
@@ -217,7 +217,7 @@ Module ModuleGUI
         ''' <summary>
         ''' This copy takes the flags as the SHGFI enum so they can be built from named values.
         ''' </summary>
-        Private Declare Auto Function SHGetFileInfo Lib "shell32" (ByRef pszPath As String, _
+        Private Declare Auto Function SHGetFileInfo Lib "shell32" (ByVal pszPath As String, _
         ByVal dwFileAttributes As Integer, ByRef psfi As SHFILEINFO, _
         ByVal cbFileInfo As Integer, ByVal uFlagsn As SHGFI) As Integer
 

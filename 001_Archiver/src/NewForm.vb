@@ -19,6 +19,26 @@ Partial Public Class NewForm
     Public Event CreationCanceled()
     Public Event CreationConfirmed()
 
+    ''' <summary>
+    ''' newArchive True offers the options and creates the archive with them; False adds the chosen
+    ''' files to the open archive.
+    ''' </summary>
+    Public Sub New(ByVal newArchive As Boolean)
+        MyBase.New()
+
+        'This call is required by the Windows Form Designer.
+        InitializeComponent()
+
+        [add] = newArchive
+        Zip = ModuleGUI.CompressMethods("Zip")
+        BH = ModuleGUI.CompressMethods("Bh")
+        Lha = ModuleGUI.CompressMethods("Lha")
+        Cab = ModuleGUI.CompressMethods("Cab")
+        Gz = ModuleGUI.CompressMethods("Gz")
+        Tar = ModuleGUI.CompressMethods("Tar")
+        Jar = ModuleGUI.CompressMethods("Jar")
+    End Sub
+
 
     ''' <summary>
     ''' Builds the file list from whichever control was used last. A tree click sends the whole
@@ -225,7 +245,7 @@ Partial Public Class NewForm
     End Sub
     Private Sub btnSetPassword_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetPassword.Click
         Dim setPass As New frmSetPassword
-        setPass.EncryptProperty = cbCompress.SelectedIndex
+        setPass.EncryptProperty = cbEncryptType.SelectedIndex
         setPass.ShowDialog()
     End Sub
     ''' <summary>

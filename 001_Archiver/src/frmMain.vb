@@ -602,6 +602,18 @@ Public Class frmMain
         SetArchiveView()
     End Sub
 
+    ''' <summary>
+    ''' Lists the open archive again at the current view path. The rows and both icon lists are
+    ''' emptied and fileIndex restarts at 0, so each row keeps the icon added with it.
+    ''' </summary>
+    Public Sub ListAllArchiveFiles()
+        ClearFileList()
+        imglFilesSmallIcons.Images.Clear()
+        imglFilesLargeIcons.Images.Clear()
+        fileIndex = 0
+        If ModuleGUI.ActiveArchive.ArchiveNameProperty <> "" Then Browser.GetDirectories()
+    End Sub
+
     Public Sub CloseArchive()
         EnableActionButtons(False, False, False)
         ClearFileList()
@@ -1033,7 +1045,7 @@ Public Class frmMain
     End Sub
 
     Private Sub MenuHelpContents_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuHelpContents.Click
-        System.Diagnostics.Process.Start(System.Windows.Forms.Application.StartupPath & "\help.chm")
+        System.Diagnostics.Process.Start("xdg-open", """" & (System.Windows.Forms.Application.StartupPath & "\help.chm").Replace("\", "/") & """")
     End Sub
 
     Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -12,6 +12,7 @@ namespace AxZTVXSuite
     {
         private readonly Guid clsid;
         private object ocx;
+        private bool disposed;
 
         protected AxHost(string clsid) : this(clsid, 0)
         {
@@ -52,6 +53,17 @@ namespace AxZTVXSuite
 
         protected override void SetVisibleCore(bool value)
         {
+        }
+
+        /// <summary>Disposed is raised once: a handler that disposes the form again must not recurse.</summary>
+        protected override void Dispose(bool disposing)
+        {
+            if (this.disposed)
+            {
+                return;
+            }
+            this.disposed = true;
+            base.Dispose(disposing);
         }
 
         /// <summary>

@@ -1,0 +1,127 @@
+// Stand-in for the archiving library's launcher control: extracts one entry of an archive into its
+// temp folder and opens it with the system's default program (xdg-open).
+namespace ZTVXControls.Tools
+{
+    using System;
+    using System.IO;
+    using System.Linq;
+    using System.Runtime.InteropServices;
+    using SharpCompress.Archives;
+    using SharpCompress.Readers;
+    using ZTVXSuite;
+
+    [Guid("53731A74-AB84-488F-A243-51EFE741D737")]
+    public class ZipRunX : Control
+    {
+        private string tempDir = Path.GetTempPath();
+
+        public string ArchiveFile { get; set; }
+
+        public string TempDir
+        {
+            get { return tempDir; }
+            set { tempDir = value; }
+        }
+
+        public int PasswordAttempts { get; set; } = 3;
+
+        public string GetZtvStr(int Code)
+        {
+            return ToolKit.ZtvStr(Code);
+        }
+
+        private bool Open(string name, string target)
+        {
+            try
+            {
+                using (var p = System.Diagnostics.Process.Start(new System.Diagnostics.ProcessStartInfo("xdg-open", "'" + target.Replace("'", "'\\''") + "'") { UseShellExecute = false }))
+                {
+                    if (!p.WaitForExit(3000) || p.ExitCode == 0)
+                    {
+                        return true;
+                    }
+                }
+            }
+            catch (System.ComponentModel.Win32Exception)
+            {
+            }
+            Events<IZipRunXEvents>()?.OnError(name, "xdg-open " + target, "", (int)ztvErrorCodes.E_EXECFAILED);
+            return false;
+        }
+
+        public bool Execute(string FileToRun)
+        {
+            var ev = Events<IZipRunXEvents>();
+            string name = FileToRun.Replace('/', '\\').TrimStart('\\');
+            ev?.OnActivate();
+            try
+            {
+                string password = null;
+                for (int attempt = 0; ; attempt++)
+                {
+                    ztvErrorCodes code = ztvErrorCodes.E_FILENOTFOUND;
+                    try
+                    {
+                        using (IArchive archive = ArchiveFactory.Open(ToolKit.Native(ArchiveFile), new ReaderOptions { Password = password }))
+                        {
+                            IArchiveEntry entry = archive.Entries.FirstOrDefault(e => !e.IsDirectory && string.Equals((e.Key ?? "").Replace('/', '\\'), name, StringComparison.OrdinalIgnoreCase));
+                            if (entry != null && entry.IsEncrypted && password == null)
+                            {
+                                code = ztvErrorCodes.E_NOPASSWORD;
+                            }
+                            else if (entry != null)
+                            {
+                                string target = Path.Combine(ToolKit.Native(TempDir), Path.GetFileName(entry.Key.Replace('\\', '/')));
+                                bool extract = true;
+                                using (Stream input = entry.OpenEntryStream())
+                                {
+                                    ev?.OnExtractActivate();
+                                    ev?.OnExtractBegin(name, 1, ref extract);
+                                    using (Stream output = File.Create(target))
+                                    {
+                                        input.CopyTo(output);
+                                    }
+                                }
+                                ev?.OnExtractEnd(name, true);
+                                ev?.OnExtractDeactivate();
+                                return Open(name, target);
+                            }
+                        }
+                    }
+                    catch (InvalidOperationException) when (password == null)
+                    {
+                        string dir = ToolKit.Native(TempDir), target = Path.Combine(dir, name.Replace('\\', '/'));
+                        return ToolKit.Run("unar", "-q", "-f", "-D", "-o", dir, ToolKit.Native(ArchiveFile), name.Replace('\\', '/')) == 0 && File.Exists(target) && Open(name, target);
+                    }
+                    catch (Exception) when (password != null)
+                    {
+                        code = ztvErrorCodes.M_INVALIDPW;
+                    }
+                    if (code == ztvErrorCodes.E_FILENOTFOUND || attempt >= PasswordAttempts)
+                    {
+                        ev?.OnError(name, ToolKit.ZtvStr((int)code), "", (int)code);
+                        return false;
+                    }
+                    string given = "";
+                    bool tryAgain = true;
+                    ev?.OnGetPassword(name, ref given, ref tryAgain);
+                    if (string.IsNullOrEmpty(given) || !tryAgain)
+                    {
+                        ev?.OnError(name, ToolKit.ZtvStr((int)ztvErrorCodes.E_NOPASSWORD), "", (int)ztvErrorCodes.E_NOPASSWORD);
+                        return false;
+                    }
+                    password = given;
+                }
+            }
+            catch (Exception e)
+            {
+                ev?.OnError(name, e.Message, "", (int)ztvErrorCodes.E_FREAD);
+                return false;
+            }
+            finally
+            {
+                ev?.OnDeactivate();
+            }
+        }
+    }
+}
