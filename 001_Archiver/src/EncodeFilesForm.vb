@@ -42,11 +42,11 @@ Public Class EncodeFilesForm
 
 		Me.EncodeArchive1.Encode(Me, eInfo)
 		' The form is disposed as soon as Encode returns.
-		Dispose()
+		Close()
 	End Sub
 
 	Private Sub EncodeArchive1_OnError(ByVal e) Handles EncodeArchive1.OnError
-		MsgBox("Error in file " + e.fileName + vbLf + "Code  " + e.eCode + vbLf + "Message  " + e.extendedMsg, MsgBoxStyle.Critical)
+		MsgBox("Error in file " + e.fileName + vbLf + "Code  " & e.eCode & vbLf + "Message  " + e.extendedMsg, MsgBoxStyle.Critical)
     End Sub
 
     Private Sub EncodeArchive1_OnActivate() Handles EncodeArchive1.OnActivate
@@ -76,7 +76,7 @@ Public Class EncodeFilesForm
     End Sub
 
 	Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
-		Me.Dispose()
+		Me.Close()
 	End Sub
 
 	Private Sub btnBrowseArchiveFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBrowseArchiveFile.Click

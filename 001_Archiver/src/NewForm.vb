@@ -102,11 +102,11 @@ Partial Public Class NewForm
             ModuleGUI.ActiveArchive.SplitProperty.PartTypeProperty = cboSplit.SelectedIndex
             ModuleGUI.ActiveArchive.Archivate(fai)
             RaiseEvent CreationConfirmed()
-            Me.Dispose()
+            Me.Close()
         Else
             ModuleGUI.ActiveArchive.Add(fai)
             RaiseEvent CreationConfirmed()
-            Me.Dispose()
+            Me.Close()
         End If
     End Sub
     ''' <summary>
@@ -342,7 +342,7 @@ Partial Public Class NewForm
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         RaiseEvent CreationCanceled()
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     ''' <summary>

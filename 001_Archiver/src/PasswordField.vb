@@ -18,14 +18,14 @@ Public Class PasswordField
     ''' </summary>
     Private Sub btnCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         RaiseEvent InputFailled()
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub btnOk_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOk.Click
         ' Empty input keeps the dialog open and raises no event.
         If txtPassword.Text <> "" Then
             RaiseEvent PasswordOk(txtPassword.Text)
-            Me.Dispose()
+            Me.Close()
         Else
             MsgBox("Input password please.", MsgBoxStyle.Exclamation, "LS Archiver")
         End If

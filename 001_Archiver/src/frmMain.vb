@@ -277,6 +277,7 @@ Public Class frmMain
     Private Sub MenuToolsEncode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuToolsEncode.Click
         Dim encodeForm As New EncodeFilesForm
         encodeForm.ShowDialog()
+        encodeForm.Dispose()
     End Sub
 
     Private Sub MenuToolsConvertArchive_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuToolsConvertArchive.Click
@@ -860,6 +861,7 @@ Public Class frmMain
         For i = 0 To ArchiveFilesList.Items.Count - 1
             For j = 0 To names.Length - 1
                 nameToFind = ArchiveFilesList.Items(i).SubItems(0).Text
+                If nameToFind.LastIndexOf(".") = -1 And name(0) = "*" Then Continue For
                 If name(0) = "*" Then
                     If nameToFind.Substring(nameToFind.LastIndexOf(".")) = names(j).Substring(names(j).LastIndexOf(".")) Then ArchiveFilesList.Items(i).Selected = True
                 Else
@@ -879,6 +881,7 @@ Public Class frmMain
     ''' </summary>
     Private Sub selectDialog_ShowBySize(ByVal size As Integer, ByVal type As Integer) Handles selectDialog.ShowBySize
         For i As Integer = 0 To ArchiveFilesList.Items.Count - 1
+            If ArchiveFilesList.Items(i).SubItems(3).Text = " " Then Continue For
             Select Case type
                 Case -1
 
@@ -908,6 +911,7 @@ Public Class frmMain
         Dim tempToDate As String
         For i As Integer = 0 To ArchiveFilesList.Items.Count - 1
             temp = ArchiveFilesList.Items(i).SubItems(2).Text
+            If temp = " " Then Continue For
             temp = temp.Substring(0, temp.LastIndexOf(" "))
             tempBetween = between.ToString.Substring(0, between.ToString.LastIndexOf(" "))
             tempToDate = toDate.ToString.Substring(0, toDate.ToString.LastIndexOf(" "))

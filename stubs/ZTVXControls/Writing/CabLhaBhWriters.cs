@@ -82,7 +82,7 @@ namespace ZTVXControls
                     File.Copy(item.Source, to, true);
                     File.SetLastWriteTime(to, item.Date);
                 }
-                string names = string.Join(" ", Files(dir).Select(f => Quote(f.Name)));
+                string names = string.Join(" ", Files(dir).Select(f => f.Name).Except(files.Select(f => f.Name)).Concat(files.Select(f => f.Name)).Select(Quote));
                 Replace(archive, tmp => Gcab(dir, "-c " + (CompressMethod == ztvCompressMethod.cmStore ? "" : "-z ") + Quote(Path.GetFullPath(tmp)) + " " + names));
                 files.ForEach(added);
             }

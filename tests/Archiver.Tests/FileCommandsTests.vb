@@ -1,0 +1,163 @@
+Imports Microsoft.Win32
+
+''' <summary>
+''' The File menu's commands on the archive file, favourites, the archive search, shortcut and mail,
+''' the configuration and the shell menu switches, through the classes frmMain and Main use.
+''' </summary>
+Public Class FileCommandsTests
+
+    ' Runs f while a timer answers the message boxes it shows.
+    Private Shared Function Answered(Of T)(ByVal f As Func(Of T)) As T
+        Dim timer As New System.Windows.Forms.Timer With {.Interval = 200}
+        AddHandler timer.Tick, Sub()
+                                   For Each form As Form In Application.OpenForms
+                                       If form.Modal Then form.Close() : Exit For
+                                   Next
+                               End Sub
+        timer.Start()
+        Try
+            Return f()
+        Finally
+            timer.Dispose()
+        End Try
+    End Function
+
+    Private Shared Function Exists(ByVal file As String) As Boolean
+        Return IO.File.Exists(file.Replace("\", "/"))
+    End Function
+
+    <Fact>
+    Public Sub ArchiveFileIsCopiedMovedRenamedAndDeleted()
+        Dim dir As String = OpenTests.MakeTree()
+        Dim archive As String = OpenTests.MakeZip(dir)
+        IO.Directory.CreateDirectory((dir & "\to").Replace("\", "/"))
+        Dim browser As New _ArchiveBrowser
+        Answered(Function()
+                     browser.CopyArchive(archive, dir & "\to\copy.zip")
+                     Return True
+                 End Function)
+        Assert.True(Exists(dir & "\to\copy.zip"))
+        Assert.False(Answered(Function() browser.MoveArchive(archive, dir & "\missing\a.zip")))
+        Assert.True(Exists(archive))
+        Assert.True(Answered(Function() browser.MoveArchive(archive, dir & "\to\a.zip")))
+        browser.RenameArchive(dir & "\to\a.zip", dir & "\to\b.zip")
+        Assert.True(Exists(dir & "\to\b.zip") And Not Exists(archive))
+        Assert.True(Answered(Function() browser.DeleteArchive(dir & "\to\b.zip")))
+        Assert.False(Exists(dir & "\to\b.zip"))
+        browser.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub FavouriteFolderIsAddedListedAndDeleted()
+        Dim dir As String = OpenTests.MakeTree()
+        OpenTests.MakeZip(dir)
+        Registry.CurrentUser.CreateSubKey("Software\LS_Archiver\Favorites").Close()
+        Dim add As New AddToFavorites(False)
+        add.Show()
+        add.txtAdd.Text = dir
+        add.txtDescription.Text = "tests"
+        add.btnOK.PerformClick()
+
+        Dim favourites As New FavouriteFoldersForm
+        favourites.Show()
+        Assert.Contains(favourites.ResultList.Items.Cast(Of ListViewItem), Function(i) i.SubItems(1).Text & i.Text = dir & "\a.zip")
+        favourites.Dispose()
+
+        Dim edit As New EditFavorites
+        edit.Show()
+        edit.ShowFavorites()
+        Dim row As ListViewItem = edit.lvEdit.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = dir)
+        Assert.Equal("tests", row.SubItems(1).Text)
+        row.Selected = True
+        edit.btnDelete.PerformClick()
+        edit.ShowFavorites()
+        Assert.DoesNotContain(edit.lvEdit.Items.Cast(Of ListViewItem), Function(i) i.Text = dir)
+        edit.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub SearcherFindsArchivesInAFolderAndHiddenOnesOnlyWhenAsked()
+        Dim dir As String = OpenTests.MakeTree()
+        OpenTests.MakeZip(dir)
+        IO.Directory.CreateDirectory((dir & "\.hidden").Replace("\", "/"))
+        IO.File.Copy((dir & "\a.zip").Replace("\", "/"), (dir & "\.hidden\h.zip").Replace("\", "/"))
+        Dim searcher As New _ArchiveSearcher
+        Dim found As New List(Of String)
+        Dim finished As Boolean = False
+        AddHandler searcher.ItemFound, Sub(f As FileInfo) found.Add(f.GetPath() & f.GetName())
+        AddHandler searcher.SearchFinished, Sub() finished = True
+        searcher.ScanAllDrives(False)
+        searcher.SetStartDirectory(dir)
+        searcher.IncludeHiddenFolders(False)
+        searcher.Search("*.zip")
+        Assert.True(finished)
+        Assert.Equal({dir & "\a.zip"}, found)
+        found.Clear()
+        searcher.IncludeHiddenFolders(True)
+        searcher.Search("*.zip")
+        Assert.Equal(2, found.Count)
+        searcher.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub ShortcutAndMailCarryTheArchive()
+        Dim dir As String = OpenTests.MakeTree()
+        Dim archive As String = OpenTests.MakeZip(dir)
+        Dim browser As New _ArchiveBrowser
+        browser.CreateShortCut(dir & "\src\a.zip", archive)
+        Assert.Contains(archive.Replace("\", "/"), IO.File.ReadAllText(dir.Replace("\", "/") & "/src/a.lnk"))
+        browser.Dispose()
+
+        Dim outbox As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Outbox")
+        Dim before As Integer = If(IO.Directory.Exists(outbox), IO.Directory.GetFiles(outbox).Length, 0)
+        Dim m As New Mapi
+        Assert.True(m.Logon(IntPtr.Zero))
+        m.Reset()
+        m.Attach(archive)
+        Assert.Equal(0, m.Send("LS Archiver", "", True))
+        m.Logoff()
+        Dim mails() As String = IO.Directory.GetFiles(outbox)
+        Assert.Equal(before + 1, mails.Length)
+        Assert.Contains(mails, Function(f) IO.File.ReadAllText(f).Contains("filename=""a.zip"""))
+    End Sub
+
+    <Fact>
+    Public Sub ConfigurationIsAppliedAndHoldsAfterARestart()
+        ModuleGUI.iniFilePath = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "load.ini")
+        ModuleGUI.loadDefaultIniFile()
+        Dim main As New frmMain
+        main.configForm = New ConfigurationForm
+        main.configForm.LoadFromFile()
+        main.configForm.Show()
+        main.configForm.chkGrid.Checked = False
+        main.configForm.clbColumns.SetItemChecked(6, False)
+        main.configForm.cmbToolBarPos.SelectedIndex = 2
+        main.configForm.btnOk.PerformClick()
+        Assert.False(main.ArchiveFilesList.GridLines)
+        Assert.Equal(DockStyle.Left, main.MainToolbar.Dock)
+        main.Dispose()
+
+        main = New frmMain
+        Assert.False(main.ArchiveFilesList.GridLines)
+        Assert.Equal(DockStyle.Left, main.MainToolbar.Dock)
+        Assert.Equal(8, main.ArchiveFilesList.Columns.Count)
+        main.Dispose()
+        ModuleGUI.loadDefaultIniFile()
+    End Sub
+
+    <Fact>
+    Public Sub ShellMenuAndAssociationsAreWrittenAndRemoved()
+        Main.InstallShellMenu()
+        Main.AssociateFileFormats(New Dictionary(Of String, Boolean) From {{"zip", True}})
+        Assert.NotNull(Registry.ClassesRoot.OpenSubKey("Applications\Archiver.exe\shell\open\command"))
+        Assert.Contains(" lseh", Registry.ClassesRoot.OpenSubKey("LSARCH\shell\lseh\command").GetValue(""))
+        Assert.Equal("LSARCH", Registry.ClassesRoot.OpenSubKey(".zip").GetValue(""))
+
+        Main.UninstallShellMenu()
+        Main.AssociateFileFormats(New Dictionary(Of String, Boolean))
+        Assert.Null(Registry.ClassesRoot.OpenSubKey("Applications\Archiver.exe"))
+        Assert.Null(Registry.ClassesRoot.OpenSubKey("LSARCH"))
+        Assert.Null(Registry.ClassesRoot.OpenSubKey(".zip").GetValue(""))
+    End Sub
+
+End Class

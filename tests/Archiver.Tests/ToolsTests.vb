@@ -1,0 +1,184 @@
+Imports ICSharpCode.SharpZipLib.Tar
+
+''' <summary>
+''' The Tools menu's convert, merge, make EXE and encode jobs through MergeFilesForm and
+''' EncodeFilesForm, and opening a file of the list through frmMain's launcher.
+''' </summary>
+Public Class ToolsTests
+
+    ''' <summary>Answers the dialogs the jobs show: keeps message box texts, gives a password, cancels the rest.</summary>
+    Private Class Dialogs
+        Implements IDisposable
+
+        Public ReadOnly Texts As New List(Of String)
+        Public Password As String = ""
+        Private WithEvents timer As New Timer With {.Interval = 100, .Enabled = True}
+
+        Private Sub Answer(ByVal sender As Object, ByVal e As EventArgs) Handles timer.Tick
+            For Each box As Form In Application.OpenForms
+                If box.GetType().Name = "MessageBoxForm" Then
+                    Texts.Add(CStr(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box)))
+                ElseIf TypeOf box Is PasswordField Then
+                    CType(box, PasswordField).txtPassword.Text = Password
+                    CType(box, PasswordField).btnOk.PerformClick()
+                    Exit For
+                ElseIf Not box.Modal Then
+                    Continue For
+                End If
+                box.Close()
+                Exit For
+            Next
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            timer.Dispose()
+        End Sub
+    End Class
+
+    Private Shared Function Native(ByVal path As String) As String
+        Return path.Replace("\", "/")
+    End Function
+
+    Private Shared Function Run(ByVal program As String, ByVal args As String, ByVal dir As String) As Integer
+        Dim p As New Diagnostics.ProcessStartInfo(program, args) With {.WorkingDirectory = Native(dir), .UseShellExecute = False}
+        Dim process As Diagnostics.Process = Diagnostics.Process.Start(p)
+        process.WaitForExit()
+        Return process.ExitCode
+    End Function
+
+    ' MergeFilesForm's OK button, as Tools > Convert / Merge / Make EXE run it.
+    Private Shared Sub RunTool(ByVal operation As Integer, ByVal source As String, ByVal target As String)
+        Dim form As New MergeFilesForm("tool", operation)
+        form.Show()
+        form.txtArchive.Text = source
+        form.txtStoreTo.Text = target
+        form.btnOk.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub ConvertedArchiveHoldsTheSameFiles()
+        Dim dir As String = OpenTests.MakeTree()
+        Dim archive As String = OpenTests.MakeZip(dir)
+        Using boxes As New Dialogs
+            RunTool(2, archive, dir & "\b.tar")
+            RunTool(2, archive, dir & "\b.lha")
+            Assert.Equal("Files converted:  3", boxes.Texts(0))
+            Assert.Contains("Unsupported archive type", boxes.Texts(1))
+        End Using
+        Dim names As New List(Of String)
+        Using tar As TarInputStream = New TarInputStream(IO.File.OpenRead(Native(dir & "\b.tar")), Text.Encoding.UTF8)
+            Dim entry As TarEntry = tar.GetNextEntry()
+            While entry IsNot Nothing
+                names.Add(entry.Name)
+                entry = tar.GetNextEntry()
+            End While
+        End Using
+        Assert.Equal("a.txt docs/b.txt docs/sub/c.txt", String.Join(" ", names))
+        Assert.False(IO.File.Exists(Native(dir & "\b.lha")))
+    End Sub
+
+    ' A tree with 3 kB of noise, zipped as File > New does, cut into 1 kB parts where asked.
+    Private Shared Function NewZip(ByVal dir As String, ByVal name As String, ByVal split As Boolean) As String
+        Dim noise(3000) As Byte
+        Dim random As New Random(7)
+        random.NextBytes(noise)
+        IO.File.WriteAllBytes(Native(dir & "\src\noise.bin"), noise)
+        ModuleGUI.ActiveArchive.SetAllAttibutes()
+        ModuleGUI.ActiveArchive.ArchiveNameProperty = dir & "\" & name
+        ModuleGUI.ActiveArchive.ArchiveTypeProperty = "zip"
+        If split Then
+            ModuleGUI.ActiveArchive.SplitProperty.PartTypeProperty = 8
+            ModuleGUI.ActiveArchive.SplitProperty.PartSizeProperty = 1
+        End If
+        Dim files As New FileArray
+        Dim file As New FileInfo
+        file.SetName(dir & "\src\*.*")
+        files.add(file)
+        Using New Dialogs
+            ModuleGUI.ActiveArchive.Archivate(files)
+        End Using
+        Return dir & "\" & name
+    End Function
+
+    <Fact>
+    Public Sub MergedVolumesEqualTheArchiveBeforeSplitting()
+        Dim dir As String = OpenTests.MakeTree()
+        Dim whole As String = NewZip(dir, "whole.zip", False)
+        Dim parts As String = NewZip(dir, "parts.zip", True)
+        Dim count As Long
+        Using zip As New ICSharpCode.SharpZipLib.Zip.ZipFile(Native(whole))
+            count = zip.Count
+        End Using
+        Using boxes As New Dialogs
+            RunTool(1, parts, dir & "\merged.zip")
+            Assert.Equal("Total files added: " & Str(count), boxes.Texts(0))
+            IO.File.Delete(Native(dir & "\parts.z02"))
+            RunTool(1, parts, dir & "\again.zip")
+            Assert.Contains("parts.z02", boxes.Texts(1))
+        End Using
+        Assert.Equal(IO.File.ReadAllBytes(Native(whole)), IO.File.ReadAllBytes(Native(dir & "\merged.zip")))
+        Assert.False(IO.File.Exists(Native(dir & "\again.zip")))
+    End Sub
+
+    <Fact>
+    Public Sub MadeExeExtractsItsFilesWithSh()
+        Dim dir As String = OpenTests.MakeTree()
+        Dim archive As String = OpenTests.MakeZip(dir)
+        Using boxes As New Dialogs
+            RunTool(3, archive, dir & "\made.exe")
+            RunTool(3, dir & "\src\a.txt", dir & "\bad.exe")
+            Assert.Equal("Archive was created", boxes.Texts(0))
+            Assert.Contains("Not a zip archive", boxes.Texts(1))
+        End Using
+        Assert.Equal(0, Run("sh", "made.exe out", dir))
+        Assert.Equal("charlie", IO.File.ReadAllText(Native(dir & "\out\docs\sub\c.txt")))
+        Assert.False(IO.File.Exists(Native(dir & "\bad.exe")))
+    End Sub
+
+    <Fact>
+    Public Sub EncodedArchiveDecodesBackWithUudecode()
+        Dim dir As String = OpenTests.MakeTree()
+        Dim archive As String = NewZip(dir, "a.zip", False)
+        Using boxes As New Dialogs
+            For Each source As String In {archive, dir & "\missing.zip"}
+                Dim form As New EncodeFilesForm
+                form.Show()
+                form.txtArchiveFileName.Text = source
+                form.txtEncodeFileName.Text = dir & "\a.uue"
+                form.cbSplit.Checked = True
+                form.txtSplit.Text = "1"
+                form.btnCompress.PerformClick()
+            Next
+            Assert.Equal("File was succesefull encoded", boxes.Texts(0))
+            Assert.Equal("Error in file " & dir & "\missing.zip" & vbLf & "Code  25192" & vbLf & "Message  File not found", boxes.Texts(1))
+        End Using
+        Assert.Equal(0, Run("sh", "-c ""cat a.uue a.u0* | uudecode -o decoded.zip""", dir))
+        Assert.Equal(IO.File.ReadAllBytes(Native(archive)), IO.File.ReadAllBytes(Native(dir & "\decoded.zip")))
+    End Sub
+
+    <Fact>
+    Public Sub FileOfTheListIsExtractedAndHandedToTheDefaultProgram()
+        Dim dir As String = OpenTests.MakeTree()
+        Dim archive As String = OpenTests.MakeZip(dir, "pw")
+        IO.File.WriteAllText(Native(dir & "\xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" > """ & Native(dir) & "/opened""" & vbLf)
+        Run("chmod", "+x xdg-open", dir)
+        Dim path As String = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", Native(dir) & ":" & path)
+        Dim main As New frmMain
+        Try
+            Using boxes As New Dialogs
+                main.FilesLauncher.ArchiveFile = archive
+                boxes.Password = "pw"
+                Assert.True(main.FilesLauncher.Execute("docs\b.txt"))
+                boxes.Password = "wrong"
+                Assert.False(main.FilesLauncher.Execute("docs\sub\c.txt"))
+            End Using
+        Finally
+            Environment.SetEnvironmentVariable("PATH", path)
+            main.Dispose()
+        End Try
+        Dim opened As String = IO.File.ReadAllText(Native(dir & "\opened")).Trim()
+        Assert.Equal("bravo", IO.File.ReadAllText(opened))
+    End Sub
+
+End Class
