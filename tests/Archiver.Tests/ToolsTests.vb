@@ -164,18 +164,18 @@ Public Class ToolsTests
         Run("chmod", "+x xdg-open", dir)
         Dim path As String = Environment.GetEnvironmentVariable("PATH")
         Environment.SetEnvironmentVariable("PATH", Native(dir) & ":" & path)
-        Dim main As New frmMain
         Try
             Using boxes As New Dialogs
+                Dim main As New frmMain
                 main.FilesLauncher.ArchiveFile = archive
                 boxes.Password = "pw"
                 Assert.True(main.FilesLauncher.Execute("docs\b.txt"))
                 boxes.Password = "wrong"
                 Assert.False(main.FilesLauncher.Execute("docs\sub\c.txt"))
+                main.Dispose()
             End Using
         Finally
             Environment.SetEnvironmentVariable("PATH", path)
-            main.Dispose()
         End Try
         Dim opened As String = IO.File.ReadAllText(Native(dir & "\opened")).Trim()
         Assert.Equal("bravo", IO.File.ReadAllText(opened))

@@ -32,7 +32,6 @@ namespace ZTVXControls.Tools
                 case ztvErrorCodes.E_USERCANCEL: return "Cancelled by user";
                 case ztvErrorCodes.E_VOLSEQUENCE: return "Volume missing or out of sequence";
                 case ztvErrorCodes.E_EXECFAILED: return "Could not open the file";
-                case ztvErrorCodes.E_NOTHINGTODO: return "Nothing to do";
                 default: return "Error " + code;
             }
         }
@@ -62,7 +61,7 @@ namespace ZTVXControls.Tools
                     }
                 }
             }
-            catch (Exception e) when (e is InvalidOperationException || e is ArchiveException || e is NotSupportedException)
+            catch (Exception)
             {
                 if (Run("unar", "-q", "-f", "-D", "-o", dir, archive) != 0)
                 {

@@ -26,13 +26,6 @@ namespace ZTVXControls.Tools
 
         public bool WriteTableToFile { get; set; }
 
-        public bool ConfirmOverwrites { get; set; }
-
-        public string GetZtvStr(int Code)
-        {
-            return ToolKit.ZtvStr(Code);
-        }
-
         public int Compress()
         {
             var ev = Events<IUUEncodeXEvents>();
@@ -49,15 +42,6 @@ namespace ZTVXControls.Tools
                 {
                     ev?.OnError(ArchiveFile, ToolKit.ZtvStr((int)ztvErrorCodes.E_FILENOTFOUND), "", (int)ztvErrorCodes.E_FILENOTFOUND);
                     return 0;
-                }
-                if (File.Exists(target) && ConfirmOverwrites)
-                {
-                    ztvOverwriteMode mode = ztvOverwriteMode.omOverwrite;
-                    ev?.OnFileExists(OutFileName, File.GetLastWriteTime(target), ref mode);
-                    if (mode != ztvOverwriteMode.omOverwrite)
-                    {
-                        return 0;
-                    }
                 }
                 string table = CompressMethod == ztvCompressMethod.cmUUEncode ? UU : XX;
                 bool extract = true;

@@ -13,22 +13,10 @@ namespace ZTVXControls.Tools
     [Guid("53731A74-AB84-488F-A243-51EFE741D737")]
     public class ZipRunX : Control
     {
-        private string tempDir = Path.GetTempPath();
+        private const int PasswordAttempts = 3;
+        private readonly string TempDir = Path.GetTempPath();
 
         public string ArchiveFile { get; set; }
-
-        public string TempDir
-        {
-            get { return tempDir; }
-            set { tempDir = value; }
-        }
-
-        public int PasswordAttempts { get; set; } = 3;
-
-        public string GetZtvStr(int Code)
-        {
-            return ToolKit.ZtvStr(Code);
-        }
 
         private bool Open(string name, string target)
         {
