@@ -39,7 +39,7 @@ namespace ZTVXControls.Tools
         public void Activate()
         {
             var ev = Events<IArc2ArcXEvents>();
-            string source = ToolKit.Native(ArchiveFile), target = ToolKit.Native(OutArchiveFile);
+            string source = Reading.Local(ArchiveFile), target = Reading.Local(OutArchiveFile);
             ztvOutArcType type = OutArcType;
             count = 0;
             if (!File.Exists(source))
@@ -68,7 +68,7 @@ namespace ZTVXControls.Tools
                 ev?.OnExtractActivate();
                 try
                 {
-                    files = ToolKit.ExtractAll(source, temp, null);
+                    files = ToolKit.ExtractAll(source, temp);
                 }
                 catch (Exception e)
                 {

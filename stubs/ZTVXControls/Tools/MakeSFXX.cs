@@ -41,7 +41,7 @@ namespace ZTVXControls.Tools
         public bool CreateSfx()
         {
             var ev = Events<IMakeSFXXEvents>();
-            string source = ToolKit.Native(ArchiveFile), target = ToolKit.Native(TargetFile);
+            string source = Reading.Local(ArchiveFile), target = Reading.Local(TargetFile);
             try
             {
                 if (!File.Exists(source))

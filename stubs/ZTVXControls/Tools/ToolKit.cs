@@ -4,20 +4,12 @@ namespace ZTVXControls.Tools
 {
     using System;
     using System.Collections.Generic;
-    using System.Diagnostics;
     using System.IO;
     using System.Linq;
-    using SharpCompress.Common;
-    using SharpCompress.Readers;
     using ZTVXSuite;
 
     internal static class ToolKit
     {
-        public static string Native(string path)
-        {
-            return path == null ? null : path.Replace('\\', Path.DirectorySeparatorChar);
-        }
-
         public static string ZtvStr(int code)
         {
             switch ((ztvErrorCodes)code)
@@ -36,57 +28,27 @@ namespace ZTVXControls.Tools
             }
         }
 
-        /// <summary>Extracts every entry into dir (SharpCompress, else unar); returns the file names, '/'-separated.</summary>
-        public static List<string> ExtractAll(string archive, string dir, string password)
+        /// <summary>Extracts every entry into dir through the reading layer; returns the file names, '/'-separated.</summary>
+        public static List<string> ExtractAll(string archive, string dir)
         {
             Directory.CreateDirectory(dir);
-            try
+            Reading.Walk(archive, e =>
             {
-                using (Stream s = File.OpenRead(archive))
-                using (IReader reader = ReaderFactory.Open(s, new ReaderOptions { Password = string.IsNullOrEmpty(password) ? null : password }))
+                string target = Path.Combine(dir, Reading.Local(e.Name));
+                if (e.IsDir)
                 {
-                    while (reader.MoveToNextEntry())
-                    {
-                        if (reader.Entry.IsDirectory)
-                        {
-                            Directory.CreateDirectory(Path.Combine(dir, reader.Entry.Key));
-                        }
-                        else
-                        {
-                            string key = reader.Entry.Key ?? Path.GetFileNameWithoutExtension(archive);
-                            string target = Path.Combine(dir, key.Replace('\\', '/'));
-                            Directory.CreateDirectory(Path.GetDirectoryName(target));
-                            reader.WriteEntryToFile(target, new ExtractionOptions { Overwrite = true, PreserveFileTime = true });
-                        }
-                    }
+                    Directory.CreateDirectory(target);
+                    return;
                 }
-            }
-            catch (Exception)
-            {
-                if (Run("unar", "-q", "-f", "-D", "-o", dir, archive) != 0)
+                Directory.CreateDirectory(Path.GetDirectoryName(target));
+                using (Stream data = e.Open(null))
+                using (Stream output = File.Create(target))
                 {
-                    throw new InvalidDataException(archive);
+                    data.CopyTo(output);
                 }
-            }
+                File.SetLastWriteTime(target, e.Date);
+            });
             return Directory.GetFiles(dir, "*", SearchOption.AllDirectories).Select(f => f.Substring(dir.Length).TrimStart('/')).OrderBy(f => f, StringComparer.Ordinal).ToList();
-        }
-
-        public static int Run(string program, params string[] args)
-        {
-            var info = new ProcessStartInfo(program, string.Join(" ", args.Select(a => "'" + a.Replace("'", "'\\''") + "'"))) { UseShellExecute = false, RedirectStandardOutput = true };
-            try
-            {
-                using (Process p = Process.Start(info))
-                {
-                    p.StandardOutput.ReadToEnd();
-                    p.WaitForExit();
-                    return p.ExitCode;
-                }
-            }
-            catch (System.ComponentModel.Win32Exception)
-            {
-                return -1;
-            }
         }
 
         public static string TempFolder()

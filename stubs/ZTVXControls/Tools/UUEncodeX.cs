@@ -29,7 +29,7 @@ namespace ZTVXControls.Tools
         public int Compress()
         {
             var ev = Events<IUUEncodeXEvents>();
-            string source = ToolKit.Native(ArchiveFile), target = ToolKit.Native(OutFileName);
+            string source = Reading.Local(ArchiveFile), target = Reading.Local(OutFileName);
             ev?.OnActivate();
             try
             {

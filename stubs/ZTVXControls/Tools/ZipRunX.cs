@@ -4,10 +4,7 @@ namespace ZTVXControls.Tools
 {
     using System;
     using System.IO;
-    using System.Linq;
     using System.Runtime.InteropServices;
-    using SharpCompress.Archives;
-    using SharpCompress.Readers;
     using ZTVXSuite;
 
     [Guid("53731A74-AB84-488F-A243-51EFE741D737")]
@@ -48,42 +45,43 @@ namespace ZTVXControls.Tools
                 for (int attempt = 0; ; attempt++)
                 {
                     ztvErrorCodes code = ztvErrorCodes.E_FILENOTFOUND;
-                    try
+                    string target = null;
+                    Reading.Walk(ArchiveFile, entry =>
                     {
-                        using (IArchive archive = ArchiveFactory.Open(ToolKit.Native(ArchiveFile), new ReaderOptions { Password = password }))
+                        if (target != null || code != ztvErrorCodes.E_FILENOTFOUND || entry.IsDir || !string.Equals(entry.Name, name, StringComparison.OrdinalIgnoreCase))
                         {
-                            IArchiveEntry entry = archive.Entries.FirstOrDefault(e => !e.IsDirectory && string.Equals((e.Key ?? "").Replace('/', '\\'), name, StringComparison.OrdinalIgnoreCase));
-                            if (entry != null && entry.IsEncrypted && password == null)
-                            {
-                                code = ztvErrorCodes.E_NOPASSWORD;
-                            }
-                            else if (entry != null)
-                            {
-                                string target = Path.Combine(ToolKit.Native(TempDir), Path.GetFileName(entry.Key.Replace('\\', '/')));
-                                bool extract = true;
-                                using (Stream input = entry.OpenEntryStream())
-                                {
-                                    ev?.OnExtractActivate();
-                                    ev?.OnExtractBegin(name, 1, ref extract);
-                                    using (Stream output = File.Create(target))
-                                    {
-                                        input.CopyTo(output);
-                                    }
-                                }
-                                ev?.OnExtractEnd(name, true);
-                                ev?.OnExtractDeactivate();
-                                return Open(name, target);
-                            }
+                            return;
                         }
-                    }
-                    catch (InvalidOperationException) when (password == null)
+                        if (entry.Encrypted && password == null)
+                        {
+                            code = ztvErrorCodes.E_NOPASSWORD;
+                            return;
+                        }
+                        try
+                        {
+                            string file = Path.Combine(Reading.Local(TempDir), Path.GetFileName(Reading.Local(entry.Name)));
+                            bool extract = true;
+                            using (Stream input = entry.Open(password))
+                            {
+                                ev?.OnExtractActivate();
+                                ev?.OnExtractBegin(name, 1, ref extract);
+                                using (Stream output = File.Create(file))
+                                {
+                                    input.CopyTo(output);
+                                }
+                            }
+                            ev?.OnExtractEnd(name, true);
+                            ev?.OnExtractDeactivate();
+                            target = file;
+                        }
+                        catch (Exception) when (password != null)
+                        {
+                            code = ztvErrorCodes.M_INVALIDPW;
+                        }
+                    });
+                    if (target != null)
                     {
-                        string dir = ToolKit.Native(TempDir), target = Path.Combine(dir, name.Replace('\\', '/'));
-                        return ToolKit.Run("unar", "-q", "-f", "-D", "-o", dir, ToolKit.Native(ArchiveFile), name.Replace('\\', '/')) == 0 && File.Exists(target) && Open(name, target);
-                    }
-                    catch (Exception) when (password != null)
-                    {
-                        code = ztvErrorCodes.M_INVALIDPW;
+                        return Open(name, target);
                     }
                     if (code == ztvErrorCodes.E_FILENOTFOUND || attempt >= PasswordAttempts)
                     {

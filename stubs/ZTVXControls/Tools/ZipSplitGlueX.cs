@@ -49,7 +49,7 @@ namespace ZTVXControls.Tools
             try
             {
                 string stem = ArchiveFile.Substring(0, ArchiveFile.Length - Path.GetExtension(ArchiveFile).Length);
-                string last = ToolKit.Native(Regex.IsMatch(Path.GetExtension(ArchiveFile), @"^\.[zZ]\d\d$") ? stem + ".zip" : ArchiveFile);
+                string last = Reading.Local(Regex.IsMatch(Path.GetExtension(ArchiveFile), @"^\.[zZ]\d\d$") ? stem + ".zip" : ArchiveFile);
                 if (!File.Exists(last))
                 {
                     return Fail(ArchiveFile, ztvErrorCodes.E_FILENOTFOUND, null);
@@ -66,8 +66,8 @@ namespace ZTVXControls.Tools
                 {
                     string volume = stem + ".z" + d.ToString("00");
                     bool cancel = false;
-                    ev?.OnNextVolume(ref volume, d, File.Exists(ToolKit.Native(volume)), ref cancel);
-                    while (!cancel && !File.Exists(ToolKit.Native(volume)))
+                    ev?.OnNextVolume(ref volume, d, File.Exists(Reading.Local(volume)), ref cancel);
+                    while (!cancel && !File.Exists(Reading.Local(volume)))
                     {
                         ev?.OnNextVolume(ref volume, d, false, ref cancel);
                         cancel |= ev == null;
@@ -76,10 +76,10 @@ namespace ZTVXControls.Tools
                     {
                         return Fail(volume, ztvErrorCodes.E_USERCANCEL, null);
                     }
-                    parts.Add(File.ReadAllBytes(ToolKit.Native(volume)));
+                    parts.Add(File.ReadAllBytes(Reading.Local(volume)));
                 }
                 parts.Add(tail);
-                string output = ToolKit.Native(OutArchiveFile);
+                string output = Reading.Local(OutArchiveFile);
                 if (File.Exists(output))
                 {
                     ztvOverwriteMode mode = ztvOverwriteMode.omOverwrite;

@@ -70,7 +70,7 @@ namespace ZTVXControls
                 {
                     throw new ControlError(E_UNKNTYPE, Unsupported);
                 }
-                count = Switch == ztvSwitch.swDelete ? Delete(Local(ArchiveFile)) : Add(Local(ArchiveFile));
+                count = Switch == ztvSwitch.swDelete ? Delete(Reading.Local(ArchiveFile)) : Add(Reading.Local(ArchiveFile));
             }
             catch (Exception e)
             {
@@ -170,7 +170,7 @@ namespace ZTVXControls
             List<Item> items = new List<Item>();
             foreach (string spec in fileSpec)
             {
-                string path = Local(spec), dir = path, mask = "*";
+                string path = Reading.Local(spec), dir = path, mask = "*";
                 if (!Directory.Exists(path))
                 {
                     dir = Path.GetDirectoryName(path);
@@ -260,7 +260,6 @@ namespace ZTVXControls
             return new Regex("^" + Regex.Escape(m).Replace(@"\*", ".*").Replace(@"\?", ".") + "$", RegexOptions.IgnoreCase);
         }
 
-        protected static string Local(string path) { return path.Replace('\\', Path.DirectorySeparatorChar); }
         protected static string Win(string name) { return name.Replace('/', '\\'); }
 
         protected virtual object[] ReplaceArgs(Item old, Item item)
