@@ -8,20 +8,27 @@ Imports ICSharpCode.SharpZipLib.GZip
 ''' </summary>
 Public Class CreateTests
 
-    ''' <summary>Closes the program's message boxes (as Cancel where there is one) and keeps their text.</summary>
-    Friend Class MessageBoxes
+    ''' <summary>Answers the dialogs the jobs show: keeps message box texts, gives a password, cancels the rest.</summary>
+    Friend Class Dialogs
         Implements IDisposable
 
         Public ReadOnly Texts As New List(Of String)
+        Public Password As String = ""
         Private WithEvents timer As New Timer With {.Interval = 100, .Enabled = True}
 
         Private Sub Answer(ByVal sender As Object, ByVal e As EventArgs) Handles timer.Tick
             For Each box As Form In Application.OpenForms
                 If box.GetType().Name = "MessageBoxForm" Then
                     Texts.Add(CStr(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box)))
-                    box.Close()
+                ElseIf TypeOf box Is PasswordField Then
+                    CType(box, PasswordField).txtPassword.Text = Password
+                    CType(box, PasswordField).btnOk.PerformClick()
                     Exit For
+                ElseIf Not box.Modal Then
+                    Continue For
                 End If
+                box.Close()
+                Exit For
             Next
         End Sub
 
@@ -68,7 +75,7 @@ Public Class CreateTests
         Dim path As String = NewArchive(dir, "zip")
         ModuleGUI.ActiveArchive.PasswordProperty = "pw"
         ModuleGUI.ActiveArchive.EncryptionTypeProperty = 3
-        Using boxes As New MessageBoxes
+        Using boxes As New Dialogs
             ModuleGUI.ActiveArchive.Archivate(Files(dir & "\src\*.*", dir & "\src\docs\b.txt"))
             Assert.Equal({Summary(2, 0)}, boxes.Texts.ToArray())
         End Using
@@ -90,7 +97,7 @@ Public Class CreateTests
         Dim path As String = NewArchive(dir, "zip")
         ModuleGUI.ActiveArchive.SplitProperty.PartTypeProperty = 8
         ModuleGUI.ActiveArchive.SplitProperty.PartSizeProperty = 1
-        Using New MessageBoxes
+        Using New Dialogs
             ModuleGUI.ActiveArchive.Archivate(Files(dir & "\src\*.*"))
         End Using
         Assert.Equal(1024, New IO.FileInfo(path.Replace(".zip", ".z01")).Length)
@@ -101,7 +108,7 @@ Public Class CreateTests
     <Fact>
     Public Sub TarGzJarAndCabAreWritten()
         Dim dir As String = OpenTests.MakeTree()
-        Using boxes As New MessageBoxes
+        Using boxes As New Dialogs
             For Each type As String In {"tar", "gz", "jar", "cab"}
                 NewArchive(dir, type)
                 ModuleGUI.ActiveArchive.Archivate(Files(dir & "\src\a.txt", dir & "\src\docs\*.*"))
@@ -131,7 +138,7 @@ Public Class CreateTests
     Public Sub AddThenDeleteSelectedAndMaskedEntries()
         Dim dir As String = OpenTests.MakeTree()
         Dim path As String = NewArchive(dir, "zip")
-        Using New MessageBoxes
+        Using New Dialogs
             ModuleGUI.ActiveArchive.Archivate(Files(dir & "\src\a.txt"))
             ModuleGUI.ActiveArchive.Add(Files(dir & "\src\docs\*.*", dir & "\src\docs\sub\c.txt"))
         End Using
@@ -147,7 +154,7 @@ Public Class CreateTests
         Dim dir As String = OpenTests.MakeTree()
         Dim source As String = OpenTests.MakeZip(dir)
         Dim encryption As New _ArchiveEncryption
-        Using boxes As New MessageBoxes
+        Using boxes As New Dialogs
             encryption.Encryption(dir & "\a.lse", source, 3, "pw")
             Assert.Equal({"Files Encrypted:  1"}, boxes.Texts.ToArray())
         End Using
@@ -169,7 +176,7 @@ Public Class CreateTests
         shell.AddFiles(dir & "\src\docs")
         shell.AddFiles(dir & "\src\a.txt")
         shell.SetArchiveName(dir & "\src.zip")
-        Using New MessageBoxes
+        Using New Dialogs
             shell.Compress()
         End Using
         Assert.Equal("docs/b.txt a.txt", ZipNames(dir & "\src.zip"))
@@ -179,7 +186,7 @@ Public Class CreateTests
     <Fact>
     Public Sub UnsupportedFormatAndExistingEntryAreReported()
         Dim dir As String = OpenTests.MakeTree()
-        Using boxes As New MessageBoxes
+        Using boxes As New Dialogs
             NewArchive(dir, "lha")
             ModuleGUI.ActiveArchive.Archivate(Files(dir & "\src\a.txt"))
             Assert.Equal({dir & "\new.lha" & vbCrLf & "Error:  25327" & vbCrLf, Summary(0, 0)}, boxes.Texts.ToArray())

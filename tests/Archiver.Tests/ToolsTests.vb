@@ -6,35 +6,6 @@ Imports ICSharpCode.SharpZipLib.Tar
 ''' </summary>
 Public Class ToolsTests
 
-    ''' <summary>Answers the dialogs the jobs show: keeps message box texts, gives a password, cancels the rest.</summary>
-    Private Class Dialogs
-        Implements IDisposable
-
-        Public ReadOnly Texts As New List(Of String)
-        Public Password As String = ""
-        Private WithEvents timer As New Timer With {.Interval = 100, .Enabled = True}
-
-        Private Sub Answer(ByVal sender As Object, ByVal e As EventArgs) Handles timer.Tick
-            For Each box As Form In Application.OpenForms
-                If box.GetType().Name = "MessageBoxForm" Then
-                    Texts.Add(CStr(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box)))
-                ElseIf TypeOf box Is PasswordField Then
-                    CType(box, PasswordField).txtPassword.Text = Password
-                    CType(box, PasswordField).btnOk.PerformClick()
-                    Exit For
-                ElseIf Not box.Modal Then
-                    Continue For
-                End If
-                box.Close()
-                Exit For
-            Next
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            timer.Dispose()
-        End Sub
-    End Class
-
     Private Shared Function Native(ByVal path As String) As String
         Return path.Replace("\", "/")
     End Function
@@ -59,7 +30,7 @@ Public Class ToolsTests
     Public Sub ConvertedArchiveHoldsTheSameFiles()
         Dim dir As String = OpenTests.MakeTree()
         Dim archive As String = OpenTests.MakeZip(dir)
-        Using boxes As New Dialogs
+        Using boxes As New CreateTests.Dialogs
             RunTool(2, archive, dir & "\b.tar")
             RunTool(2, archive, dir & "\b.lha")
             Assert.Equal("Files converted:  3", boxes.Texts(0))
@@ -94,7 +65,7 @@ Public Class ToolsTests
         Dim file As New FileInfo
         file.SetName(dir & "\src\*.*")
         files.add(file)
-        Using New Dialogs
+        Using New CreateTests.Dialogs
             ModuleGUI.ActiveArchive.Archivate(files)
         End Using
         Return dir & "\" & name
@@ -109,7 +80,7 @@ Public Class ToolsTests
         Using zip As New ICSharpCode.SharpZipLib.Zip.ZipFile(Native(whole))
             count = zip.Count
         End Using
-        Using boxes As New Dialogs
+        Using boxes As New CreateTests.Dialogs
             RunTool(1, parts, dir & "\merged.zip")
             Assert.Equal("Total files added: " & Str(count), boxes.Texts(0))
             IO.File.Delete(Native(dir & "\parts.z02"))
@@ -124,7 +95,7 @@ Public Class ToolsTests
     Public Sub MadeExeExtractsItsFilesWithSh()
         Dim dir As String = OpenTests.MakeTree()
         Dim archive As String = OpenTests.MakeZip(dir)
-        Using boxes As New Dialogs
+        Using boxes As New CreateTests.Dialogs
             RunTool(3, archive, dir & "\made.exe")
             RunTool(3, dir & "\src\a.txt", dir & "\bad.exe")
             Assert.Equal("Archive was created", boxes.Texts(0))
@@ -139,7 +110,7 @@ Public Class ToolsTests
     Public Sub EncodedArchiveDecodesBackWithUudecode()
         Dim dir As String = OpenTests.MakeTree()
         Dim archive As String = NewZip(dir, "a.zip", False)
-        Using boxes As New Dialogs
+        Using boxes As New CreateTests.Dialogs
             For Each source As String In {archive, dir & "\missing.zip"}
                 Dim form As New EncodeFilesForm
                 form.Show()
@@ -165,7 +136,7 @@ Public Class ToolsTests
         Dim path As String = Environment.GetEnvironmentVariable("PATH")
         Environment.SetEnvironmentVariable("PATH", Native(dir) & ":" & path)
         Try
-            Using boxes As New Dialogs
+            Using boxes As New CreateTests.Dialogs
                 Dim main As New frmMain
                 main.FilesLauncher.ArchiveFile = archive
                 boxes.Password = "pw"
