@@ -20,7 +20,8 @@ Partial Public Class AddToFavorites
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         Favorit = New Favorites
         Favorit.Add(txtAdd.Text, txtDescription.Text)
-        Close()
+        DialogResult = DialogResult.OK
+        Dispose()
 
     End Sub
 
@@ -31,7 +32,7 @@ Partial Public Class AddToFavorites
             Favorit = New Favorites
             Favorit.Add(oldDir, oldDesc)
         End If
-        Close()
+        Dispose()
     End Sub
 
     Private Sub Setpath()

@@ -42,7 +42,8 @@ Public Class ArchivePropertiesForm
     End Sub
 
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
-        Me.Close()
+        DialogResult = DialogResult.OK
+        Me.Dispose()
     End Sub
 
 #End Region

@@ -111,7 +111,7 @@ Friend Class ConfigurationForm
             changed = changed Or (clbFormats.GetItemChecked(i) <> IsAssociated(clbFormats.Items(i)))
         Next
         If changed Then Main.AssociateFileFormats(assocs)
-        Me.Close()
+        DialogResult = DialogResult.OK
     End Sub
 
     Private Sub btnFont_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFont.Click

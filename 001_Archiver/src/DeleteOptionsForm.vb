@@ -15,7 +15,7 @@ Partial Public Class DeleteOptionsForm
     End Sub
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
-        Me.Close()
+        Me.Dispose()
     End Sub
 
     Private Sub rbFiles_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbByFilter.CheckedChanged
@@ -48,7 +48,8 @@ Partial Public Class DeleteOptionsForm
         MsgBox("Files deleted: " & Str(deletedFiles), MsgBoxStyle.Information, "Deleting files...")
         ' This is raised after the message box is closed, just before the form is disposed.
         RaiseEvent FilesDeleted()
-        Me.Close()
+        DialogResult = DialogResult.OK
+        Me.Dispose()
     End Sub
 
     Private selectedFiles As FileArray

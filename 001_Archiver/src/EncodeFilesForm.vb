@@ -42,7 +42,8 @@ Public Class EncodeFilesForm
 
 		Me.EncodeArchive1.Encode(Me, eInfo)
 		' The form is disposed as soon as Encode returns.
-		Close()
+		DialogResult = DialogResult.OK
+		Dispose()
 	End Sub
 
 	Private Sub EncodeArchive1_OnError(ByVal e) Handles EncodeArchive1.OnError
@@ -76,7 +77,7 @@ Public Class EncodeFilesForm
     End Sub
 
 	Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
-		Me.Close()
+		Me.Dispose()
 	End Sub
 
 	Private Sub btnBrowseArchiveFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBrowseArchiveFile.Click

@@ -18,7 +18,7 @@ Public Class EncryptArchiveForm
     Dim WithEvents Encr As New _ArchiveEncryption
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
-        Me.Close()
+        Me.Dispose()
     End Sub
 
     Private Sub EncryptArchiveForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -63,7 +63,8 @@ Public Class EncryptArchiveForm
         ' The combo index is offset by one, so the first listed method is sent as 1 and the last
         ' as 4; reordering the items in cbEncrypt changes which value reaches Encryption.
         Encr.Encryption(Me.txtDestination.Text, Me.txtArchiveFile.Text, Me.cbEncrypt.SelectedIndex + 1, Me.txtPass.Text)
-        Me.Close()
+        DialogResult = DialogResult.OK
+        Me.Dispose()
     End Sub
 
 #Region " Events "

@@ -156,10 +156,12 @@ Public Class ExtractForm
     ''' Closing the extractor window also disposes this dialog.
     ''' </summary>
     Private Sub extractor_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles extractor.Disposed
+        DialogResult = DialogResult.OK
         Me.Dispose()
     End Sub
 
     Private Sub extractor_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles extractor.Deactivate
+        DialogResult = DialogResult.OK
         Me.Dispose()
     End Sub
 

@@ -89,12 +89,14 @@ Public Class FavouriteFoldersForm
     End Sub
 
     Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Me.Close()
+        DialogResult = DialogResult.OK
+        Me.Dispose()
     End Sub
 
     Private Sub ResultList_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ResultList.DoubleClick
         RaiseEvent LoadArchive(ResultList.FocusedItem.SubItems(1).Text + ResultList.FocusedItem.Text)
-        Me.Close()
+        DialogResult = DialogResult.OK
+        Me.Dispose()
     End Sub
 
     Private Sub ResultList_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles ResultList.ColumnClick

@@ -121,7 +121,7 @@ Public Class FindArchivesForm
             StopSearch()
         Else
             Searcher.Dispose()
-            Close()
+            Dispose()
         End If
     End Sub
 

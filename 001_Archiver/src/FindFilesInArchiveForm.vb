@@ -51,6 +51,7 @@ Public Class FindFilesInArchiveForm
         End If
 
         ' Handlers have already run by this point, since RaiseEvent is synchronous.
+        DialogResult = DialogResult.OK
         Me.Dispose()
     End Sub
 

@@ -20,7 +20,7 @@ Public Class MergeFilesForm
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Close()
+        Dispose()
     End Sub
 
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
@@ -38,7 +38,8 @@ Public Class MergeFilesForm
         End Select
         ' The form is disposed once the chosen operation returns, so an instance serves a single
         ' run.
-        Close()
+        DialogResult = DialogResult.OK
+        Dispose()
     End Sub
 
     Private Sub btnArchiveFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnArchiveFile.Click

@@ -127,6 +127,7 @@ Public Class MultiExtractForm
     Private Sub MExtract_OnDeactivate() Handles MExtract.OnDeactivate
         MsgBox("All archives have been successfully extracted !", MsgBoxStyle.Information, "LS Archiver")
         ' Closes the form once every archive has finished.
+        DialogResult = DialogResult.OK
         Dispose()
     End Sub
 

@@ -102,11 +102,13 @@ Partial Public Class NewForm
             ModuleGUI.ActiveArchive.SplitProperty.PartTypeProperty = cboSplit.SelectedIndex
             ModuleGUI.ActiveArchive.Archivate(fai)
             RaiseEvent CreationConfirmed()
-            Me.Close()
+            DialogResult = DialogResult.OK
+            Me.Dispose()
         Else
             ModuleGUI.ActiveArchive.Add(fai)
             RaiseEvent CreationConfirmed()
-            Me.Close()
+            DialogResult = DialogResult.OK
+            Me.Dispose()
         End If
     End Sub
     ''' <summary>
@@ -342,7 +344,7 @@ Partial Public Class NewForm
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         RaiseEvent CreationCanceled()
-        Me.Close()
+        Me.Dispose()
     End Sub
 
     ''' <summary>

@@ -18,14 +18,15 @@ Public Class PasswordField
     ''' </summary>
     Private Sub btnCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         RaiseEvent InputFailled()
-        Me.Close()
+        Me.Dispose()
     End Sub
 
     Private Sub btnOk_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOk.Click
         ' Empty input keeps the dialog open and raises no event.
         If txtPassword.Text <> "" Then
             RaiseEvent PasswordOk(txtPassword.Text)
-            Me.Close()
+            DialogResult = DialogResult.OK
+            Me.Dispose()
         Else
             MsgBox("Input password please.", MsgBoxStyle.Exclamation, "LS Archiver")
         End If

@@ -13,7 +13,7 @@ Public Class RenameArchiveDialog
     End Sub
 
     Private Sub bCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bCancel.Click
-        Me.Close()
+        Me.Dispose()
     End Sub
 
     Private Sub bOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bOk.Click
@@ -24,7 +24,8 @@ Public Class RenameArchiveDialog
         Console.WriteLine(newName)
         ' Handlers receive only the typed text, without folder or extension.
         RaiseEvent RenameArchive(txtNewName.Text)
-        Me.Close()
+        DialogResult = DialogResult.OK
+        Me.Dispose()
     End Sub
 
 End Class

@@ -69,7 +69,7 @@ Public Class SearchOptionsForm
 
         ' Handlers get the same searcher passed to the constructor, now updated.
         RaiseEvent ParametersSet(Searcher)
-        Me.Close()
+        Me.Dispose()
     End Sub
 
     Private WithEvents fileBrowseForm As FolderBrowserDialog

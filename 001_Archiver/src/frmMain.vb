@@ -277,7 +277,6 @@ Public Class frmMain
     Private Sub MenuToolsEncode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuToolsEncode.Click
         Dim encodeForm As New EncodeFilesForm
         encodeForm.ShowDialog()
-        encodeForm.Dispose()
     End Sub
 
     Private Sub MenuToolsConvertArchive_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuToolsConvertArchive.Click

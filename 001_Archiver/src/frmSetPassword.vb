@@ -18,11 +18,11 @@ Public Class frmSetPassword
     Private Encrypt As Integer
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
-        Close()
+        Dispose()
     End Sub
 
     Private Sub btnSetPassword_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetPassword.Click
-        If txtPassword.Text.Equals("") Then Close()
+        If txtPassword.Text.Equals("") Then DialogResult = DialogResult.Cancel : Dispose()
         ' The title tracks the step: the first entry is kept in ok, then the title changes to ask
         ' again.
         If Me.Text = "Enter Password" Then
@@ -33,10 +33,12 @@ Public Class frmSetPassword
             ActiveArchive.PasswordProperty = ok
             ' EncryptProperty must be set before Set is pressed; it is 0 otherwise.
             ActiveArchive.EncryptionTypeProperty = EncryptProperty
-            Me.Close()
+            DialogResult = DialogResult.OK
+            Me.Dispose()
         Else
             ' A mismatch closes the dialog without changing the archive.
-            Close()
+            DialogResult = DialogResult.Cancel
+            Dispose()
         End If
     End Sub
 

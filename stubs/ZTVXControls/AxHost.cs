@@ -55,6 +55,26 @@ namespace AxZTVXSuite
         {
         }
 
+        // Keyboard and focus reach every control on a form; a windowless control handles none of it.
+        protected override bool ProcessMnemonic(char charCode)
+        {
+            return false;
+        }
+
+        protected override bool IsInputChar(char charCode)
+        {
+            return false;
+        }
+
+        public override bool PreProcessMessage(ref System.Windows.Forms.Message msg)
+        {
+            return false;
+        }
+
+        protected override void OnLostFocus(EventArgs e)
+        {
+        }
+
         /// <summary>Disposed is raised once: a handler that disposes the form again must not recurse.</summary>
         protected override void Dispose(bool disposing)
         {
