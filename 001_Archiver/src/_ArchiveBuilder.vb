@@ -94,8 +94,8 @@ Public Class _ArchiveBuilder
             .DateAttribute = ActiveArchive.DateAttributeProperty
             .StoredDirNames = ActiveArchive.StoredDirNamesProperty
             .CompressMethod = ActiveArchive.CompressMethodProperty
-            ' Only the listed entries are passed in and no directory recursion is requested.
-            .RecurseDirs = False
+            ' Folders are searched into their subfolders when "Include subfolders" was chosen.
+            .RecurseDirs = ActiveArchive.SubFoldersProperty
             .Switch = 0
             .StoreEmptySubDirs = ActiveArchive.StoreEmptySubDirProperty
             .CompressionMethod = ActiveArchive.CompressionMethodProperty

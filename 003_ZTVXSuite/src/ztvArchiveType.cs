@@ -10,7 +10,7 @@ namespace ZTVXSuite
     /// </summary>
     public enum ztvArchiveType
     {
-        zarNOARCHIVE = (int)ztvArcType.atUnknown,
+        zarNOARCHIVE = (int)ztvArcType.atNA,
         zarACE = (int)ztvArcType.atAce,
         zarACEEXE = (int)ztvArcType.atAceExe,
         zarARC = (int)ztvArcType.atArc,

@@ -8,17 +8,30 @@ Imports ICSharpCode.SharpZipLib.GZip
 ''' </summary>
 Public Class CreateTests
 
-    ''' <summary>Answers the dialogs the jobs show: keeps message box texts, gives a password, cancels the rest.</summary>
+    ''' <summary>
+    ''' Answers the dialogs the jobs show, the newest first: keeps message box texts, gives a
+    ''' password, picks Folder in a folder browser, lets Fill answer a form, cancels the rest.
+    ''' </summary>
     Friend Class Dialogs
         Implements IDisposable
 
         Public ReadOnly Texts As New List(Of String)
         Public Password As String = ""
+        Public Folder As String
+        Public Fill As Func(Of Form, Boolean) = Function(f) False
         Private WithEvents timer As New Timer With {.Interval = 100, .Enabled = True}
 
         Private Sub Answer(ByVal sender As Object, ByVal e As EventArgs) Handles timer.Tick
-            For Each box As Form In Application.OpenForms
-                If box.GetType().Name = "MessageBoxForm" Then
+            For Each box As Form In Application.OpenForms.Cast(Of Form).Reverse().ToArray()
+                If box.Modal AndAlso box.Text = "Browse For Folder" AndAlso Folder IsNot Nothing Then
+                    Dim tree As TreeView = box.Controls.OfType(Of TreeView).Single()
+                    Dim browser As Object = tree.GetType().GetField("parentDialog", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(tree)
+                    browser.SelectedPath = Folder.Replace("\", "/")
+                    box.Controls.OfType(Of Button).Single(Function(b) b.Text = "OK").PerformClick()
+                    Exit For
+                ElseIf box.Modal AndAlso Fill(box) Then
+                    Exit For
+                ElseIf box.GetType().Name = "MessageBoxForm" Then
                     Texts.Add(CStr(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box)))
                 ElseIf TypeOf box Is PasswordField Then
                     CType(box, PasswordField).txtPassword.Text = Password
@@ -47,11 +60,13 @@ Public Class CreateTests
         Return list
     End Function
 
-    ' ActiveArchive as frmMain.GoToNew leaves it for a new archive of this type; returns its path.
+    ' ActiveArchive as frmMain.GoToNew leaves it for a new archive of this type, subfolders not
+    ' included; returns its path.
     Private Shared Function NewArchive(ByVal dir As String, ByVal type As String) As String
         ModuleGUI.ActiveArchive.SetAllAttibutes()
         ModuleGUI.ActiveArchive.ArchiveNameProperty = dir & "\new." & type
         ModuleGUI.ActiveArchive.ArchiveTypeProperty = type
+        ModuleGUI.ActiveArchive.SubFoldersProperty = False
         Return (dir & "\new." & type).Replace("\", "/")
     End Function
 
@@ -147,6 +162,15 @@ Public Class CreateTests
         Assert.Equal(1, ModuleGUI.ActiveArchive.Delete(Nothing, "c*.*"))
         Assert.Equal(0, ModuleGUI.ActiveArchive.Delete(Nothing, "none.txt"))
         Assert.Equal("a.txt", ZipNames(path))
+
+        ' A folder row, in a zip that stores its folders: the folder goes with what it holds.
+        Using zip As New ZipOutputStream(IO.File.Create(path))
+            For Each name As String In {"a.txt", "docs/", "docs/b.txt", "docs/sub/", "docs/sub/c.txt"}
+                zip.PutNextEntry(New ZipEntry(name))
+            Next
+        End Using
+        Assert.Equal(4, ModuleGUI.ActiveArchive.Delete(Nothing, "docs\*.*"))
+        Assert.Equal("a.txt", ZipNames(path))
     End Sub
 
     <Fact>
@@ -170,7 +194,7 @@ Public Class CreateTests
     End Sub
 
     <Fact>
-    Public Sub ShellVerbZipsTheItemsWithTheirFolder()
+    Public Sub ShellVerbZipsTheItemsWithTheirFolderAndSubfolders()
         Dim dir As String = OpenTests.MakeTree()
         Dim shell As New CompressShellForm
         shell.AddFiles(dir & "\src\docs")
@@ -179,7 +203,7 @@ Public Class CreateTests
         Using New Dialogs
             shell.Compress()
         End Using
-        Assert.Equal("docs/b.txt a.txt", ZipNames(dir & "\src.zip"))
+        Assert.Equal("docs/b.txt docs/sub/c.txt a.txt", ZipNames(dir & "\src.zip"))
         shell.Dispose()
     End Sub
 

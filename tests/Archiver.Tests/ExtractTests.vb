@@ -58,7 +58,7 @@ Public Class ExtractTests
     End Sub
 
     <Fact>
-    Public Sub WrongPasswordIsReportedAndRightOneExtracts()
+    Public Sub WrongPasswordAndNoArchiveAreReportedAndRightPasswordExtracts()
         Dim dir As String = OpenTests.MakeTree()
         Dim archive As String = OpenTests.MakeZip(dir, "secret")
         Dim d As New _Decompress("Extracting", False)
@@ -72,7 +72,24 @@ Public Class ExtractTests
         answer = "secret"
         Extract(d, archive, dir & "\good\")
         Assert.Equal("bravo", IO.File.ReadAllText(dir & "\good\docs\b.txt"))
+        ' A text file named .zip: code 0, the one the no-archive message is shown for.
+        IO.File.WriteAllText(dir & "\notes.zip", "plain text")
+        codes.Clear()
+        Extract(d, dir & "\notes.zip", dir & "\notes\")
+        Assert.Equal({0L}, codes.ToArray())
         d.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub MultiExtractTakesTheFolderChosenWithItsBrowseButton()
+        Dim dir As String = OpenTests.MakeTree()
+        Dim form As New MultiExtractForm
+        form.Show()
+        Using New CreateTests.Dialogs With {.Folder = dir & "\src"}
+            form.Button6.PerformClick()
+        End Using
+        Assert.Equal((dir & "\src").Replace("\", "/"), form.txtExtractDir.Text)
+        form.Dispose()
     End Sub
 
     <Fact>

@@ -75,28 +75,46 @@ Public Class FileCommandsTests
         edit.Dispose()
     End Sub
 
+    ' Find Archives as it is used: Options (this folder, hidden folders or not), then OK.
+    Private Shared Function Find(ByVal dir As String, ByVal hidden As Boolean) As String()
+        Dim form As New FindArchivesForm
+        form.Show()
+        Dim answered As Boolean = False
+        ' The browse button's dialog is answered by a later tick, so the clicks run after this one.
+        Dim answer As Func(Of Form, Boolean) = Function(f)
+                                                   Dim options As SearchOptionsForm = TryCast(f, SearchOptionsForm)
+                                                   If options Is Nothing Or answered Then Return answered
+                                                   answered = True
+                                                   options.rbSpecificFolder.Checked = True
+                                                   options.cbHidden.Checked = hidden
+                                                   options.BeginInvoke(New MethodInvoker(Sub()
+                                                                                             options.bBrowse.PerformClick()
+                                                                                             options.bOk.PerformClick()
+                                                                                         End Sub))
+                                                   Return True
+                                               End Function
+        Using New CreateTests.Dialogs With {.Folder = dir, .Fill = answer}
+            form.bOptions.PerformClick()
+        End Using
+        form.cbExtensions.Text = "*.zip"
+        form.bOk.PerformClick()
+        Dim until As Date = Now.AddSeconds(30)
+        While form.SearchStatus.Panels(1).Text <> "Search finished" And Now < until
+            Application.DoEvents()
+        End While
+        Dim found() As String = form.lwResults.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text & i.Text).ToArray()
+        form.Dispose()
+        Return found
+    End Function
+
     <Fact>
-    Public Sub SearcherFindsArchivesInAFolderAndHiddenOnesOnlyWhenAsked()
+    Public Sub FindArchivesListsTheArchivesOfAFolderAndHiddenOnesOnlyWhenAsked()
         Dim dir As String = OpenTests.MakeTree()
         OpenTests.MakeZip(dir)
         IO.Directory.CreateDirectory((dir & "\.hidden").Replace("\", "/"))
         IO.File.Copy((dir & "\a.zip").Replace("\", "/"), (dir & "\.hidden\h.zip").Replace("\", "/"))
-        Dim searcher As New _ArchiveSearcher
-        Dim found As New List(Of String)
-        Dim finished As Boolean = False
-        AddHandler searcher.ItemFound, Sub(f As FileInfo) found.Add(f.GetPath() & f.GetName())
-        AddHandler searcher.SearchFinished, Sub() finished = True
-        searcher.ScanAllDrives(False)
-        searcher.SetStartDirectory(dir)
-        searcher.IncludeHiddenFolders(False)
-        searcher.Search("*.zip")
-        Assert.True(finished)
-        Assert.Equal({dir & "\a.zip"}, found)
-        found.Clear()
-        searcher.IncludeHiddenFolders(True)
-        searcher.Search("*.zip")
-        Assert.Equal(2, found.Count)
-        searcher.Dispose()
+        Assert.Equal({dir.Replace("\", "/") & "\a.zip"}, Find(dir, False))
+        Assert.Equal(2, Find(dir, True).Length)
     End Sub
 
     <Fact>

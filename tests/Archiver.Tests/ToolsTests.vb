@@ -2,7 +2,7 @@ Imports ICSharpCode.SharpZipLib.Tar
 
 ''' <summary>
 ''' The Tools menu's convert, merge, make EXE and encode jobs through MergeFilesForm and
-''' EncodeFilesForm, and opening a file of the list through frmMain's launcher.
+''' EncodeFilesForm, and opening a file of the list with a double-click in frmMain.
 ''' </summary>
 Public Class ToolsTests
 
@@ -33,9 +33,15 @@ Public Class ToolsTests
         Using boxes As New CreateTests.Dialogs
             RunTool(2, archive, dir & "\b.tar")
             RunTool(2, archive, dir & "\b.lha")
+            RunTool(2, archive, "")
+            RunTool(2, archive, dir & "\b.cab")
             Assert.Equal("Files converted:  3", boxes.Texts(0))
             Assert.Contains("Unsupported archive type", boxes.Texts(1))
+            Assert.Contains("Error creating file", boxes.Texts(3))
+            Assert.Equal("Files converted:  3", boxes.Texts(boxes.Texts.Count - 1))
         End Using
+        Dim cab As New Diagnostics.ProcessStartInfo("gcab", "-t b.cab") With {.WorkingDirectory = Native(dir), .UseShellExecute = False, .RedirectStandardOutput = True}
+        Assert.Equal("a.txt docs\b.txt docs\sub\c.txt", Diagnostics.Process.Start(cab).StandardOutput.ReadToEnd().Trim().Replace(vbLf, " "))
         Dim names As New List(Of String)
         Using tar As TarInputStream = New TarInputStream(IO.File.OpenRead(Native(dir & "\b.tar")), Text.Encoding.UTF8)
             Dim entry As TarEntry = tar.GetNextEntry()
@@ -98,8 +104,10 @@ Public Class ToolsTests
         Using boxes As New CreateTests.Dialogs
             RunTool(3, archive, dir & "\made.exe")
             RunTool(3, dir & "\src\a.txt", dir & "\bad.exe")
+            RunTool(3, archive, "")
             Assert.Equal("Archive was created", boxes.Texts(0))
             Assert.Contains("Not a zip archive", boxes.Texts(1))
+            Assert.Contains("Error creating file", boxes.Texts(2))
         End Using
         Assert.Equal(0, Run("sh", "made.exe out", dir))
         Assert.Equal("charlie", IO.File.ReadAllText(Native(dir & "\out\docs\sub\c.txt")))
@@ -127,6 +135,12 @@ Public Class ToolsTests
         Assert.Equal(IO.File.ReadAllBytes(Native(archive)), IO.File.ReadAllBytes(Native(dir & "\decoded.zip")))
     End Sub
 
+    ' A double-click on the row named name in frmMain's list.
+    Private Shared Sub DoubleClick(ByVal main As frmMain, ByVal name As String)
+        main.ArchiveFilesList.FocusedItem = main.ArchiveFilesList.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = name)
+        GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main.ArchiveFilesList, {EventArgs.Empty})
+    End Sub
+
     <Fact>
     Public Sub FileOfTheListIsExtractedAndHandedToTheDefaultProgram()
         Dim dir As String = OpenTests.MakeTree()
@@ -138,11 +152,15 @@ Public Class ToolsTests
         Try
             Using boxes As New CreateTests.Dialogs
                 Dim main As New frmMain
-                main.FilesLauncher.ArchiveFile = archive
-                boxes.Password = "pw"
-                Assert.True(main.FilesLauncher.Execute("docs\b.txt"))
+                main.Show()
+                ModuleGUI.ActiveArchive.ArchiveNameProperty = archive
+                main.GoToFinalizeOpen()
+                DoubleClick(main, "docs")
                 boxes.Password = "wrong"
-                Assert.False(main.FilesLauncher.Execute("docs\sub\c.txt"))
+                DoubleClick(main, "b.txt")
+                Assert.False(IO.File.Exists(Native(dir & "\opened")))
+                boxes.Password = "pw"
+                DoubleClick(main, "b.txt")
                 main.Dispose()
             End Using
         Finally

@@ -64,7 +64,7 @@ namespace ZTVXControls
             if (n > 262 && head.Substring(257, 5) == "ustar") return ztvArcType.atTar;
             if (n > 1 && b[0] == 0x1a && b[1] > 0 && b[1] < 12 && ext == ".arc") return ztvArcType.atArc;
             if (ext == ".bh") return ztvArcType.atBh;
-            return ztvArcType.atUnknown;
+            return ztvArcType.atNA;
         }
 
         /// <summary>Calls each for every entry, in stored order. Throws when the archive cannot be read.</summary>

@@ -1,6 +1,7 @@
 // Stand-in for the archiving library's archive converter: extracts the source archive into a temp
 // folder (SharpCompress, else unar) and writes its files into a new zip, jar, tar or tar.gz/gz
-// archive (SharpCompress). Lzh, bh and cab output raise OnError: nothing here writes them.
+// archive (SharpCompress), or a cabinet (gcab, as the cabinet compressor does). Lzh and bh output
+// raise OnError: nothing here writes them.
 namespace ZTVXControls.Tools
 {
     using System;
@@ -47,7 +48,12 @@ namespace ZTVXControls.Tools
                 ev?.OnError(ArchiveFile, ToolKit.ZtvStr((int)ztvErrorCodes.E_FILENOTFOUND), "", (int)ztvErrorCodes.E_FILENOTFOUND);
                 return;
             }
-            if (type == ztvOutArcType.tyBh || type == ztvOutArcType.tyCab || type == ztvOutArcType.tyLzh)
+            if (target.Trim().Length == 0)
+            {
+                ev?.OnError(OutArchiveFile, ToolKit.ZtvStr((int)ztvErrorCodes.E_FCREATE), "", (int)ztvErrorCodes.E_FCREATE);
+                return;
+            }
+            if (type == ztvOutArcType.tyBh || type == ztvOutArcType.tyLzh)
             {
                 ev?.OnError(OutArchiveFile, ToolKit.ZtvStr((int)ztvErrorCodes.E_UNKNTYPE) + ": " + type, "", (int)ztvErrorCodes.E_UNKNTYPE);
                 return;
@@ -84,8 +90,9 @@ namespace ZTVXControls.Tools
                 ev?.OnExtractDeactivate();
                 ev?.OnCompressActivate();
                 string partial = target + ".tmp";
-                using (Stream output = File.Create(partial))
-                using (IWriter writer = WriterFactory.Open(output, type == ztvOutArcType.tyTar || type == ztvOutArcType.tyTarGzip ? ArchiveType.Tar : ArchiveType.Zip,
+                List<string> cabbed = new List<string>();
+                using (Stream output = type == ztvOutArcType.tyCab ? Stream.Null : File.Create(partial))
+                using (IWriter writer = type == ztvOutArcType.tyCab ? null : WriterFactory.Open(output, type == ztvOutArcType.tyTar || type == ztvOutArcType.tyTarGzip ? ArchiveType.Tar : ArchiveType.Zip,
                     new WriterOptions(type == ztvOutArcType.tyTar ? CompressionType.None : type == ztvOutArcType.tyTarGzip ? CompressionType.GZip : CompressionType.Deflate)))
                 {
                     for (int i = 0; i < files.Count; i++)
@@ -95,9 +102,16 @@ namespace ZTVXControls.Tools
                         if (compress)
                         {
                             string path = Path.Combine(temp, files[i]);
-                            using (Stream input = File.OpenRead(path))
+                            if (writer == null)
                             {
-                                writer.Write(files[i], input, DateAttribute == ztvDateAttribute.daSysDate ? DateTime.Now : File.GetLastWriteTime(path));
+                                cabbed.Add(files[i]);
+                            }
+                            else
+                            {
+                                using (Stream input = File.OpenRead(path))
+                                {
+                                    writer.Write(files[i], input, DateAttribute == ztvDateAttribute.daSysDate ? DateTime.Now : File.GetLastWriteTime(path));
+                                }
                             }
                             count++;
                             ev?.OnCompressEnd(files[i], true);
@@ -105,11 +119,15 @@ namespace ZTVXControls.Tools
                         ev?.OnProgress((short)100, (short)((i + 1) * 100 / files.Count));
                     }
                 }
+                if (type == ztvOutArcType.tyCab)
+                {
+                    ZTVXControls.MakeCabX.Gcab(temp, "-c -z " + ZTVXControls.MakeCabX.Quote(Path.GetFullPath(partial)) + " " + string.Join(" ", cabbed.ConvertAll(ZTVXControls.MakeCabX.Quote)));
+                }
                 File.Delete(target);
                 File.Move(partial, target);
                 ev?.OnCompressDeactivate();
             }
-            catch (Exception e) when (e is IOException || e is UnauthorizedAccessException)
+            catch (Exception e) when (e is IOException || e is UnauthorizedAccessException || e is Compressor.ControlError)
             {
                 ev?.OnError(OutArchiveFile, e.Message, "", (int)ztvErrorCodes.E_FCREATE);
             }

@@ -72,7 +72,7 @@ namespace ZTVXControls.Tools
                 }
                 return true;
             }
-            catch (Exception e) when (e is IOException || e is UnauthorizedAccessException)
+            catch (Exception e) when (e is IOException || e is UnauthorizedAccessException || e is ArgumentException)
             {
                 ev?.OnError(TargetFile, e.Message, "", (int)ztvErrorCodes.E_FCREATE);
                 return false;

@@ -14,7 +14,7 @@ namespace ZTVXControls
     [Guid("9AE2CCD2-3E5C-474D-8D49-A3759A0D3707")]
     public class MakeCabX : Compressor
     {
-        private static void Gcab(string dir, string args)
+        internal static void Gcab(string dir, string args)
         {
             ProcessStartInfo info = new ProcessStartInfo("gcab", args) { WorkingDirectory = dir, UseShellExecute = false, RedirectStandardError = true, RedirectStandardOutput = true };
             using (Process p = Process.Start(info))
@@ -29,7 +29,7 @@ namespace ZTVXControls
             }
         }
 
-        private static string Quote(string s) { return "\"" + s.Replace("\"", "\\\"") + "\""; }
+        internal static string Quote(string s) { return "\"" + s.Replace("\"", "\\\"") + "\""; }
 
         /// <summary>Extracts the cabinet into a new temporary folder.</summary>
         private static string Unpack(string archive)

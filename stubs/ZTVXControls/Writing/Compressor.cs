@@ -44,7 +44,7 @@ namespace ZTVXControls
             public bool IsDir { get { return Name.EndsWith("/"); } }
         }
 
-        protected class ControlError : Exception
+        protected internal class ControlError : Exception
         {
             public readonly int Code;
             public ControlError(int code, string message) : base(message) { Code = code; }
@@ -151,7 +151,8 @@ namespace ZTVXControls
                     {
                         name = name.Substring(name.LastIndexOf('\\') + 1);
                     }
-                    if (mask.IsMatch(name) && drop.Add(e.Name))
+                    // A folder's own entry goes with the files it holds ("docs\*.*" takes "docs\").
+                    if ((mask.IsMatch(name) || (e.IsDir && mask.IsMatch(name + "\\"))) && drop.Add(e.Name))
                     {
                         Raise("OnDeleteFile", Win(e.Name), drop.Count, existing.Count);
                     }

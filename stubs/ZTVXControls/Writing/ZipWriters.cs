@@ -36,7 +36,7 @@ namespace ZTVXControls
                     zf.BeginUpdate();
                     foreach (string name in drop)
                     {
-                        zf.Delete(name);
+                        zf.Delete(zf.GetEntry(name));
                     }
                     zf.CommitUpdate();
                 }
