@@ -6,22 +6,6 @@ Imports Microsoft.Win32
 ''' </summary>
 Public Class FileCommandsTests
 
-    ' Runs f while a timer answers the message boxes it shows.
-    Private Shared Function Answered(Of T)(ByVal f As Func(Of T)) As T
-        Dim timer As New System.Windows.Forms.Timer With {.Interval = 200}
-        AddHandler timer.Tick, Sub()
-                                   For Each form As Form In Application.OpenForms
-                                       If form.Modal Then form.Close() : Exit For
-                                   Next
-                               End Sub
-        timer.Start()
-        Try
-            Return f()
-        Finally
-            timer.Dispose()
-        End Try
-    End Function
-
     Private Shared Function Exists(ByVal file As String) As Boolean
         Return IO.File.Exists(file.Replace("\", "/"))
     End Function
@@ -32,18 +16,17 @@ Public Class FileCommandsTests
         Dim archive As String = OpenTests.MakeZip(dir)
         IO.Directory.CreateDirectory((dir & "\to").Replace("\", "/"))
         Dim browser As New _ArchiveBrowser
-        Answered(Function()
-                     browser.CopyArchive(archive, dir & "\to\copy.zip")
-                     Return True
-                 End Function)
-        Assert.True(Exists(dir & "\to\copy.zip"))
-        Assert.False(Answered(Function() browser.MoveArchive(archive, dir & "\missing\a.zip")))
-        Assert.True(Exists(archive))
-        Assert.True(Answered(Function() browser.MoveArchive(archive, dir & "\to\a.zip")))
-        browser.RenameArchive(dir & "\to\a.zip", dir & "\to\b.zip")
-        Assert.True(Exists(dir & "\to\b.zip") And Not Exists(archive))
-        Assert.True(Answered(Function() browser.DeleteArchive(dir & "\to\b.zip")))
-        Assert.False(Exists(dir & "\to\b.zip"))
+        Using New CreateTests.Dialogs
+            browser.CopyArchive(archive, dir & "\to\copy.zip")
+            Assert.True(Exists(dir & "\to\copy.zip"))
+            Assert.False(browser.MoveArchive(archive, dir & "\missing\a.zip"))
+            Assert.True(Exists(archive))
+            Assert.True(browser.MoveArchive(archive, dir & "\to\a.zip"))
+            browser.RenameArchive(dir & "\to\a.zip", dir & "\to\b.zip")
+            Assert.True(Exists(dir & "\to\b.zip") And Not Exists(archive))
+            Assert.True(browser.DeleteArchive(dir & "\to\b.zip"))
+            Assert.False(Exists(dir & "\to\b.zip"))
+        End Using
         browser.Dispose()
     End Sub
 
