@@ -59,7 +59,7 @@ Public Class ToolsTests
         Dim noise(3000) As Byte
         Dim random As New Random(7)
         random.NextBytes(noise)
-        IO.File.WriteAllBytes(Native(dir & "\src\noise.bin"), noise)
+        If Not IO.File.Exists(Native(dir & "\src\noise.bin")) Then IO.File.WriteAllBytes(Native(dir & "\src\noise.bin"), noise)
         ModuleGUI.ActiveArchive.SetAllAttibutes()
         ModuleGUI.ActiveArchive.ArchiveNameProperty = dir & "\" & name
         ModuleGUI.ActiveArchive.ArchiveTypeProperty = "zip"
