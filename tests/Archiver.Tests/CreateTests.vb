@@ -80,6 +80,18 @@ Public Class CreateTests
         Return String.Join(" ", names)
     End Function
 
+    Friend Shared Function TarNames(ByVal path As String) As String
+        Dim names As New List(Of String)
+        Using tar As New TarInputStream(IO.File.OpenRead(path.Replace("\", "/")), Text.Encoding.UTF8)
+            Dim entry As TarEntry = tar.GetNextEntry()
+            While entry IsNot Nothing
+                names.Add(entry.Name)
+                entry = tar.GetNextEntry()
+            End While
+        End Using
+        Return String.Join(" ", names)
+    End Function
+
     Private Shared Function Summary(ByVal compressed As Integer, ByVal skipped As Integer) As String
         Return "Files Compressed: " & Str(compressed) & vbLf & "Files Skipped: " & Str(skipped)
     End Function
@@ -130,15 +142,7 @@ Public Class CreateTests
                 Assert.Equal(Summary(2, 0), boxes.Texts(boxes.Texts.Count - 1))
             Next
         End Using
-        Dim tarNames As New List(Of String)
-        Using tar As New TarInputStream(IO.File.OpenRead(dir.Replace("\", "/") & "/new.tar"), Text.Encoding.UTF8)
-            Dim entry As TarEntry = tar.GetNextEntry()
-            While entry IsNot Nothing
-                tarNames.Add(entry.Name)
-                entry = tar.GetNextEntry()
-            End While
-        End Using
-        Assert.Equal("a.txt b.txt", String.Join(" ", tarNames))
+        Assert.Equal("a.txt b.txt", TarNames(dir & "\new.tar"))
         Using gz As New IO.StreamReader(New GZipInputStream(IO.File.OpenRead(dir.Replace("\", "/") & "/new.gz")))
             Assert.Equal("alphabravo", gz.ReadToEnd())
         End Using

@@ -1,5 +1,3 @@
-Imports ICSharpCode.SharpZipLib.Tar
-
 ''' <summary>
 ''' The Tools menu's convert, merge, make EXE and encode jobs through MergeFilesForm and
 ''' EncodeFilesForm, and opening a file of the list with a double-click in frmMain.
@@ -42,15 +40,7 @@ Public Class ToolsTests
         End Using
         Dim cab As New Diagnostics.ProcessStartInfo("gcab", "-t b.cab") With {.WorkingDirectory = Native(dir), .UseShellExecute = False, .RedirectStandardOutput = True}
         Assert.Equal("a.txt docs\b.txt docs\sub\c.txt", Diagnostics.Process.Start(cab).StandardOutput.ReadToEnd().Trim().Replace(vbLf, " "))
-        Dim names As New List(Of String)
-        Using tar As TarInputStream = New TarInputStream(IO.File.OpenRead(Native(dir & "\b.tar")), Text.Encoding.UTF8)
-            Dim entry As TarEntry = tar.GetNextEntry()
-            While entry IsNot Nothing
-                names.Add(entry.Name)
-                entry = tar.GetNextEntry()
-            End While
-        End Using
-        Assert.Equal("a.txt docs/b.txt docs/sub/c.txt", String.Join(" ", names))
+        Assert.Equal("a.txt docs/b.txt docs/sub/c.txt", CreateTests.TarNames(dir & "\b.tar"))
         Assert.False(IO.File.Exists(Native(dir & "\b.lha")))
     End Sub
 
