@@ -112,7 +112,8 @@ Public Class Archive
         End Get
         Set(ByVal value As String)
             ' Takes the text after the last backslash, so "C:\d\x.zip" gives "x.zip". A name
-            ' without a backslash is kept whole.
+            ' without a backslash is kept whole. A name from Mono's file dialogs ("/d/x.zip") is taken Windows-style.
+            value = value.Replace("/", "\")
             ArchiveShortName = value.Substring(value.LastIndexOf("\") + 1)
             ArchiveName = value
             ' A new name always clears the encrypted flag.

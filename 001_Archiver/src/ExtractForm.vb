@@ -67,7 +67,7 @@ Public Class ExtractForm
             folder = cboPath.Text
             extractor.ShowAndExtract(ZipTv.ArcType, ArchiveName, files, cboPath.Text)
             If cbOpenFolder.Checked Then
-                Process.Start(folder)
+                Process.Start("xdg-open", """" & folder.Replace("\", "/") & """")
                 ' Cleared so a later Extract from this dialog does not open the folder again
                 ' unless rechecked.
                 cbOpenFolder.Checked = False

@@ -133,7 +133,7 @@ Public Class MultiExtract
         If DecompressedArchiveNR = ArchiveNameArray.Count Then
             If OpenFolderValue Then
                 For i As Integer = 0 To ArchivePath.Count - 1
-                    System.Diagnostics.Process.Start(ArchivePath.Item(i))
+                    System.Diagnostics.Process.Start("xdg-open", """" & ArchivePath.Item(i).Replace("\", "/") & """")
                 Next
             End If
             RaiseEvent OnDeactivate()

@@ -38,7 +38,8 @@ Public Class MultiExtractForm
         Dim Name, Path, ArchSize As String
         Dim counter As Integer = 0
         For Each R As String In ArchArray
-            'Get Archive Name and path
+            'Get Archive Name and path, Windows-style
+            R = R.Replace("/", "\")
             Name = R.Substring(R.LastIndexOf("\") + 1)
             Path = R.Substring(0, R.LastIndexOf("\") + 1)
             ' Opens the archive with a "*.*" spec so TotalPackedSize can be read for the Size

@@ -109,4 +109,39 @@ Public Class ExtractTests
         Assert.Equal("bravo", IO.File.ReadAllText(dir & "\b\docs\b.txt"))
     End Sub
 
+    <Fact>
+    Public Sub OpenFolderBoxesHandTheExtractFolderAndThePickedArchivesFolderToXdgOpen()
+        Dim dir As String = OpenTests.MakeTree()
+        Dim archive As String = OpenTests.MakeZip(dir)
+        Dim path As String = ToolsTests.FakeXdgOpen(dir)
+        Try
+            Using New CreateTests.Dialogs
+                Dim extract As New ExtractForm(archive, New FileArray)
+                extract.Show()
+                extract.cboPath.Text = dir & "\out"
+                extract.cbOpenFolder.Checked = True
+                extract.bExtract.PerformClick()
+                extract.Dispose()
+                Dim multi As New MultiExtractForm
+                multi.Show()
+                multi.AddArchives({archive.Replace("\", "/")})
+                Assert.Equal(dir & "\", multi.FilesToExtract.Items(0).SubItems(2).Text)
+                multi.OpenFolderCheck.Checked = True
+                multi.txtExtractDir.Text = dir & "\multi"
+                multi.ExtractBtn.PerformClick()
+            End Using
+        Finally
+            Environment.SetEnvironmentVariable("PATH", path)
+        End Try
+        Assert.Equal("bravo", IO.File.ReadAllText(dir & "\multi\docs\b.txt"))
+        Dim opened() As String = {}
+        For wait As Integer = 1 To 50
+            If IO.File.Exists(dir & "\opened") Then opened = IO.File.ReadAllLines(dir & "\opened")
+            If opened.Length = 2 Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Array.Sort(opened, StringComparer.Ordinal)
+        Assert.Equal({(dir & "\").Replace("\", "/"), (dir & "\out").Replace("\", "/")}, opened)
+    End Sub
+
 End Class

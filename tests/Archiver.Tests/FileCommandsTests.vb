@@ -31,6 +31,28 @@ Public Class FileCommandsTests
     End Sub
 
     <Fact>
+    Public Sub ArchivePickedInTheOpenDialogKeepsItsFolderForPropertiesAndRename()
+        Dim dir As String = OpenTests.MakeTree()
+        Dim archive As String = OpenTests.MakeZip(dir)
+        Using boxes As New CreateTests.Dialogs
+            Dim main As New frmMain
+            main.Show()
+            ModuleGUI.ActiveArchive.ArchiveNameProperty = archive.Replace("\", "/")
+            main.GoToFinalizeOpen()
+            Assert.Equal("File location: " & dir, New ArchivePropertiesForm().lbFileLocation.Text)
+            boxes.Fill = Function(f)
+                             If TypeOf f IsNot RenameArchiveDialog Then Return False
+                             CType(f, RenameArchiveDialog).txtNewName.Text = "renamed"
+                             CType(f, RenameArchiveDialog).bOk.PerformClick()
+                             Return True
+                         End Function
+            main.MenuFileRename.PerformClick()
+            Assert.True(Exists(dir & "\renamed.zip") And Not Exists(archive))
+            main.Dispose()
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub FavouriteFolderIsAddedListedAndDeleted()
         Dim dir As String = OpenTests.MakeTree()
         OpenTests.MakeZip(dir)

@@ -131,14 +131,20 @@ Public Class ToolsTests
         GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main.ArchiveFilesList, {EventArgs.Empty})
     End Sub
 
+    ' An xdg-open first on the PATH that adds each name it is given to dir\opened; returns the PATH before.
+    Friend Shared Function FakeXdgOpen(ByVal dir As String) As String
+        IO.File.WriteAllText(Native(dir & "\xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" >> """ & Native(dir) & "/opened""" & vbLf)
+        Run("chmod", "+x xdg-open", dir)
+        Dim path As String = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", Native(dir) & ":" & path)
+        Return path
+    End Function
+
     <Fact>
     Public Sub FileOfTheListIsExtractedAndHandedToTheDefaultProgram()
         Dim dir As String = OpenTests.MakeTree()
         Dim archive As String = OpenTests.MakeZip(dir, "pw")
-        IO.File.WriteAllText(Native(dir & "\xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" > """ & Native(dir) & "/opened""" & vbLf)
-        Run("chmod", "+x xdg-open", dir)
-        Dim path As String = Environment.GetEnvironmentVariable("PATH")
-        Environment.SetEnvironmentVariable("PATH", Native(dir) & ":" & path)
+        Dim path As String = FakeXdgOpen(dir)
         Try
             Using boxes As New CreateTests.Dialogs
                 Dim main As New frmMain
