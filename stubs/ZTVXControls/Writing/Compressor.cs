@@ -13,7 +13,7 @@ namespace ZTVXControls
 
     public abstract class Compressor : Control
     {
-        protected const int E_FILENOTFOUND = 25192, E_NOTHINGTODO = 25268, E_UNKNMETH = 25326, E_UNKNTYPE = 25327, E_UNKNOWN = 25355;
+        protected const int E_FILENOTFOUND = (int)ztvErrorCodes.E_FILENOTFOUND, E_NOTHINGTODO = (int)ztvErrorCodes.E_NOTHINGTODO, E_UNKNMETH = (int)ztvErrorCodes.E_UNKNMETH, E_UNKNTYPE = (int)ztvErrorCodes.E_UNKNTYPE, E_UNKNOWN = (int)ztvErrorCodes.E_UNKNOWN;
         private readonly Strings fileSpec = new Strings(), excludeSpec = new Strings();
         private readonly bool[] attr = { true, true, true, true, true, true, true, true, true }, attrEx = new bool[9];
 
