@@ -13,6 +13,7 @@ namespace ZTVXControls
     using System.Text.RegularExpressions;
     using System.Xml;
     using System.Xml.Linq;
+    using ICSharpCode.SharpZipLib.GZip;
     using ICSharpCode.SharpZipLib.Zip;
     using SharpCompress.Readers;
     using ReaderOptions = SharpCompress.Readers.ReaderOptions;
@@ -56,7 +57,7 @@ namespace ZTVXControls
             if (head.StartsWith("PK\x03\x04") || head.StartsWith("PK\x05\x06") || head.StartsWith("PK\x07\x08")) return ext == ".jar" ? ztvArcType.atJar : ztvArcType.atZip;
             if (head.StartsWith("Rar!\x1a\x07")) return ztvArcType.atRar;
             if (head.StartsWith("MSCF")) return ztvArcType.atCab;
-            if (n > 1 && b[0] == 0x1f && b[1] == 0x8b) return ztvArcType.atGZip;
+            if (n > 1 && b[0] == GZipConstants.ID1 && b[1] == GZipConstants.ID2) return ztvArcType.atGZip;
             if (n > 1 && b[0] == 0x60 && b[1] == 0xea) return ztvArcType.atArj;
             if (n > 13 && head.Substring(7, 7) == "**ACE**") return ztvArcType.atAce;
             if (n > 6 && Regex.IsMatch(head.Substring(2, 5), @"^-l[hz][0-9a-z ]-$")) return ext == ".lzh" ? ztvArcType.atLzh : ztvArcType.atLha;

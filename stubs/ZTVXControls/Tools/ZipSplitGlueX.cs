@@ -8,6 +8,7 @@ namespace ZTVXControls.Tools
     using System.IO;
     using System.Runtime.InteropServices;
     using System.Text.RegularExpressions;
+    using ICSharpCode.SharpZipLib.Zip;
     using ZTVXSuite;
 
     [Guid("29FFCDD5-17AA-443D-BA69-BAE29D056DB7")]
@@ -32,9 +33,9 @@ namespace ZTVXControls.Tools
 
         private static int EndRecord(byte[] s)
         {
-            for (int at = s.Length - 22; at >= 0 && at >= s.Length - 22 - 65535; at--)
+            for (int at = s.Length - ZipConstants.EndOfCentralRecordBaseSize; at >= 0 && at >= s.Length - ZipConstants.EndOfCentralRecordBaseSize - 65535; at--)
             {
-                if (BitConverter.ToUInt32(s, at) == 0x06054b50)
+                if (BitConverter.ToUInt32(s, at) == ZipConstants.EndOfCentralDirectorySignature)
                 {
                     return at;
                 }
@@ -98,7 +99,7 @@ namespace ZTVXControls.Tools
                         s.Write(part, 0, part.Length);
                     }
                     byte[] z = s.ToArray();
-                    int skip = BitConverter.ToUInt32(z, 0) == 0x08074b50 ? 4 : 0;
+                    int skip = BitConverter.ToUInt32(z, 0) == ZipConstants.SpanningSignature ? 4 : 0;
                     if (parts.Count > 1 || skip > 0)
                     {
                         eocd += (int)starts[parts.Count - 1];
@@ -108,7 +109,7 @@ namespace ZTVXControls.Tools
                         {
                             BitConverter.GetBytes(absolute(BitConverter.ToUInt16(z, at + 34), (int)BitConverter.ToUInt32(z, at + 42))).CopyTo(z, at + 42);
                             BitConverter.GetBytes((ushort)0).CopyTo(z, at + 34);
-                            at += 46 + BitConverter.ToUInt16(z, at + 28) + BitConverter.ToUInt16(z, at + 30) + BitConverter.ToUInt16(z, at + 32);
+                            at += ZipConstants.CentralHeaderBaseSize + BitConverter.ToUInt16(z, at + 28) + BitConverter.ToUInt16(z, at + 30) + BitConverter.ToUInt16(z, at + 32);
                         }
                         BitConverter.GetBytes(absolute(BitConverter.ToUInt16(z, eocd + 6), (int)BitConverter.ToUInt32(z, eocd + 16))).CopyTo(z, eocd + 16);
                         BitConverter.GetBytes(0).CopyTo(z, eocd + 4);

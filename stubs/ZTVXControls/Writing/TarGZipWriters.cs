@@ -24,7 +24,7 @@ namespace ZTVXControls
             {
                 f.Read(magic, 0, 2);
             }
-            return magic[0] == 0x1f && magic[1] == 0x8b ? new GZipInputStream(File.OpenRead(archive)) : (Stream)File.OpenRead(archive);
+            return magic[0] == GZipConstants.ID1 && magic[1] == GZipConstants.ID2 ? new GZipInputStream(File.OpenRead(archive)) : (Stream)File.OpenRead(archive);
         }
 
         protected override List<Item> Read(string archive)
@@ -96,7 +96,7 @@ namespace ZTVXControls
         {
             List<Member> members = new List<Member>();
             int pos = 0;
-            while (pos + 18 <= data.Length && data[pos] == 0x1f && data[pos + 1] == 0x8b)
+            while (pos + 18 <= data.Length && data[pos] == GZipConstants.ID1 && data[pos + 1] == GZipConstants.ID2)
             {
                 Member m = new Member { Start = pos, Date = new DateTime(1970, 1, 1, 0, 0, 0, DateTimeKind.Utc).AddSeconds(BitConverter.ToUInt32(data, pos + 4)).ToLocalTime() };
                 int flags = data[pos + 3];
@@ -165,7 +165,7 @@ namespace ZTVXControls
         private void WriteMember(Stream fs, Item item)
         {
             byte[] name = Encoding.UTF8.GetBytes(item.Name);
-            fs.Write(new byte[] { 0x1f, 0x8b, 8, 8 }, 0, 4);
+            fs.Write(new byte[] { GZipConstants.ID1, GZipConstants.ID2, 8, 8 }, 0, 4);
             fs.Write(BitConverter.GetBytes((uint)(item.Date.ToUniversalTime() - new DateTime(1970, 1, 1, 0, 0, 0, DateTimeKind.Utc)).TotalSeconds), 0, 4);
             fs.Write(new byte[] { 0, 3 }, 0, 2);
             fs.Write(name, 0, name.Length);

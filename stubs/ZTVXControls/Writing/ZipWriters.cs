@@ -149,10 +149,10 @@ namespace ZTVXControls
                 return;
             }
             byte[] s = new byte[z.Length + 4];
-            BitConverter.GetBytes(0x08074b50).CopyTo(s, 0);
+            BitConverter.GetBytes(ZipConstants.SpanningSignature).CopyTo(s, 0);
             z.CopyTo(s, 4);
-            int eocd = s.Length - 22;
-            while (BitConverter.ToUInt32(s, eocd) != 0x06054b50)
+            int eocd = s.Length - ZipConstants.EndOfCentralRecordBaseSize;
+            while (BitConverter.ToUInt32(s, eocd) != ZipConstants.EndOfCentralDirectorySignature)
             {
                 eocd--;
             }
@@ -171,7 +171,7 @@ namespace ZTVXControls
                 BitConverter.GetBytes((ushort)disk(lh)).CopyTo(s, at + 34);
                 BitConverter.GetBytes((uint)rel(lh)).CopyTo(s, at + 42);
                 last += disk(at) == cuts.Count ? 1 : 0;
-                at += 46 + BitConverter.ToUInt16(s, (int)at + 28) + BitConverter.ToUInt16(s, (int)at + 30) + BitConverter.ToUInt16(s, (int)at + 32);
+                at += ZipConstants.CentralHeaderBaseSize + BitConverter.ToUInt16(s, (int)at + 28) + BitConverter.ToUInt16(s, (int)at + 30) + BitConverter.ToUInt16(s, (int)at + 32);
             }
             BitConverter.GetBytes((ushort)cuts.Count).CopyTo(s, eocd + 4);
             BitConverter.GetBytes((ushort)disk(cd)).CopyTo(s, eocd + 6);
