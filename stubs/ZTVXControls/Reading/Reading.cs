@@ -100,9 +100,8 @@ namespace ZTVXControls
         {
             using (ZipFile zip = new ZipFile(File.OpenRead(path)))
             {
-                foreach (ZipEntry z in zip)
+                foreach (ZipEntry ze in zip)
                 {
-                    ZipEntry ze = z;
                     each(new Entry
                     {
                         Name = ze.Name.Replace('/', '\\').TrimEnd('\\'),
