@@ -101,7 +101,7 @@ Public Class CreateTests
         Dim dir As String = OpenTests.MakeTree()
         Dim path As String = NewArchive(dir, "zip")
         ModuleGUI.ActiveArchive.PasswordProperty = "pw"
-        ModuleGUI.ActiveArchive.EncryptionTypeProperty = 3
+        ModuleGUI.ActiveArchive.EncryptionTypeProperty = ZTVXSuite.ztvEncryptionMethod.emAES2_256
         Using boxes As New Dialogs
             ModuleGUI.ActiveArchive.Archivate(Files(dir & "\src\*.*", dir & "\src\docs\b.txt"))
             Assert.Equal({Summary(2, 0)}, boxes.Texts.ToArray())
@@ -122,7 +122,7 @@ Public Class CreateTests
         random.NextBytes(noise)
         IO.File.WriteAllBytes(dir.Replace("\", "/") & "/src/noise.bin", noise)
         Dim path As String = NewArchive(dir, "zip")
-        ModuleGUI.ActiveArchive.SplitProperty.PartTypeProperty = 8
+        ModuleGUI.ActiveArchive.SplitProperty.PartTypeProperty = ZTVXSuite.ztvPartType.ptOtherSize
         ModuleGUI.ActiveArchive.SplitProperty.PartSizeProperty = 1
         Using New Dialogs
             ModuleGUI.ActiveArchive.Archivate(Files(dir & "\src\*.*"))
@@ -183,7 +183,7 @@ Public Class CreateTests
         Dim source As String = OpenTests.MakeZip(dir)
         Dim encryption As New _ArchiveEncryption
         Using boxes As New Dialogs
-            encryption.Encryption(dir & "\a.lse", source, 3, "pw")
+            encryption.Encryption(dir & "\a.lse", source, ZTVXSuite.ztvEncryptionMethod.emAES2_256, "pw")
             Assert.Equal({"Files Encrypted:  1"}, boxes.Texts.ToArray())
         End Using
         Using lse As New ZipFile(dir.Replace("\", "/") & "/a.lse")

@@ -67,7 +67,7 @@ Public Class ExtractTests
         Dim codes As New List(Of Long)
         AddHandler d.OnError, Sub(name As String, msg As String, volume As String, code As Long) codes.Add(code)
         Extract(d, archive, dir & "\bad\")
-        Assert.Equal({26517L, 26517L, 26517L}, codes.ToArray())
+        Assert.Equal({CLng(ZTVXSuite.ztvErrorCodes.M_INVALIDPW), CLng(ZTVXSuite.ztvErrorCodes.M_INVALIDPW), CLng(ZTVXSuite.ztvErrorCodes.M_INVALIDPW)}, codes.ToArray())
         Assert.False(IO.File.Exists(dir & "\bad\a.txt"))
         answer = "secret"
         Extract(d, archive, dir & "\good\")

@@ -54,7 +54,7 @@ Public Class ToolsTests
         ModuleGUI.ActiveArchive.ArchiveNameProperty = dir & "\" & name
         ModuleGUI.ActiveArchive.ArchiveTypeProperty = "zip"
         If split Then
-            ModuleGUI.ActiveArchive.SplitProperty.PartTypeProperty = 8
+            ModuleGUI.ActiveArchive.SplitProperty.PartTypeProperty = ZTVXSuite.ztvPartType.ptOtherSize
             ModuleGUI.ActiveArchive.SplitProperty.PartSizeProperty = 1
         End If
         Dim files As New FileArray
