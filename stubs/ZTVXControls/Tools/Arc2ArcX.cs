@@ -116,7 +116,7 @@ namespace ZTVXControls.Tools
                             count++;
                             ev?.OnCompressEnd(files[i], true);
                         }
-                        ev?.OnProgress((short)100, (short)((i + 1) * 100 / files.Count));
+                        ev?.OnProgress(100, (short)((i + 1) * 100 / files.Count));
                     }
                 }
                 if (type == ztvOutArcType.tyCab)
