@@ -1,4 +1,4 @@
 using System.Reflection;
 
-[assembly: AssemblyTitle("Interop.AlmeFen")]
+[assembly: AssemblyTitle("Interop.ZTVXSuite")]
 [assembly: AssemblyVersion("4.0.0.0")]

@@ -2,7 +2,7 @@ namespace ZTVXSuite {
     
     
     /// <summary>
-    /// The sink helper for AlmeFen.IZipSplitGlueXEvents event interface.
+    /// The sink helper for ZTVXSuite.IZipSplitGlueXEvents event interface.
     /// </summary>
     [System.Runtime.InteropServices.TypeLibTypeAttribute(System.Runtime.InteropServices.TypeLibTypeFlags.FHidden)]
     [System.Runtime.InteropServices.ClassInterfaceAttribute(System.Runtime.InteropServices.ClassInterfaceType.None)]
