@@ -9,13 +9,13 @@ namespace ZTVXSuite
     public interface IArchiveEditorXEvents
     {
         [DispId(1)]
-        void OnError(string a, string b, string c, int d);
+        void OnError(string FileName, string ExtendedMsg, string VolumeID, int ECode);
         [DispId(2)]
-        void OnGetCompressedFileName(string a);
+        void OnGetCompressedFileName(string FileName);
         [DispId(3)]
-        void OnBatchSkipFile(string a, string b, int c, ref bool d);
+        void OnBatchSkipFile(string OldFileName, string NewFileName, int Index, ref bool SkipChange);
         [DispId(4)]
-        void OnElapsedTime(float a);
+        void OnElapsedTime(float ElapsedTime);
     }
 
     [Guid("AD6523FE-5884-4842-8DD3-020EFD31945F")]
@@ -24,15 +24,15 @@ namespace ZTVXSuite
     public interface IFileScanXEvents
     {
         [DispId(1)]
-        void OnRootDirChange(string a);
+        void OnRootDirChange(string Dir);
         [DispId(2)]
-        void OnRecurseDir(string a);
+        void OnRecurseDir(string Directory);
         [DispId(3)]
-        void OnScanFile(string a, int b, string c);
+        void OnScanFile(string FileName, int FilesCount, string FilesSize);
         [DispId(4)]
-        void OnFinished(int a, string b);
+        void OnFinished(int FilesCount, string FilesSize);
         [DispId(5)]
-        void OnListFoundFiles(string a, string b, string c, System.DateTime d, string e);
+        void OnListFoundFiles(string FileName, string Attr, string Size, System.DateTime DateTime, string FullPath);
         [DispId(6)]
         void OnListBegin();
         [DispId(7)]
@@ -123,13 +123,13 @@ namespace ZTVXSuite
     public interface IZipKeyXEvents
     {
         [DispId(1)]
-        void OnBegin(string a, int b, ref bool c);
+        void OnBegin(string FileName, int Count, ref bool Extract);
         [DispId(2)]
         void OnChange(string a, int b, int c);
         [DispId(3)]
-        void OnEnd(string a, bool b);
+        void OnEnd(string FileName, bool CRC_PASS);
         [DispId(4)]
-        void OnError(string a, string b, string c, int d);
+        void OnError(string FileName, string ExtendedMsg, string VolumeID, int ECode);
         [DispId(5)]
         void OnFound(string a, string b);
         [DispId(6)]
@@ -137,19 +137,19 @@ namespace ZTVXSuite
         [DispId(7)]
         void OnDeactivate();
         [DispId(8)]
-        void OnNextVolume(ref string a, int b, bool c, ref bool d);
+        void OnNextVolume(ref string VolumeName, int VolumeID, bool fExists, ref bool Cancel);
         [DispId(9)]
-        void OnGetZipFirstDisk(ref bool a);
+        void OnGetZipFirstDisk(ref bool Cancel);
         [DispId(10)]
-        void OnGetZipNextDisk(string a, ref bool b);
+        void OnGetZipNextDisk(string VolumeName, ref bool Cancel);
         [DispId(11)]
-        void OnGetZipLastDisk(ref bool a);
+        void OnGetZipLastDisk(ref bool Cancel);
         [DispId(12)]
-        void OnProgress(short a, short b);
+        void OnProgress(short ProgressByFile, short ProgressByArchive);
         [DispId(13)]
-        void OnElapsedTime(float a);
+        void OnElapsedTime(float ElapsedTime);
         [DispId(14)]
-        void OnCorruptZipHeader(short a, ref bool b);
+        void OnCorruptZipHeader(short HeadFlags, ref bool Cancel);
     }
 
     [Guid("56F998E8-9A6A-5D3F-9D31-793C2F3F85AE")]

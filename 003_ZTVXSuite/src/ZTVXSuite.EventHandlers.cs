@@ -31,11 +31,11 @@ namespace ZTVXSuite
     public delegate void IArc2ArcXEvents_OnRemoveTempfileEventHandler(string FileName);
 
     [ComVisible(false)]
-    public delegate void IArchiveEditorXEvents_OnBatchSkipFileEventHandler(string a, string b, int c, ref bool d);
+    public delegate void IArchiveEditorXEvents_OnBatchSkipFileEventHandler(string OldFileName, string NewFileName, int Index, ref bool SkipChange);
     [ComVisible(false)]
-    public delegate void IArchiveEditorXEvents_OnErrorEventHandler(string a, string b, string c, int d);
+    public delegate void IArchiveEditorXEvents_OnErrorEventHandler(string FileName, string ExtendedMsg, string VolumeID, int ECode);
     [ComVisible(false)]
-    public delegate void IArchiveEditorXEvents_OnGetCompressedFileNameEventHandler(string a);
+    public delegate void IArchiveEditorXEvents_OnGetCompressedFileNameEventHandler(string FileName);
 
     [ComVisible(false)]
     public delegate void IArchiveSplitterXEvents_OnErrorEventHandler(string FileName, string ExtendedMsg, string VolumeID, int ECode);
@@ -70,15 +70,15 @@ namespace ZTVXSuite
     public delegate void IBlakHoleXEvents_OnTmpFileMoveBeginEventHandler(string Archive, string TempFileName, ref bool Cancel);
 
     [ComVisible(false)]
-    public delegate void IFileScanXEvents_OnFinishedEventHandler(int a, string b);
+    public delegate void IFileScanXEvents_OnFinishedEventHandler(int FilesCount, string FilesSize);
     [ComVisible(false)]
-    public delegate void IFileScanXEvents_OnListFoundFilesEventHandler(string a, string b, string c, System.DateTime d, string e);
+    public delegate void IFileScanXEvents_OnListFoundFilesEventHandler(string FileName, string Attr, string Size, System.DateTime DateTime, string FullPath);
     [ComVisible(false)]
-    public delegate void IFileScanXEvents_OnRecurseDirEventHandler(string a);
+    public delegate void IFileScanXEvents_OnRecurseDirEventHandler(string Directory);
     [ComVisible(false)]
-    public delegate void IFileScanXEvents_OnRootDirChangeEventHandler(string a);
+    public delegate void IFileScanXEvents_OnRootDirChangeEventHandler(string Dir);
     [ComVisible(false)]
-    public delegate void IFileScanXEvents_OnScanFileEventHandler(string a, int b, string c);
+    public delegate void IFileScanXEvents_OnScanFileEventHandler(string FileName, int FilesCount, string FilesSize);
 
     [ComVisible(false)]
     public delegate void IFindFileXEvents_OnChangeDirEventHandler(string Dir);
@@ -508,31 +508,31 @@ namespace ZTVXSuite
     [ComVisible(false)]
     public delegate void IZipKeyXEvents_OnActivateEventHandler();
     [ComVisible(false)]
-    public delegate void IZipKeyXEvents_OnBeginEventHandler(string a, int b, ref bool c);
+    public delegate void IZipKeyXEvents_OnBeginEventHandler(string FileName, int Count, ref bool Extract);
     [ComVisible(false)]
     public delegate void IZipKeyXEvents_OnChangeEventHandler(string a, int b, int c);
     [ComVisible(false)]
-    public delegate void IZipKeyXEvents_OnCorruptZipHeaderEventHandler(short a, ref bool b);
+    public delegate void IZipKeyXEvents_OnCorruptZipHeaderEventHandler(short HeadFlags, ref bool Cancel);
     [ComVisible(false)]
     public delegate void IZipKeyXEvents_OnDeactivateEventHandler();
     [ComVisible(false)]
-    public delegate void IZipKeyXEvents_OnElapsedTimeEventHandler(float a);
+    public delegate void IZipKeyXEvents_OnElapsedTimeEventHandler(float ElapsedTime);
     [ComVisible(false)]
-    public delegate void IZipKeyXEvents_OnEndEventHandler(string a, bool b);
+    public delegate void IZipKeyXEvents_OnEndEventHandler(string FileName, bool CRC_PASS);
     [ComVisible(false)]
-    public delegate void IZipKeyXEvents_OnErrorEventHandler(string a, string b, string c, int d);
+    public delegate void IZipKeyXEvents_OnErrorEventHandler(string FileName, string ExtendedMsg, string VolumeID, int ECode);
     [ComVisible(false)]
     public delegate void IZipKeyXEvents_OnFoundEventHandler(string a, string b);
     [ComVisible(false)]
-    public delegate void IZipKeyXEvents_OnGetZipFirstDiskEventHandler(ref bool a);
+    public delegate void IZipKeyXEvents_OnGetZipFirstDiskEventHandler(ref bool Cancel);
     [ComVisible(false)]
-    public delegate void IZipKeyXEvents_OnGetZipLastDiskEventHandler(ref bool a);
+    public delegate void IZipKeyXEvents_OnGetZipLastDiskEventHandler(ref bool Cancel);
     [ComVisible(false)]
-    public delegate void IZipKeyXEvents_OnGetZipNextDiskEventHandler(string a, ref bool b);
+    public delegate void IZipKeyXEvents_OnGetZipNextDiskEventHandler(string VolumeName, ref bool Cancel);
     [ComVisible(false)]
-    public delegate void IZipKeyXEvents_OnNextVolumeEventHandler(ref string a, int b, bool c, ref bool d);
+    public delegate void IZipKeyXEvents_OnNextVolumeEventHandler(ref string VolumeName, int VolumeID, bool fExists, ref bool Cancel);
     [ComVisible(false)]
-    public delegate void IZipKeyXEvents_OnProgressEventHandler(short a, short b);
+    public delegate void IZipKeyXEvents_OnProgressEventHandler(short ProgressByFile, short ProgressByArchive);
 
     [ComVisible(false)]
     public delegate void IZipRunXEvents_OnErrorEventHandler(string FileName, string ExtendedMsg, string VolumeID, int ECode);
