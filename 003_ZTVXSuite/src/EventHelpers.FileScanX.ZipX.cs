@@ -17,44 +17,44 @@ namespace ZTVXSuite
     {
 
         
-        public void OnRootDirChange (string a)
+        public void OnRootDirChange (string Dir)
         {
             // Returns at once when no delegate is set. Most calls reach sinks that were added for
             // other events.
             if (m_OnRootDirChangeDelegate != null)
-                m_OnRootDirChangeDelegate((string)(a));
+                m_OnRootDirChangeDelegate((string)(Dir));
         }
         
         public IFileScanXEvents_OnRootDirChangeEventHandler m_OnRootDirChangeDelegate;
         
-        public void OnRecurseDir (string a)
+        public void OnRecurseDir (string Directory)
         {
             if (m_OnRecurseDirDelegate != null)
-                m_OnRecurseDirDelegate((string)(a));
+                m_OnRecurseDirDelegate((string)(Directory));
         }
         
         public IFileScanXEvents_OnRecurseDirEventHandler m_OnRecurseDirDelegate;
         
-        public void OnScanFile (string a, int b, string c)
+        public void OnScanFile (string FileName, int FilesCount, string FilesSize)
         {
             if (m_OnScanFileDelegate != null)
-                m_OnScanFileDelegate((string)(a), (int)(b), (string)(c));
+                m_OnScanFileDelegate((string)(FileName), (int)(FilesCount), (string)(FilesSize));
         }
         
         public IFileScanXEvents_OnScanFileEventHandler m_OnScanFileDelegate;
         
-        public void OnFinished (int a, string b)
+        public void OnFinished (int FilesCount, string FilesSize)
         {
             if (m_OnFinishedDelegate != null)
-                m_OnFinishedDelegate((int)(a), (string)(b));
+                m_OnFinishedDelegate((int)(FilesCount), (string)(FilesSize));
         }
         
         public IFileScanXEvents_OnFinishedEventHandler m_OnFinishedDelegate;
         
-        public void OnListFoundFiles (string a, string b, string c, System.DateTime d, string e)
+        public void OnListFoundFiles (string FileName, string Attr, string Size, System.DateTime DateTime, string FullPath)
         {
             if (m_OnListFoundFilesDelegate != null)
-                m_OnListFoundFilesDelegate((string)(a), (string)(b), (string)(c), (System.DateTime)(d), (string)(e));
+                m_OnListFoundFilesDelegate((string)(FileName), (string)(Attr), (string)(Size), (System.DateTime)(DateTime), (string)(FullPath));
         }
         
         public IFileScanXEvents_OnListFoundFilesEventHandler m_OnListFoundFilesDelegate;

@@ -33,19 +33,19 @@ namespace ZTVXSuite
             m_OnElapsedTimeDelegate = null;
         }
         
-        public void OnError(string a, string b, string c, int d)
+        public void OnError(string FileName, string ExtendedMsg, string VolumeID, int ECode)
         {
             if (m_OnErrorDelegate != null)
             {
-                m_OnErrorDelegate(a, b, c, d);
+                m_OnErrorDelegate(FileName, ExtendedMsg, VolumeID, ECode);
             }
         }
 
-        public void OnGetCompressedFileName(string a)
+        public void OnGetCompressedFileName(string FileName)
         {
             if (m_OnGetCompressedFileNameDelegate != null)
             {
-                m_OnGetCompressedFileNameDelegate(a);
+                m_OnGetCompressedFileNameDelegate(FileName);
             }
         }
 
@@ -53,19 +53,19 @@ namespace ZTVXSuite
         /// The ref flag passes through the delegate, so a handler's change reaches the COM caller;
         /// with no handler the flag returns unchanged.
         /// </summary>
-        public void OnBatchSkipFile(string a, string b, int c, ref bool d)
+        public void OnBatchSkipFile(string OldFileName, string NewFileName, int Index, ref bool SkipChange)
         {
             if (m_OnBatchSkipFileDelegate != null)
             {
-                m_OnBatchSkipFileDelegate(a, b, c, ref d);
+                m_OnBatchSkipFileDelegate(OldFileName, NewFileName, Index, ref SkipChange);
             }
         }
 
-        public void OnElapsedTime(float a)
+        public void OnElapsedTime(float ElapsedTime)
         {
             if (m_OnElapsedTimeDelegate != null)
             {
-                m_OnElapsedTimeDelegate(a);
+                m_OnElapsedTimeDelegate(ElapsedTime);
             }
         }
     }

@@ -56,72 +56,72 @@ namespace ZTVXSuite {
         
         /// <summary>
         /// The ref argument carries the handler's answer back to the component. With no delegate
-        /// set, b returns exactly as it arrived.
+        /// set, WriteToFile returns exactly as it arrived.
         /// </summary>
-        public void OnNonWriteableArchive(string a, ref bool b) {
+        public void OnNonWriteableArchive(string ArchiveFile, ref bool WriteToFile) {
             // Invoking a null delegate would throw NullReferenceException inside the event call.
             // This check makes an unset handler a silent no-op, and every event method here uses
             // the same check.
             if ((this.m_OnNonWriteableArchiveDelegate != null)) {
-                this.m_OnNonWriteableArchiveDelegate(a, ref b);
+                this.m_OnNonWriteableArchiveDelegate(ArchiveFile, ref WriteToFile);
             }
         }
         
-        public void OnProgress(short a, short b) {
+        public void OnProgress(short ProgressByFile, short ProgressByArchive) {
             if ((this.m_OnProgressDelegate != null)) {
-                this.m_OnProgressDelegate(a, b);
+                this.m_OnProgressDelegate(ProgressByFile, ProgressByArchive);
             }
         }
         
-        public void OnBegin(string a, int b, ref bool c) {
+        public void OnBegin(string FileName, int Count, ref bool Extract) {
             if ((this.m_OnBeginDelegate != null)) {
-                this.m_OnBeginDelegate(a, b, ref c);
+                this.m_OnBeginDelegate(FileName, Count, ref Extract);
             }
         }
         
-        public void OnEnd(string a, bool b) {
+        public void OnEnd(string FileName, bool CRC_PASS) {
             if ((this.m_OnEndDelegate != null)) {
-                this.m_OnEndDelegate(a, b);
+                this.m_OnEndDelegate(FileName, CRC_PASS);
             }
         }
         
-        public void OnDeleteFile(string a, int b, int c) {
+        public void OnDeleteFile(string FileName, int Count, int MaxCount) {
             if ((this.m_OnDeleteFileDelegate != null)) {
-                this.m_OnDeleteFileDelegate(a, b, c);
+                this.m_OnDeleteFileDelegate(FileName, Count, MaxCount);
             }
         }
         
-        public void OnError(string a, string b, string c, int d) {
+        public void OnError(string FileName, string ExtendedMsg, string VolumeID, int ECode) {
             if ((this.m_OnErrorDelegate != null)) {
-                this.m_OnErrorDelegate(a, b, c, d);
+                this.m_OnErrorDelegate(FileName, ExtendedMsg, VolumeID, ECode);
             }
         }
         
-        public void OnRecurseDir(string a) {
+        public void OnRecurseDir(string Directory) {
             if ((this.m_OnRecurseDirDelegate != null)) {
-                this.m_OnRecurseDirDelegate(a);
+                this.m_OnRecurseDirDelegate(Directory);
             }
         }
         
-        public void OnRead(int a, int b) {
+        public void OnRead(int Offset, int Filenum) {
             if ((this.m_OnReadDelegate != null)) {
-                this.m_OnReadDelegate(a, b);
+                this.m_OnReadDelegate(Offset, Filenum);
             }
         }
         
         /// <summary>
-        /// Both b and c go back to the component, so a handler can supply a new name in b as well
-        /// as set the flag in c.
+        /// Both NewFileName and Rename go back to the component, so a handler can supply a new name in NewFileName as well
+        /// as set the flag in Rename.
         /// </summary>
-        public void OnRenameDupeFile(string a, ref string b, ref bool c) {
+        public void OnRenameDupeFile(string FileName, ref string NewFileName, ref bool Rename) {
             if ((this.m_OnRenameDupeFileDelegate != null)) {
-                this.m_OnRenameDupeFileDelegate(a, ref b, ref c);
+                this.m_OnRenameDupeFileDelegate(FileName, ref NewFileName, ref Rename);
             }
         }
         
-        public void OnTmpFileMoveBegin(string a, string b, ref bool c) {
+        public void OnTmpFileMoveBegin(string Archive, string TempFileName, ref bool Cancel) {
             if ((this.m_OnTmpFileMoveBeginDelegate != null)) {
-                this.m_OnTmpFileMoveBeginDelegate(a, b, ref c);
+                this.m_OnTmpFileMoveBeginDelegate(Archive, TempFileName, ref Cancel);
             }
         }
         
@@ -131,9 +131,9 @@ namespace ZTVXSuite {
             }
         }
         
-        public void OnTmpFileProgress(short a, short b) {
+        public void OnTmpFileProgress(short ProgressByFile, short ProgressByArchive) {
             if ((this.m_OnTmpFileProgressDelegate != null)) {
-                this.m_OnTmpFileProgressDelegate(a, b);
+                this.m_OnTmpFileProgressDelegate(ProgressByFile, ProgressByArchive);
             }
         }
         
@@ -149,31 +149,31 @@ namespace ZTVXSuite {
             }
         }
         
-        public void OnElapsedTime(float a) {
+        public void OnElapsedTime(float ElapsedTime) {
             if ((this.m_OnElapsedTimeDelegate != null)) {
-                this.m_OnElapsedTimeDelegate(a);
+                this.m_OnElapsedTimeDelegate(ElapsedTime);
             }
         }
         
         /// <summary>
-        /// Only i goes back to the component; the other eight values are inputs. Without a handler,
-        /// i keeps the caller's value.
+        /// Only Replace goes back to the component; the other eight values are inputs. Without a handler,
+        /// Replace keeps the caller's value.
         /// </summary>
-        public void OnReplaceFile(string a, string b, System.DateTime c, System.DateTime d, string e, string f, int g, int h, ref bool i) {
+        public void OnReplaceFile(string FileName, string NewFileName, System.DateTime OldDate, System.DateTime NewDate, string FileSize, string NewFileSize, int Attr, int NewAttr, ref bool Replace) {
             if ((this.m_OnReplaceFileDelegate != null)) {
-                this.m_OnReplaceFileDelegate(a, b, c, d, e, f, g, h, ref i);
+                this.m_OnReplaceFileDelegate(FileName, NewFileName, OldDate, NewDate, FileSize, NewFileSize, Attr, NewAttr, ref Replace);
             }
         }
         
-        public void OnFileScanStatus(string a, int b, string c) {
+        public void OnFileScanStatus(string FileName, int FilesCount, string FilesSize) {
             if ((this.m_OnFileScanStatusDelegate != null)) {
-                this.m_OnFileScanStatusDelegate(a, b, c);
+                this.m_OnFileScanStatusDelegate(FileName, FilesCount, FilesSize);
             }
         }
         
-        public void OnExcludeFile(string a) {
+        public void OnExcludeFile(string FileName) {
             if ((this.m_OnExcludeFileDelegate != null)) {
-                this.m_OnExcludeFileDelegate(a);
+                this.m_OnExcludeFileDelegate(FileName);
             }
         }
 

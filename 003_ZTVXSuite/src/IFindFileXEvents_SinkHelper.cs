@@ -72,27 +72,27 @@ namespace ZTVXSuite
             }
         }
 
-        public void OnChangeDir(string a)
+        public void OnChangeDir(string Dir)
         {
             if ((this.m_OnChangeDirDelegate != null))
             {
-                this.m_OnChangeDirDelegate(a);
+                this.m_OnChangeDirDelegate(Dir);
             }
         }
 
-        public void OnCurrentDir(string a)
+        public void OnCurrentDir(string Dir)
         {
             if ((this.m_OnCurrentDirDelegate != null))
             {
-                this.m_OnCurrentDirDelegate(a);
+                this.m_OnCurrentDirDelegate(Dir);
             }
         }
 
-        public void OnCurrentFile(string a)
+        public void OnCurrentFile(string FileName)
         {
             if ((this.m_OnCurrentFileDelegate != null))
             {
-                this.m_OnCurrentFileDelegate(a);
+                this.m_OnCurrentFileDelegate(FileName);
             }
         }
 
@@ -109,11 +109,11 @@ namespace ZTVXSuite
         /// it is what the COM caller reads when the call returns; with no handler it keeps the
         /// caller's value.
         /// </summary>
-        public void OnExtractBegin(string a, int b, ref bool c)
+        public void OnExtractBegin(string FileName, int Count, ref bool Extract)
         {
             if ((this.m_OnExtractBeginDelegate != null))
             {
-                this.m_OnExtractBeginDelegate(a, b, ref c);
+                this.m_OnExtractBeginDelegate(FileName, Count, ref Extract);
             }
         }
 
@@ -125,19 +125,19 @@ namespace ZTVXSuite
             }
         }
 
-        public void OnExtractEnd(string a, bool b)
+        public void OnExtractEnd(string FileName, bool CRC_PASS)
         {
             if ((this.m_OnExtractEndDelegate != null))
             {
-                this.m_OnExtractEndDelegate(a, b);
+                this.m_OnExtractEndDelegate(FileName, CRC_PASS);
             }
         }
 
-        public void OnError(string a, string b, string c, int d)
+        public void OnError(string FileName, string ExtendedMsg, string VolumeID, int ECode)
         {
             if ((this.m_OnErrorDelegate != null))
             {
-                this.m_OnErrorDelegate(a, b, c, d);
+                this.m_OnErrorDelegate(FileName, ExtendedMsg, VolumeID, ECode);
             }
         }
 
@@ -149,11 +149,11 @@ namespace ZTVXSuite
             }
         }
 
-        public void OnCurrentArchive(string a)
+        public void OnCurrentArchive(string ArchiveFile)
         {
             if ((this.m_OnCurrentArchiveDelegate != null))
             {
-                this.m_OnCurrentArchiveDelegate(a);
+                this.m_OnCurrentArchiveDelegate(ArchiveFile);
             }
         }
 
@@ -161,11 +161,11 @@ namespace ZTVXSuite
         /// Both the password string and the flag are ref parameters; if no handler is set, the
         /// caller gets its own values back unchanged, so it must supply usable defaults.
         /// </summary>
-        public void OnGetPassword(string a, ref string b, ref bool c)
+        public void OnGetPassword(string FileName, ref string Password, ref bool TryAgain)
         {
             if ((this.m_OnGetPasswordDelegate != null))
             {
-                this.m_OnGetPasswordDelegate(a, ref b, ref c);
+                this.m_OnGetPasswordDelegate(FileName, ref Password, ref TryAgain);
             }
         }
 
@@ -173,27 +173,27 @@ namespace ZTVXSuite
         /// As with the other disk prompts, the handler's write to the ref flag is the only answer
         /// the component receives.
         /// </summary>
-        public void OnGetZipFirstDisk(ref bool a)
+        public void OnGetZipFirstDisk(ref bool Cancel)
         {
             if ((this.m_OnGetZipFirstDiskDelegate != null))
             {
-                this.m_OnGetZipFirstDiskDelegate(ref a);
+                this.m_OnGetZipFirstDiskDelegate(ref Cancel);
             }
         }
 
-        public void OnGetZipNextDisk(string a, ref bool b)
+        public void OnGetZipNextDisk(string VolumeName, ref bool Cancel)
         {
             if ((this.m_OnGetZipNextDiskDelegate != null))
             {
-                this.m_OnGetZipNextDiskDelegate(a, ref b);
+                this.m_OnGetZipNextDiskDelegate(VolumeName, ref Cancel);
             }
         }
 
-        public void OnGetZipLastDisk(ref bool a)
+        public void OnGetZipLastDisk(ref bool Cancel)
         {
             if ((this.m_OnGetZipLastDiskDelegate != null))
             {
-                this.m_OnGetZipLastDiskDelegate(ref a);
+                this.m_OnGetZipLastDiskDelegate(ref Cancel);
             }
         }
 
@@ -201,19 +201,19 @@ namespace ZTVXSuite
         /// The two short values are passed on unscaled; their range and meaning come from the
         /// component.
         /// </summary>
-        public void OnProgress(short a, short b)
+        public void OnProgress(short ProgressByFile, short ProgressByArchive)
         {
             if ((this.m_OnProgressDelegate != null))
             {
-                this.m_OnProgressDelegate(a, b);
+                this.m_OnProgressDelegate(ProgressByFile, ProgressByArchive);
             }
         }
 
-        public void OnElapsedTime(float a)
+        public void OnElapsedTime(float ElapsedTime)
         {
             if ((this.m_OnElapsedTimeDelegate != null))
             {
-                this.m_OnElapsedTimeDelegate(a);
+                this.m_OnElapsedTimeDelegate(ElapsedTime);
             }
         }
 

@@ -72,19 +72,19 @@ namespace ZTVXSuite
         /// The ref flag goes to the handler and back, letting it change what the COM side does;
         /// with no handler the caller's value stays as passed.
         /// </summary>
-        public void OnNonWriteableArchive(string a, ref bool b)
+        public void OnNonWriteableArchive(string ArchiveFile, ref bool WriteToFile)
         {
             if (m_OnNonWriteableArchiveDelegate != null)
             {
-                m_OnNonWriteableArchiveDelegate(a, ref b);
+                m_OnNonWriteableArchiveDelegate(ArchiveFile, ref WriteToFile);
             }
         }
 
-        public void OnProgress(short a, short b)
+        public void OnProgress(short ProgressByFile, short ProgressByArchive)
         {
             if (m_OnProgressDelegate != null)
             {
-                m_OnProgressDelegate(a, b);
+                m_OnProgressDelegate(ProgressByFile, ProgressByArchive);
             }
         }
 
@@ -92,35 +92,35 @@ namespace ZTVXSuite
         /// The ref flag is the only way a handler can answer this event; without a handler it
         /// returns as the caller set it.
         /// </summary>
-        public void OnBegin(string a, int b, ref bool c)
+        public void OnBegin(string FileName, int Count, ref bool Extract)
         {
             if (m_OnBeginDelegate != null)
             {
-                m_OnBeginDelegate(a, b, ref c);
+                m_OnBeginDelegate(FileName, Count, ref Extract);
             }
         }
 
-        public void OnEnd(string a, bool b)
+        public void OnEnd(string FileName, bool CRC_PASS)
         {
             if (m_OnEndDelegate != null)
             {
-                m_OnEndDelegate(a, b);
+                m_OnEndDelegate(FileName, CRC_PASS);
             }
         }
 
-        public void OnError(string a, string b, string c, int d)
+        public void OnError(string FileName, string ExtendedMsg, string VolumeID, int ECode)
         {
             if (m_OnErrorDelegate != null)
             {
-                m_OnErrorDelegate(a, b, c, d);
+                m_OnErrorDelegate(FileName, ExtendedMsg, VolumeID, ECode);
             }
         }
 
-        public void OnRead(int a, int b)
+        public void OnRead(int Offset, int Filenum)
         {
             if (m_OnReadDelegate != null)
             {
-                m_OnReadDelegate(a, b);
+                m_OnReadDelegate(Offset, Filenum);
             }
         }
 
@@ -128,19 +128,19 @@ namespace ZTVXSuite
         /// The handler may change the overwrite mode through the ref parameter; with no handler the
         /// mode the COM side passed in is kept.
         /// </summary>
-        public void OnFileExists(string a, DateTime b, ref ztvOverwriteMode c)
+        public void OnFileExists(string FileName, DateTime FileDate, ref ztvOverwriteMode OverwriteMode)
         {
             if (m_OnFileExistsDelegate != null)
             {
-                m_OnFileExistsDelegate(a, b, ref c);
+                m_OnFileExistsDelegate(FileName, FileDate, ref OverwriteMode);
             }
         }
 
-        public void OnRecurseDir(string a)
+        public void OnRecurseDir(string Directory)
         {
             if (m_OnRecurseDirDelegate != null)
             {
-                m_OnRecurseDirDelegate(a);
+                m_OnRecurseDirDelegate(Directory);
             }
         }
 
@@ -163,35 +163,35 @@ namespace ZTVXSuite
             }
         }
 
-        public void OnElapsedTime(float a)
+        public void OnElapsedTime(float ElapsedTime)
         {
             if (m_OnElapsedTimeDelegate != null)
             {
-                m_OnElapsedTimeDelegate(a);
+                m_OnElapsedTimeDelegate(ElapsedTime);
             }
         }
 
-        public void OnDeleteFile(string a, int b, int c)
+        public void OnDeleteFile(string FileName, int Count, int MaxCount)
         {
             if (m_OnDeleteFileDelegate != null)
             {
-                m_OnDeleteFileDelegate(a, b, c);
+                m_OnDeleteFileDelegate(FileName, Count, MaxCount);
             }
         }
 
-        public void OnFileScanStatus(string a, int b, string c)
+        public void OnFileScanStatus(string FileName, int FilesCount, string FilesSize)
         {
             if (m_OnFileScanStatusDelegate != null)
             {
-                m_OnFileScanStatusDelegate(a, b, c);
+                m_OnFileScanStatusDelegate(FileName, FilesCount, FilesSize);
             }
         }
 
-        public void OnExcludeFile(string a)
+        public void OnExcludeFile(string FileName)
         {
             if (m_OnExcludeFileDelegate != null)
             {
-                m_OnExcludeFileDelegate(a);
+                m_OnExcludeFileDelegate(FileName);
             }
         }
     }

@@ -66,29 +66,29 @@ namespace ZTVXSuite {
         /// that is not there. A handler is read straight from its public field each time, so
         /// assigning the field takes effect on the next call.
         /// </summary>
-        public void OnError(string a, string b, string c, int d) {
+        public void OnError(string FileName, string ExtendedMsg, string VolumeID, int ECode) {
             if ((this.m_OnErrorDelegate != null)) {
-                this.m_OnErrorDelegate(a, b, c, d);
+                this.m_OnErrorDelegate(FileName, ExtendedMsg, VolumeID, ECode);
             }
             else {
             }
         }
         
-        public void OnTmpFileProgress(short a, short b) {
+        public void OnTmpFileProgress(short ProgressByFile, short ProgressByArchive) {
             if ((this.m_OnTmpFileProgressDelegate != null)) {
-                this.m_OnTmpFileProgressDelegate(a, b);
+                this.m_OnTmpFileProgressDelegate(ProgressByFile, ProgressByArchive);
             }
             else {
             }
         }
         
         /// <summary>
-        /// The ref bool c is passed through to the handler, so a value the handler sets is what the
-        /// native caller reads back. With no handler, c keeps the value the caller passed in.
+        /// The ref bool Cancel is passed through to the handler, so a value the handler sets is what the
+        /// native caller reads back. With no handler, Cancel keeps the value the caller passed in.
         /// </summary>
-        public void OnTmpFileMoveBegin(string a, string b, ref bool c) {
+        public void OnTmpFileMoveBegin(string Archive, string TempFileName, ref bool Cancel) {
             if ((this.m_OnTmpFileMoveBeginDelegate != null)) {
-                this.m_OnTmpFileMoveBeginDelegate(a, b, ref c);
+                this.m_OnTmpFileMoveBeginDelegate(Archive, TempFileName, ref Cancel);
             }
             else {
             }
@@ -102,17 +102,17 @@ namespace ZTVXSuite {
             }
         }
         
-        public void OnBegin(string a, int b, ref bool c) {
+        public void OnBegin(string FileName, int Count, ref bool Extract) {
             if ((this.m_OnBeginDelegate != null)) {
-                this.m_OnBeginDelegate(a, b, ref c);
+                this.m_OnBeginDelegate(FileName, Count, ref Extract);
             }
             else {
             }
         }
         
-        public void OnDeleteFile(string a, int b, int c) {
+        public void OnDeleteFile(string FileName, int Count, int MaxCount) {
             if ((this.m_OnDeleteFileDelegate != null)) {
-                this.m_OnDeleteFileDelegate(a, b, c);
+                this.m_OnDeleteFileDelegate(FileName, Count, MaxCount);
             }
             else {
             }
@@ -122,92 +122,92 @@ namespace ZTVXSuite {
         /// The bool reply is by reference; without a handler it goes back exactly as the caller
         /// passed it.
         /// </summary>
-        public void OnDiskWriteProtectErr(ref bool a) {
+        public void OnDiskWriteProtectErr(ref bool Abort) {
             if ((this.m_OnDiskWriteProtectErrDelegate != null)) {
-                this.m_OnDiskWriteProtectErrDelegate(ref a);
+                this.m_OnDiskWriteProtectErrDelegate(ref Abort);
             }
             else {
             }
         }
         
-        public void OnDiskInDrvErr(ref bool a) {
+        public void OnDiskInDrvErr(ref bool Abort) {
             if ((this.m_OnDiskInDrvErrDelegate != null)) {
-                this.m_OnDiskInDrvErrDelegate(ref a);
+                this.m_OnDiskInDrvErrDelegate(ref Abort);
             }
             else {
             }
         }
         
         /// <summary>
-        /// The handler picks the overwrite mode through ref c. When no handler is attached, the
-        /// caller's own value of c comes back unchanged.
+        /// The handler picks the overwrite mode through ref OverwriteMode. When no handler is attached, the
+        /// caller's own value of OverwriteMode comes back unchanged.
         /// </summary>
-        public void OnDiskSpanFileExists(string a, System.DateTime b, ref ztvOverwriteMode c) {
+        public void OnDiskSpanFileExists(string FileName, System.DateTime FileDate, ref ztvOverwriteMode OverwriteMode) {
             if ((this.m_OnDiskSpanFileExistsDelegate != null)) {
-                this.m_OnDiskSpanFileExistsDelegate(a, b, ref c);
+                this.m_OnDiskSpanFileExistsDelegate(FileName, FileDate, ref OverwriteMode);
             }
             else {
             }
         }
         
-        public void OnEnd(string a, bool b) {
+        public void OnEnd(string FileName, bool CRC_PASS) {
             if ((this.m_OnEndDelegate != null)) {
-                this.m_OnEndDelegate(a, b);
+                this.m_OnEndDelegate(FileName, CRC_PASS);
             }
             else {
             }
         }
         
-        public void OnRecurseDir(string a) {
+        public void OnRecurseDir(string Directory) {
             if ((this.m_OnRecurseDirDelegate != null)) {
-                this.m_OnRecurseDirDelegate(a);
+                this.m_OnRecurseDirDelegate(Directory);
             }
             else {
             }
         }
         
         /// <summary>
-        /// The handler answers through ref b; a null handler leaves b as the caller set it.
+        /// The handler answers through ref Cancel; a null handler leaves Cancel as the caller set it.
         /// </summary>
-        public void OnInsertDisk(string a, ref bool b) {
+        public void OnInsertDisk(string VolumeName, ref bool Cancel) {
             if ((this.m_OnInsertDiskDelegate != null)) {
-                this.m_OnInsertDiskDelegate(a, ref b);
+                this.m_OnInsertDiskDelegate(VolumeName, ref Cancel);
             }
             else {
             }
         }
         
-        public void OnNonWriteableArchive(string a, ref bool b) {
+        public void OnNonWriteableArchive(string ArchiveFile, ref bool WriteToFile) {
             if ((this.m_OnNonWriteableArchiveDelegate != null)) {
-                this.m_OnNonWriteableArchiveDelegate(a, ref b);
+                this.m_OnNonWriteableArchiveDelegate(ArchiveFile, ref WriteToFile);
             }
             else {
             }
         }
         
-        public void OnProgress(short a, short b) {
+        public void OnProgress(short ProgressByFile, short ProgressByArchive) {
             if ((this.m_OnProgressDelegate != null)) {
-                this.m_OnProgressDelegate(a, b);
+                this.m_OnProgressDelegate(ProgressByFile, ProgressByArchive);
             }
             else {
             }
         }
         
-        public void OnRead(int a, int b) {
+        public void OnRead(int Offset, int Filenum) {
             if ((this.m_OnReadDelegate != null)) {
-                this.m_OnReadDelegate(a, b);
+                this.m_OnReadDelegate(Offset, Filenum);
             }
             else {
             }
         }
         
         /// <summary>
-        /// Both b and c are ref, so a handler may rewrite the name in b as well as set the flag in
-        /// c. Without a handler, both keep the caller's values.
+        /// Both NewFileName and Rename are ref, so a handler may rewrite the name in NewFileName as well as set the flag in
+        /// Rename. Without a handler, both keep the caller's values.
         /// </summary>
-        public void OnRenameDupeFile(string a, ref string b, ref bool c) {
+        public void OnRenameDupeFile(string FileName, ref string NewFileName, ref bool Rename) {
             if ((this.m_OnRenameDupeFileDelegate != null)) {
-                this.m_OnRenameDupeFileDelegate(a, ref b, ref c);
+                this.m_OnRenameDupeFileDelegate(FileName, ref NewFileName, ref Rename);
             }
             else {
             }
@@ -229,45 +229,45 @@ namespace ZTVXSuite {
             }
         }
         
-        public void OnElapsedTime(float a) {
+        public void OnElapsedTime(float ElapsedTime) {
             if ((this.m_OnElapsedTimeDelegate != null)) {
-                this.m_OnElapsedTimeDelegate(a);
+                this.m_OnElapsedTimeDelegate(ElapsedTime);
             }
             else {
             }
         }
         
         /// <summary>
-        /// Only i is passed by reference; the eight values before it are copies, so the handler can
-        /// answer only through i.
+        /// Only Replace is passed by reference; the eight values before it are copies, so the handler can
+        /// answer only through Replace.
         /// </summary>
-        public void OnReplaceFile(string a, string b, System.DateTime c, System.DateTime d, string e, string f, int g, int h, ref bool i) {
+        public void OnReplaceFile(string FileName, string NewFileName, System.DateTime OldDate, System.DateTime NewDate, string FileSize, string NewFileSize, int Attr, int NewAttr, ref bool Replace) {
             if ((this.m_OnReplaceFileDelegate != null)) {
-                this.m_OnReplaceFileDelegate(a, b, c, d, e, f, g, h, ref i);
+                this.m_OnReplaceFileDelegate(FileName, NewFileName, OldDate, NewDate, FileSize, NewFileSize, Attr, NewAttr, ref Replace);
             }
             else {
             }
         }
         
-        public void OnFileScanStatus(string a, int b, string c) {
+        public void OnFileScanStatus(string FileName, int FilesCount, string FilesSize) {
             if ((this.m_OnFileScanStatusDelegate != null)) {
-                this.m_OnFileScanStatusDelegate(a, b, c);
+                this.m_OnFileScanStatusDelegate(FileName, FilesCount, FilesSize);
             }
             else {
             }
         }
         
-        public void OnClearDisk(string a, string b, string c, string d, ref bool e) {
+        public void OnClearDisk(string Drive, string RequiredSpace, string FreeSpace, string TotalSpace, ref bool Cancel) {
             if ((this.m_OnClearDiskDelegate != null)) {
-                this.m_OnClearDiskDelegate(a, b, c, d, ref e);
+                this.m_OnClearDiskDelegate(Drive, RequiredSpace, FreeSpace, TotalSpace, ref Cancel);
             }
             else {
             }
         }
         
-        public void OnExcludeFile(string a) {
+        public void OnExcludeFile(string FileName) {
             if ((this.m_OnExcludeFileDelegate != null)) {
-                this.m_OnExcludeFileDelegate(a);
+                this.m_OnExcludeFileDelegate(FileName);
             }
             else {
             }

@@ -53,98 +53,98 @@ namespace ZTVXSuite {
         
         public int m_dwCookie;
         
-        public void OnBegin(string a, int b, ref bool c) {
+        public void OnBegin(string FileName, int Count, ref bool Extract) {
             if ((this.m_OnBeginDelegate != null)) {
-                // The handler gets c by reference, so whatever it stores there goes back to the
-                // component. With no handler, c keeps the value the component passed in.
-                this.m_OnBeginDelegate(a, b, ref c);
+                // The handler gets Extract by reference, so whatever it stores there goes back to the
+                // component. With no handler, Extract keeps the value the component passed in.
+                this.m_OnBeginDelegate(FileName, Count, ref Extract);
                 return;
             }
         }
         
-        public void OnDeleteFile(string a, int b, int c) {
+        public void OnDeleteFile(string FileName, int Count, int MaxCount) {
             if ((this.m_OnDeleteFileDelegate != null)) {
-                this.m_OnDeleteFileDelegate(a, b, c);
+                this.m_OnDeleteFileDelegate(FileName, Count, MaxCount);
                 return;
             }
         }
         
-        public void OnEnd(string a, bool b) {
+        public void OnEnd(string FileName, bool CRC_PASS) {
             if ((this.m_OnEndDelegate != null)) {
-                this.m_OnEndDelegate(a, b);
+                this.m_OnEndDelegate(FileName, CRC_PASS);
                 return;
             }
         }
         
-        public void OnError(string a, string b, string c, int d) {
+        public void OnError(string FileName, string ExtendedMsg, string VolumeID, int ECode) {
             if ((this.m_OnErrorDelegate != null)) {
-                this.m_OnErrorDelegate(a, b, c, d);
+                this.m_OnErrorDelegate(FileName, ExtendedMsg, VolumeID, ECode);
                 return;
             }
         }
         
         /// <summary>
-        /// When no handler is set, b goes back to the component unchanged, so the component's own
+        /// When no handler is set, WriteToFile goes back to the component unchanged, so the component's own
         /// default decides what happens with the non-writeable archive.
         /// </summary>
-        public void OnNonWriteableArchive(string a, ref bool b) {
+        public void OnNonWriteableArchive(string ArchiveFile, ref bool WriteToFile) {
             if ((this.m_OnNonWriteableArchiveDelegate != null)) {
-                this.m_OnNonWriteableArchiveDelegate(a, ref b);
+                this.m_OnNonWriteableArchiveDelegate(ArchiveFile, ref WriteToFile);
                 return;
             }
         }
         
-        public void OnRecurseDir(string a) {
+        public void OnRecurseDir(string Directory) {
             if ((this.m_OnRecurseDirDelegate != null)) {
-                this.m_OnRecurseDirDelegate(a);
+                this.m_OnRecurseDirDelegate(Directory);
                 return;
             }
         }
         
-        public void OnProgress(short a, short b) {
+        public void OnProgress(short ProgressByFile, short ProgressByArchive) {
             if ((this.m_OnProgressDelegate != null)) {
-                this.m_OnProgressDelegate(a, b);
+                this.m_OnProgressDelegate(ProgressByFile, ProgressByArchive);
                 return;
             }
         }
         
-        public void OnRead(int a, int b) {
+        public void OnRead(int Offset, int Filenum) {
             if ((this.m_OnReadDelegate != null)) {
-                this.m_OnReadDelegate(a, b);
+                this.m_OnReadDelegate(Offset, Filenum);
                 return;
             }
         }
         
         /// <summary>
-        /// The handler may overwrite b, and the component receives the new name. Without a handler
-        /// the component gets b exactly as it sent it.
+        /// The handler may overwrite NewFileName, and the component receives the new name. Without a handler
+        /// the component gets NewFileName exactly as it sent it.
         /// </summary>
-        public void OnRenameFile(string a, ref string b) {
+        public void OnRenameFile(string FileName, ref string NewFileName) {
             if ((this.m_OnRenameFileDelegate != null)) {
-                this.m_OnRenameFileDelegate(a, ref b);
+                this.m_OnRenameFileDelegate(FileName, ref NewFileName);
                 return;
             }
         }
         
         /// <summary>
-        /// Both b and c are by reference, so a handler can supply a different name for the
+        /// Both NewFileName and Rename are by reference, so a handler can supply a different name for the
         /// duplicate and set the flag. Each value goes back to the component as the handler left
         /// it.
         /// </summary>
-        public void OnRenameDupeFile(string a, ref string b, ref bool c) {
+        public void OnRenameDupeFile(string FileName, ref string NewFileName, ref bool Rename) {
             if ((this.m_OnRenameDupeFileDelegate != null)) {
-                this.m_OnRenameDupeFileDelegate(a, ref b, ref c);
+                this.m_OnRenameDupeFileDelegate(FileName, ref NewFileName, ref Rename);
                 return;
             }
         }
         
         /// <summary>
-        /// c is passed by reference so the handler's choice reaches the component. If no handler is
+        /// Cancel is passed by reference so the handler's choice reaches the component. If no handler is
         /// registered, the component's value is left as it was.
         /// </summary>
-        public void OnTmpFileMoveBegin(string a, string b, ref bool c) {
+        public void OnTmpFileMoveBegin(string Archive, string TempFileName, ref bool Cancel) {
             if ((this.m_OnTmpFileMoveBeginDelegate != null)) {
-                this.m_OnTmpFileMoveBeginDelegate(a, b, ref c);
+                this.m_OnTmpFileMoveBeginDelegate(Archive, TempFileName, ref Cancel);
                 return;
             }
         }
@@ -156,9 +156,9 @@ namespace ZTVXSuite {
             }
         }
         
-        public void OnTmpFileProgress(short a, short b) {
+        public void OnTmpFileProgress(short ProgressByFile, short ProgressByArchive) {
             if ((this.m_OnTmpFileProgressDelegate != null)) {
-                this.m_OnTmpFileProgressDelegate(a, b);
+                this.m_OnTmpFileProgressDelegate(ProgressByFile, ProgressByArchive);
                 return;
             }
         }
@@ -180,34 +180,34 @@ namespace ZTVXSuite {
             }
         }
         
-        public void OnElapsedTime(float a) {
+        public void OnElapsedTime(float ElapsedTime) {
             if ((this.m_OnElapsedTimeDelegate != null)) {
-                this.m_OnElapsedTimeDelegate(a);
+                this.m_OnElapsedTimeDelegate(ElapsedTime);
                 return;
             }
         }
         
         /// <summary>
-        /// Only i is by reference, so it is the one value a handler can send back. The other eight
+        /// Only Replace is by reference, so it is the one value a handler can send back. The other eight
         /// arguments, including both DateTime values, reach the handler read-only.
         /// </summary>
-        public void OnReplaceFile(string a, string b, System.DateTime c, System.DateTime d, string e, string f, int g, int h, ref bool i) {
+        public void OnReplaceFile(string FileName, string NewFileName, System.DateTime OldDate, System.DateTime NewDate, string FileSize, string NewFileSize, int Attr, int NewAttr, ref bool Replace) {
             if ((this.m_OnReplaceFileDelegate != null)) {
-                this.m_OnReplaceFileDelegate(a, b, c, d, e, f, g, h, ref i);
+                this.m_OnReplaceFileDelegate(FileName, NewFileName, OldDate, NewDate, FileSize, NewFileSize, Attr, NewAttr, ref Replace);
                 return;
             }
         }
         
-        public void OnFileScanStatus(string a, int b, string c) {
+        public void OnFileScanStatus(string FileName, int FilesCount, string FilesSize) {
             if ((this.m_OnFileScanStatusDelegate != null)) {
-                this.m_OnFileScanStatusDelegate(a, b, c);
+                this.m_OnFileScanStatusDelegate(FileName, FilesCount, FilesSize);
                 return;
             }
         }
         
-        public void OnExcludeFile(string a) {
+        public void OnExcludeFile(string FileName) {
             if ((this.m_OnExcludeFileDelegate != null)) {
-                this.m_OnExcludeFileDelegate(a);
+                this.m_OnExcludeFileDelegate(FileName);
                 return;
             }
         }

@@ -15,73 +15,73 @@ namespace ZTVXSuite
         /// The bool is passed by reference so a handler can send a decision back to the component.
         /// With no handler, the value goes back exactly as the component sent it.
         /// </summary>
-        public void OnNonWriteableArchive (string a, ref bool b)
+        public void OnNonWriteableArchive (string ArchiveFile, ref bool WriteToFile)
         {
             // The field is read twice, once in the test and once in the call. Clearing it from
             // another thread in between would throw NullReferenceException.
-            if (m_OnNonWriteableArchiveDelegate != null) m_OnNonWriteableArchiveDelegate (a, ref b);
+            if (m_OnNonWriteableArchiveDelegate != null) m_OnNonWriteableArchiveDelegate (ArchiveFile, ref WriteToFile);
         }
 
-        public void OnProgress (short a, short b)
+        public void OnProgress (short ProgressByFile, short ProgressByArchive)
         {
-            if (m_OnProgressDelegate != null) m_OnProgressDelegate (a, b);
+            if (m_OnProgressDelegate != null) m_OnProgressDelegate (ProgressByFile, ProgressByArchive);
         }
 
         /// <summary>
         /// The ref bool lets a handler answer the component before the work begins. If nothing is
         /// attached, the caller's own value is returned unchanged.
         /// </summary>
-        public void OnBegin (string a, int b, ref bool c)
+        public void OnBegin (string FileName, int Count, ref bool Extract)
         {
-            if (m_OnBeginDelegate != null) m_OnBeginDelegate (a, b, ref c);
+            if (m_OnBeginDelegate != null) m_OnBeginDelegate (FileName, Count, ref Extract);
         }
 
-        public void OnDeleteFile (string a, int b, int c)
+        public void OnDeleteFile (string FileName, int Count, int MaxCount)
         {
-            if (m_OnDeleteFileDelegate != null) m_OnDeleteFileDelegate (a, b, c);
+            if (m_OnDeleteFileDelegate != null) m_OnDeleteFileDelegate (FileName, Count, MaxCount);
         }
 
-        public void OnEnd (string a, bool b)
+        public void OnEnd (string FileName, bool CRC_PASS)
         {
-            if (m_OnEndDelegate != null) m_OnEndDelegate (a, b);
+            if (m_OnEndDelegate != null) m_OnEndDelegate (FileName, CRC_PASS);
         }
 
-        public void OnError (string a, string b, string c, int d)
+        public void OnError (string FileName, string ExtendedMsg, string VolumeID, int ECode)
         {
-            if (m_OnErrorDelegate != null) m_OnErrorDelegate (a, b, c, d);
+            if (m_OnErrorDelegate != null) m_OnErrorDelegate (FileName, ExtendedMsg, VolumeID, ECode);
         }
 
-        public void OnRecurseDir (string a)
+        public void OnRecurseDir (string Directory)
         {
-            if (m_OnRecurseDirDelegate != null) m_OnRecurseDirDelegate (a);
+            if (m_OnRecurseDirDelegate != null) m_OnRecurseDirDelegate (Directory);
         }
 
-        public void OnRead (int a, int b)
+        public void OnRead (int Offset, int Filenum)
         {
-            if (m_OnReadDelegate != null) m_OnReadDelegate (a, b);
+            if (m_OnReadDelegate != null) m_OnReadDelegate (Offset, Filenum);
         }
 
         /// <summary>
         /// Only a handler can change the new name. Without one, the name goes back exactly as it
         /// arrived.
         /// </summary>
-        public void OnRenameFile (string a, ref string b)
+        public void OnRenameFile (string FileName, ref string NewFileName)
         {
-            if (m_OnRenameFileDelegate != null) m_OnRenameFileDelegate (a, ref b);
+            if (m_OnRenameFileDelegate != null) m_OnRenameFileDelegate (FileName, ref NewFileName);
         }
 
         /// <summary>
         /// Both the name and the flag are returned to the component. With no handler, both are
         /// returned unchanged.
         /// </summary>
-        public void OnRenameDupeFile (string a, ref string b, ref bool c)
+        public void OnRenameDupeFile (string FileName, ref string NewFileName, ref bool Rename)
         {
-            if (m_OnRenameDupeFileDelegate != null) m_OnRenameDupeFileDelegate (a, ref b, ref c);
+            if (m_OnRenameDupeFileDelegate != null) m_OnRenameDupeFileDelegate (FileName, ref NewFileName, ref Rename);
         }
 
-        public void OnTmpFileMoveBegin (string a, string b, ref bool c)
+        public void OnTmpFileMoveBegin (string Archive, string TempFileName, ref bool Cancel)
         {
-            if (m_OnTmpFileMoveBeginDelegate != null) m_OnTmpFileMoveBeginDelegate (a, b, ref c);
+            if (m_OnTmpFileMoveBeginDelegate != null) m_OnTmpFileMoveBeginDelegate (Archive, TempFileName, ref Cancel);
         }
 
         public void OnTmpFileMoveEnd ()
@@ -89,9 +89,9 @@ namespace ZTVXSuite
             if (m_OnTmpFileMoveEndDelegate != null) m_OnTmpFileMoveEndDelegate ();
         }
 
-        public void OnTmpFileProgress (short a, short b)
+        public void OnTmpFileProgress (short ProgressByFile, short ProgressByArchive)
         {
-            if (m_OnTmpFileProgressDelegate != null) m_OnTmpFileProgressDelegate (a, b);
+            if (m_OnTmpFileProgressDelegate != null) m_OnTmpFileProgressDelegate (ProgressByFile, ProgressByArchive);
         }
 
         public void OnActivate ()
@@ -104,28 +104,28 @@ namespace ZTVXSuite
             if (m_OnDeactivateDelegate != null) m_OnDeactivateDelegate ();
         }
 
-        public void OnElapsedTime (float a)
+        public void OnElapsedTime (float ElapsedTime)
         {
-            if (m_OnElapsedTimeDelegate != null) m_OnElapsedTimeDelegate (a);
+            if (m_OnElapsedTimeDelegate != null) m_OnElapsedTimeDelegate (ElapsedTime);
         }
 
         /// <summary>
         /// Only the final bool is passed back, so a handler's answer travels through it alone. The
         /// other arguments are inputs and nothing changes them.
         /// </summary>
-        public void OnReplaceFile (string a, string b, System.DateTime c, System.DateTime d, string e, string f, int g, int h, ref bool i)
+        public void OnReplaceFile (string FileName, string NewFileName, System.DateTime OldDate, System.DateTime NewDate, string FileSize, string NewFileSize, int Attr, int NewAttr, ref bool Replace)
         {
-            if (m_OnReplaceFileDelegate != null) m_OnReplaceFileDelegate (a, b, c, d, e, f, g, h, ref i);
+            if (m_OnReplaceFileDelegate != null) m_OnReplaceFileDelegate (FileName, NewFileName, OldDate, NewDate, FileSize, NewFileSize, Attr, NewAttr, ref Replace);
         }
 
-        public void OnFileScanStatus (string a, int b, string c)
+        public void OnFileScanStatus (string FileName, int FilesCount, string FilesSize)
         {
-            if (m_OnFileScanStatusDelegate != null) m_OnFileScanStatusDelegate (a, b, c);
+            if (m_OnFileScanStatusDelegate != null) m_OnFileScanStatusDelegate (FileName, FilesCount, FilesSize);
         }
 
-        public void OnExcludeFile (string a)
+        public void OnExcludeFile (string FileName)
         {
-            if (m_OnExcludeFileDelegate != null) m_OnExcludeFileDelegate (a);
+            if (m_OnExcludeFileDelegate != null) m_OnExcludeFileDelegate (FileName);
         }
 
         public ITarXEvents_OnNonWriteableArchiveEventHandler m_OnNonWriteableArchiveDelegate;

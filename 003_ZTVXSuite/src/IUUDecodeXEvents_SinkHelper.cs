@@ -53,70 +53,70 @@ namespace ZTVXSuite
         }
 
         /// <summary>
-        /// c is passed by reference in both directions, so whatever the handler leaves in it goes
+        /// Extract is passed by reference in both directions, so whatever the handler leaves in it goes
         /// back to the native caller; with no handler it returns unchanged.
         /// </summary>
-        public void OnBegin([MarshalAs(UnmanagedType.BStr)] string a, int b, [In, Out] ref bool c)
+        public void OnBegin([MarshalAs(UnmanagedType.BStr)] string FileName, int Count, [In, Out] ref bool Extract)
         {
             if (this.m_OnBeginDelegate != null)
             {
-                this.m_OnBeginDelegate(a, b, ref c);
+                this.m_OnBeginDelegate(FileName, Count, ref Extract);
             }
         }
 
-        public void OnEnd([MarshalAs(UnmanagedType.BStr)] string a, bool b)
+        public void OnEnd([MarshalAs(UnmanagedType.BStr)] string FileName, bool CRC_PASS)
         {
             if (this.m_OnEndDelegate != null)
             {
-                this.m_OnEndDelegate(a, b);
+                this.m_OnEndDelegate(FileName, CRC_PASS);
             }
         }
 
-        public void OnError([MarshalAs(UnmanagedType.BStr)] string a, [MarshalAs(UnmanagedType.BStr)] string b, [MarshalAs(UnmanagedType.BStr)] string c, int d)
+        public void OnError([MarshalAs(UnmanagedType.BStr)] string FileName, [MarshalAs(UnmanagedType.BStr)] string ExtendedMsg, [MarshalAs(UnmanagedType.BStr)] string VolumeID, int ECode)
         {
             if (this.m_OnErrorDelegate != null)
             {
-                this.m_OnErrorDelegate(a, b, c, d);
+                this.m_OnErrorDelegate(FileName, ExtendedMsg, VolumeID, ECode);
             }
         }
 
-        public void OnProgress(short a, short b)
+        public void OnProgress(short ProgressByFile, short ProgressByArchive)
         {
             if (this.m_OnProgressDelegate != null)
             {
-                this.m_OnProgressDelegate(a, b);
+                this.m_OnProgressDelegate(ProgressByFile, ProgressByArchive);
             }
         }
 
         /// <summary>
-        /// b and e are by reference: a handler can change the target name and the overwrite mode,
+        /// NewFileName and OverwriteMode are by reference: a handler can change the target name and the overwrite mode,
         /// and the native side reads the changed values.
         /// </summary>
-        public void OnFileExists([MarshalAs(UnmanagedType.BStr)] string a, [MarshalAs(UnmanagedType.BStr)] ref string b, int c, System.DateTime d, [In, Out] ref ztvOverwriteMode e)
+        public void OnFileExists([MarshalAs(UnmanagedType.BStr)] string FileName, [MarshalAs(UnmanagedType.BStr)] ref string NewFileName, int FSize, System.DateTime FDate, [In, Out] ref ztvOverwriteMode OverwriteMode)
         {
             if (this.m_OnFileExistsDelegate != null)
             {
-                this.m_OnFileExistsDelegate(a, ref b, c, d, ref e);
+                this.m_OnFileExistsDelegate(FileName, ref NewFileName, FSize, FDate, ref OverwriteMode);
             }
         }
 
         /// <summary>
-        /// a and d flow back to the caller, so a handler can supply the next volume's name and set
+        /// VolumeName and Cancel flow back to the caller, so a handler can supply the next volume's name and set
         /// the flag; with no handler both return as received.
         /// </summary>
-        public void OnNextVolume([MarshalAs(UnmanagedType.BStr)] ref string a, int b, bool c, [In, Out] ref bool d)
+        public void OnNextVolume([MarshalAs(UnmanagedType.BStr)] ref string VolumeName, int VolumeID, bool fExists, [In, Out] ref bool Cancel)
         {
             if (this.m_OnNextVolumeDelegate != null)
             {
-                this.m_OnNextVolumeDelegate(ref a, b, c, ref d);
+                this.m_OnNextVolumeDelegate(ref VolumeName, VolumeID, fExists, ref Cancel);
             }
         }
 
-        public void OnElapsedTime(float a)
+        public void OnElapsedTime(float ElapsedTime)
         {
             if (this.m_OnElapsedTimeDelegate != null)
             {
-                this.m_OnElapsedTimeDelegate(a);
+                this.m_OnElapsedTimeDelegate(ElapsedTime);
             }
         }
     }

@@ -64,13 +64,13 @@ namespace ZTVXSuite
         /// <summary>
         /// OnProgress
         /// </summary>
-        /// <param name="a">short</param>
-        /// <param name="b">short</param>
-        public void OnProgress(short a, short b)
+        /// <param name="ProgressByFile">short</param>
+        /// <param name="ProgressByArchive">short</param>
+        public void OnProgress(short ProgressByFile, short ProgressByArchive)
         {
             if ((this.m_OnProgressDelegate != null))
             {
-                this.m_OnProgressDelegate(a, b);
+                this.m_OnProgressDelegate(ProgressByFile, ProgressByArchive);
                 return;
             }
         }
@@ -78,16 +78,16 @@ namespace ZTVXSuite
         /// <summary>
         /// OnBegin
         /// </summary>
-        /// <param name="a">string</param>
-        /// <param name="b">int</param>
-        /// <param name="c">bool</param>
-        public void OnBegin(string a, int b, ref bool c)
+        /// <param name="FileName">string</param>
+        /// <param name="Count">int</param>
+        /// <param name="Extract">bool</param>
+        public void OnBegin(string FileName, int Count, ref bool Extract)
         {
-            // The handler may change c by reference, and that value is returned to the component.
-            // With no handler, c comes back untouched.
+            // The handler may change Extract by reference, and that value is returned to the component.
+            // With no handler, Extract comes back untouched.
             if ((this.m_OnBeginDelegate != null))
             {
-                this.m_OnBeginDelegate(a, b, ref c);
+                this.m_OnBeginDelegate(FileName, Count, ref Extract);
                 return;
             }
         }
@@ -95,13 +95,13 @@ namespace ZTVXSuite
         /// <summary>
         /// OnEnd
         /// </summary>
-        /// <param name="a">string</param>
-        /// <param name="b">bool</param>
-        public void OnEnd(string a, bool b)
+        /// <param name="FileName">string</param>
+        /// <param name="CRC_PASS">bool</param>
+        public void OnEnd(string FileName, bool CRC_PASS)
         {
             if ((this.m_OnEndDelegate != null))
             {
-                this.m_OnEndDelegate(a, b);
+                this.m_OnEndDelegate(FileName, CRC_PASS);
                 return;
             }
         }
@@ -109,17 +109,17 @@ namespace ZTVXSuite
         /// <summary>
         /// OnError
         /// </summary>
-        /// <param name="a">string</param>
-        /// <param name="b">string</param>
-        /// <param name="c">string</param>
-        /// <param name="d">int</param>
-        public void OnError(string a, string b, string c, int d)
+        /// <param name="FileName">string</param>
+        /// <param name="ExtendedMsg">string</param>
+        /// <param name="VolumeID">string</param>
+        /// <param name="ECode">int</param>
+        public void OnError(string FileName, string ExtendedMsg, string VolumeID, int ECode)
         {
             if ((this.m_OnErrorDelegate != null))
             {
                 // Exceptions thrown by handlers are not caught here. They propagate out of the COM
                 // callback into the component.
-                this.m_OnErrorDelegate(a, b, c, d);
+                this.m_OnErrorDelegate(FileName, ExtendedMsg, VolumeID, ECode);
                 return;
             }
         }
@@ -127,20 +127,20 @@ namespace ZTVXSuite
         /// <summary>
         /// OnFileExists
         /// </summary>
-        /// <param name="a">string</param>
-        /// <param name="b">System.String In/Out</param>
-        /// <param name="c">int</param>
-        /// <param name="d">System.DateTime</param>
-        /// <param name="e">ztvOverwriteMode In/Out</param>
-        public void OnFileExists(string a, ref string b, int c, System.DateTime d, ref ztvOverwriteMode e)
+        /// <param name="FileName">string</param>
+        /// <param name="NewFileName">System.String In/Out</param>
+        /// <param name="FSize">int</param>
+        /// <param name="FDate">System.DateTime</param>
+        /// <param name="OverwriteMode">ztvOverwriteMode In/Out</param>
+        public void OnFileExists(string FileName, ref string NewFileName, int FSize, System.DateTime FDate, ref ztvOverwriteMode OverwriteMode)
         {
-            // With no handler attached, b and e go back to the caller exactly as they came in. The
+            // With no handler attached, NewFileName and OverwriteMode go back to the caller exactly as they came in. The
             // component's own choice of target name and overwrite mode stands.
             if ((this.m_OnFileExistsDelegate != null))
             {
-                // The handler receives b and e by reference, so whatever it assigns is what the
+                // The handler receives NewFileName and OverwriteMode by reference, so whatever it assigns is what the
                 // component sees after this call returns.
-                this.m_OnFileExistsDelegate(a, ref b, c, d, ref e);
+                this.m_OnFileExistsDelegate(FileName, ref NewFileName, FSize, FDate, ref OverwriteMode);
                 return;
             }
         }
@@ -148,16 +148,16 @@ namespace ZTVXSuite
         /// <summary>
         /// OnGetPassword
         /// </summary>
-        /// <param name="a">string</param>
-        /// <param name="b">System.String In/Out</param>
-        /// <param name="c">bool In/Out</param>
-        public void OnGetPassword(string a, ref string b, ref bool c)
+        /// <param name="FileName">string</param>
+        /// <param name="Password">System.String In/Out</param>
+        /// <param name="TryAgain">bool In/Out</param>
+        public void OnGetPassword(string FileName, ref string Password, ref bool TryAgain)
         {
-            // With no handler attached, the password b and flag c are returned unchanged. Any
+            // With no handler attached, the password Password and flag TryAgain are returned unchanged. Any
             // outcome then depends on the values the component passed in.
             if ((this.m_OnGetPasswordDelegate != null))
             {
-                this.m_OnGetPasswordDelegate(a, ref b, ref c);
+                this.m_OnGetPasswordDelegate(FileName, ref Password, ref TryAgain);
                 return;
             }
         }
@@ -165,14 +165,14 @@ namespace ZTVXSuite
         /// <summary>
         /// OnRenameFile
         /// </summary>
-        /// <param name="a">string</param>
-        /// <param name="b">System.String In/Out</param>
-        public void OnRenameFile(string a, ref string b)
+        /// <param name="FileName">string</param>
+        /// <param name="NewFileName">System.String In/Out</param>
+        public void OnRenameFile(string FileName, ref string NewFileName)
         {
-            // The handler may replace the new name b. With no handler, the proposed name is kept.
+            // The handler may replace the new name NewFileName. With no handler, the proposed name is kept.
             if ((this.m_OnRenameFileDelegate != null))
             {
-                this.m_OnRenameFileDelegate(a, ref b);
+                this.m_OnRenameFileDelegate(FileName, ref NewFileName);
                 return;
             }
         }
@@ -180,12 +180,12 @@ namespace ZTVXSuite
         /// <summary>
         /// OnElapsedTime
         /// </summary>
-        /// <param name="a">float</param>
-        public void OnElapsedTime(float a)
+        /// <param name="ElapsedTime">float</param>
+        public void OnElapsedTime(float ElapsedTime)
         {
             if ((this.m_OnElapsedTimeDelegate != null))
             {
-                this.m_OnElapsedTimeDelegate(a);
+                this.m_OnElapsedTimeDelegate(ElapsedTime);
                 return;
             }
         }
@@ -205,12 +205,12 @@ namespace ZTVXSuite
         /// <summary>
         /// OnExcludeFile
         /// </summary>
-        /// <param name="a">string</param>
-        public void OnExcludeFile(string a)
+        /// <param name="FileName">string</param>
+        public void OnExcludeFile(string FileName)
         {
             if ((this.m_OnExcludeFileDelegate != null))
             {
-                this.m_OnExcludeFileDelegate(a);
+                this.m_OnExcludeFileDelegate(FileName);
                 return;
             }
         }

@@ -34,61 +34,61 @@ namespace ZTVXSuite
 			// Each forwarder checks for null first, so unassigned events never throw.
 			if (m_OnActivateDelegate != null)m_OnActivateDelegate();
 		}
-		public void OnBegin(string a, int b, ref bool c)
+		public void OnBegin(string FileName, int Count, ref bool Extract)
 		{
-			if (m_OnBeginDelegate != null)m_OnBeginDelegate(a,b, ref c);
+			if (m_OnBeginDelegate != null)m_OnBeginDelegate(FileName,Count, ref Extract);
 		}
 		public void OnDeactivate()
 		{
 			if (m_OnDeactivateDelegate != null)m_OnDeactivateDelegate();
 		}
-		public void OnEnd(string a, bool b)
+		public void OnEnd(string FileName, bool CRC_PASS)
 		{
-			if (m_OnEndDelegate != null)m_OnEndDelegate(a,b);
+			if (m_OnEndDelegate != null)m_OnEndDelegate(FileName,CRC_PASS);
 		}
-		public void OnError(string a, string b, string c, int d)
+		public void OnError(string FileName, string ExtendedMsg, string VolumeID, int ECode)
 		{
-			if (m_OnErrorDelegate != null)m_OnErrorDelegate(a,b,c,d);
+			if (m_OnErrorDelegate != null)m_OnErrorDelegate(FileName,ExtendedMsg,VolumeID,ECode);
 		}
 		/// <summary>
-		/// The ref parameters b and e are passed through by reference, so a handler can change the
+		/// The ref parameters NewFileName and OverwriteMode are passed through by reference, so a handler can change the
 		/// target name and overwrite mode and the component sees the new values.
 		/// </summary>
-		public void OnFileExists(string a, ref string b, int c, System.DateTime d, ref ztvOverwriteMode e)
+		public void OnFileExists(string FileName, ref string NewFileName, int FSize, System.DateTime FDate, ref ztvOverwriteMode OverwriteMode)
 		{
-			if (m_OnFileExistsDelegate != null)m_OnFileExistsDelegate(a,ref b,c,d, ref e);
+			if (m_OnFileExistsDelegate != null)m_OnFileExistsDelegate(FileName,ref NewFileName,FSize,FDate, ref OverwriteMode);
 		}
 		/// <summary>
-		/// The password in b and the flag in c are returned to the component only if a handler
+		/// The password in Password and the flag in TryAgain are returned to the component only if a handler
 		/// assigns them.
 		/// </summary>
-		public void OnGetPassword(string a, ref string b, ref bool c)
+		public void OnGetPassword(string FileName, ref string Password, ref bool TryAgain)
 		{
-			if (m_OnGetPasswordDelegate != null)m_OnGetPasswordDelegate(a, ref b, ref c);
+			if (m_OnGetPasswordDelegate != null)m_OnGetPasswordDelegate(FileName, ref Password, ref TryAgain);
 		}
-		public void OnProgress(short a, short b)
+		public void OnProgress(short ProgressByFile, short ProgressByArchive)
 		{
-			if (m_OnProgressDelegate != null)m_OnProgressDelegate(a,b);
+			if (m_OnProgressDelegate != null)m_OnProgressDelegate(ProgressByFile,ProgressByArchive);
 		}
 		/// <summary>
-		/// A handler can replace the volume name in a and set d; both changes flow back to the
+		/// A handler can replace the volume name in VolumeName and set Cancel; both changes flow back to the
 		/// caller.
 		/// </summary>
-		public void OnNextVolume(ref string a, int b, bool c, ref bool d)
+		public void OnNextVolume(ref string VolumeName, int VolumeID, bool fExists, ref bool Cancel)
 		{
-			if (m_OnNextVolumeDelegate != null)m_OnNextVolumeDelegate(ref a,b,c, ref d);
+			if (m_OnNextVolumeDelegate != null)m_OnNextVolumeDelegate(ref VolumeName,VolumeID,fExists, ref Cancel);
 		}
-		public void OnRenameFile(string a, ref string b)
+		public void OnRenameFile(string FileName, ref string NewFileName)
 		{
-			if (m_OnRenameFileDelegate != null)m_OnRenameFileDelegate(a, ref b);
+			if (m_OnRenameFileDelegate != null)m_OnRenameFileDelegate(FileName, ref NewFileName);
 		}
-		public void OnElapsedTime(float a)
+		public void OnElapsedTime(float ElapsedTime)
 		{
-			if (m_OnElapsedTimeDelegate != null)m_OnElapsedTimeDelegate(a);
+			if (m_OnElapsedTimeDelegate != null)m_OnElapsedTimeDelegate(ElapsedTime);
 		}
-		public void OnExcludeFile(string a)
+		public void OnExcludeFile(string FileName)
 		{
-			if (m_OnExcludeFileDelegate != null)m_OnExcludeFileDelegate(a);
+			if (m_OnExcludeFileDelegate != null)m_OnExcludeFileDelegate(FileName);
 		}
 		internal IUnRarXEvents_SinkHelper()
 		{

@@ -56,12 +56,12 @@ namespace ZTVXSuite {
         }
         
         /// <summary>
-        /// A handler that does not assign c leaves it as the component passed it; only the
+        /// A handler that does not assign Extract leaves it as the component passed it; only the
         /// handler's write, if any, is returned to the caller.
         /// </summary>
-        public void OnBegin(string a, int b, ref bool c) {
+        public void OnBegin(string FileName, int Count, ref bool Extract) {
             if ((this.m_OnBeginDelegate != null)) {
-                this.m_OnBeginDelegate(a, b, ref c);
+                this.m_OnBeginDelegate(FileName, Count, ref Extract);
             }
         }
         
@@ -71,99 +71,99 @@ namespace ZTVXSuite {
             }
         }
         
-        public void OnEnd(string a, bool b) {
+        public void OnEnd(string FileName, bool CRC_PASS) {
             if ((this.m_OnEndDelegate != null)) {
-                this.m_OnEndDelegate(a, b);
+                this.m_OnEndDelegate(FileName, CRC_PASS);
             }
         }
         
-        public void OnError(string a, string b, string c, int d) {
+        public void OnError(string FileName, string ExtendedMsg, string VolumeID, int ECode) {
             if ((this.m_OnErrorDelegate != null)) {
-                this.m_OnErrorDelegate(a, b, c, d);
+                this.m_OnErrorDelegate(FileName, ExtendedMsg, VolumeID, ECode);
             }
         }
         
         /// <summary>
-        /// Both b and c are ref, so a password the handler writes into b goes back to the component
+        /// Both Password and TryAgain are ref, so a password the handler writes into Password goes back to the component
         /// only when a handler is registered.
         /// </summary>
-        public void OnGetPassword(string a, ref string b, ref bool c) {
+        public void OnGetPassword(string FileName, ref string Password, ref bool TryAgain) {
             if ((this.m_OnGetPasswordDelegate != null)) {
-                this.m_OnGetPasswordDelegate(a, ref b, ref c);
+                this.m_OnGetPasswordDelegate(FileName, ref Password, ref TryAgain);
             }
         }
         
         /// <summary>
-        /// Any new value written into a or d by the handler is returned through the same ref slots;
+        /// Any new value written into VolumeName or Cancel by the handler is returned through the same ref slots;
         /// with no handler, both keep their incoming values.
         /// </summary>
-        public void OnNextVolume(ref string a, int b, bool c, ref bool d) {
+        public void OnNextVolume(ref string VolumeName, int VolumeID, bool fExists, ref bool Cancel) {
             if ((this.m_OnNextVolumeDelegate != null)) {
-                this.m_OnNextVolumeDelegate(ref a, b, c, ref d);
+                this.m_OnNextVolumeDelegate(ref VolumeName, VolumeID, fExists, ref Cancel);
             }
         }
         
-        public void OnGetZipFirstDisk(ref bool a) {
+        public void OnGetZipFirstDisk(ref bool Cancel) {
             if ((this.m_OnGetZipFirstDiskDelegate != null)) {
-                this.m_OnGetZipFirstDiskDelegate(ref a);
+                this.m_OnGetZipFirstDiskDelegate(ref Cancel);
             }
         }
         
-        public void OnGetZipNextDisk(string a, ref bool b) {
+        public void OnGetZipNextDisk(string VolumeName, ref bool Cancel) {
             if ((this.m_OnGetZipNextDiskDelegate != null)) {
-                this.m_OnGetZipNextDiskDelegate(a, ref b);
+                this.m_OnGetZipNextDiskDelegate(VolumeName, ref Cancel);
             }
         }
         
-        public void OnGetZipLastDisk(ref bool a) {
+        public void OnGetZipLastDisk(ref bool Cancel) {
             if ((this.m_OnGetZipLastDiskDelegate != null)) {
-                this.m_OnGetZipLastDiskDelegate(ref a);
+                this.m_OnGetZipLastDiskDelegate(ref Cancel);
             }
         }
         
         /// <summary>
-        /// e is the only argument of type ztvOverwriteMode, and a handler that leaves it untouched
+        /// OverwriteMode is the only argument of type ztvOverwriteMode, and a handler that leaves it untouched
         /// returns the incoming value.
         /// </summary>
-        public void OnFileExists(string a, ref string b, int c, System.DateTime d, ref ztvOverwriteMode e) {
+        public void OnFileExists(string FileName, ref string NewFileName, int FSize, System.DateTime FDate, ref ztvOverwriteMode OverwriteMode) {
             if ((this.m_OnFileExistsDelegate != null)) {
-                this.m_OnFileExistsDelegate(a, ref b, c, d, ref e);
+                this.m_OnFileExistsDelegate(FileName, ref NewFileName, FSize, FDate, ref OverwriteMode);
             }
         }
         
         /// <summary>
         /// Both values are short, and are handed on exactly as received.
         /// </summary>
-        public void OnProgress(short a, short b) {
+        public void OnProgress(short ProgressByFile, short ProgressByArchive) {
             if ((this.m_OnProgressDelegate != null)) {
-                this.m_OnProgressDelegate(a, b);
+                this.m_OnProgressDelegate(ProgressByFile, ProgressByArchive);
             }
         }
         
-        public void OnRenameFile(string a, ref string b) {
+        public void OnRenameFile(string FileName, ref string NewFileName) {
             if ((this.m_OnRenameFileDelegate != null)) {
-                this.m_OnRenameFileDelegate(a, ref b);
+                this.m_OnRenameFileDelegate(FileName, ref NewFileName);
             }
         }
         
-        public void OnElapsedTime(float a) {
+        public void OnElapsedTime(float ElapsedTime) {
             if ((this.m_OnElapsedTimeDelegate != null)) {
-                this.m_OnElapsedTimeDelegate(a);
+                this.m_OnElapsedTimeDelegate(ElapsedTime);
             }
         }
         
         /// <summary>
-        /// b is returned unchanged when no handler is set.
+        /// Cancel is returned unchanged when no handler is set.
         /// </summary>
-        public void OnCorruptZipHeader(short a, ref bool b) {
+        public void OnCorruptZipHeader(short HeadFlags, ref bool Cancel) {
             if ((this.m_OnCorruptZipHeaderDelegate != null)) {
-                this.m_OnCorruptZipHeaderDelegate(a, ref b);
+                this.m_OnCorruptZipHeaderDelegate(HeadFlags, ref Cancel);
             }
         }
         
-        public void OnExcludeFile(string a) {
+        public void OnExcludeFile(string FileName) {
             if ((this.m_OnExcludeFileDelegate != null)) {
-                this.m_OnExcludeFileDelegate(a);
+                this.m_OnExcludeFileDelegate(FileName);
             }
         }
         

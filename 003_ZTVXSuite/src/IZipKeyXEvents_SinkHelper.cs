@@ -38,12 +38,12 @@ namespace ZTVXSuite
         /// Every method follows one pattern: check the delegate for null, then forward all
         /// arguments unchanged.
         /// </summary>
-        public void OnBegin(string a, int b, ref bool c)
+        public void OnBegin(string FileName, int Count, ref bool Extract)
         {
-            // With no handler, ref argument c keeps whatever value the component passed in.
+            // With no handler, ref argument Extract keeps whatever value the component passed in.
             if (this.m_OnBeginDelegate != null)
             {
-                this.m_OnBeginDelegate(a, b, ref c);
+                this.m_OnBeginDelegate(FileName, Count, ref Extract);
             }
         }
 
@@ -55,19 +55,19 @@ namespace ZTVXSuite
             }
         }
 
-        public void OnEnd(string a, bool b)
+        public void OnEnd(string FileName, bool CRC_PASS)
         {
             if (this.m_OnEndDelegate != null)
             {
-                this.m_OnEndDelegate(a, b);
+                this.m_OnEndDelegate(FileName, CRC_PASS);
             }
         }
 
-        public void OnError(string a, string b, string c, int d)
+        public void OnError(string FileName, string ExtendedMsg, string VolumeID, int ECode)
         {
             if (this.m_OnErrorDelegate != null)
             {
-                this.m_OnErrorDelegate(a, b, c, d);
+                this.m_OnErrorDelegate(FileName, ExtendedMsg, VolumeID, ECode);
             }
         }
 
@@ -96,14 +96,14 @@ namespace ZTVXSuite
         }
 
         /// <summary>
-        /// Ref arguments a and d carry the handler's answer back to the component, so the delegate
+        /// Ref arguments VolumeName and Cancel carry the handler's answer back to the component, so the delegate
         /// receives them by ref rather than as copies.
         /// </summary>
-        public void OnNextVolume(ref string a, int b, bool c, ref bool d)
+        public void OnNextVolume(ref string VolumeName, int VolumeID, bool fExists, ref bool Cancel)
         {
             if (this.m_OnNextVolumeDelegate != null)
             {
-                this.m_OnNextVolumeDelegate(ref a, b, c, ref d);
+                this.m_OnNextVolumeDelegate(ref VolumeName, VolumeID, fExists, ref Cancel);
             }
         }
 
@@ -111,54 +111,54 @@ namespace ZTVXSuite
         /// Disk-spanning prompts (first, next, last) report back only through their ref bool
         /// argument.
         /// </summary>
-        public void OnGetZipFirstDisk(ref bool a)
+        public void OnGetZipFirstDisk(ref bool Cancel)
         {
             if (this.m_OnGetZipFirstDiskDelegate != null)
             {
-                this.m_OnGetZipFirstDiskDelegate(ref a);
+                this.m_OnGetZipFirstDiskDelegate(ref Cancel);
             }
         }
 
-        public void OnGetZipNextDisk(string a, ref bool b)
+        public void OnGetZipNextDisk(string VolumeName, ref bool Cancel)
         {
             if (this.m_OnGetZipNextDiskDelegate != null)
             {
-                this.m_OnGetZipNextDiskDelegate(a, ref b);
+                this.m_OnGetZipNextDiskDelegate(VolumeName, ref Cancel);
             }
         }
 
-        public void OnGetZipLastDisk(ref bool a)
+        public void OnGetZipLastDisk(ref bool Cancel)
         {
             if (this.m_OnGetZipLastDiskDelegate != null)
             {
-                this.m_OnGetZipLastDiskDelegate(ref a);
+                this.m_OnGetZipLastDiskDelegate(ref Cancel);
             }
         }
 
-        public void OnProgress(short a, short b)
+        public void OnProgress(short ProgressByFile, short ProgressByArchive)
         {
             if (this.m_OnProgressDelegate != null)
             {
-                this.m_OnProgressDelegate(a, b);
+                this.m_OnProgressDelegate(ProgressByFile, ProgressByArchive);
             }
         }
 
-        public void OnElapsedTime(float a)
+        public void OnElapsedTime(float ElapsedTime)
         {
             if (this.m_OnElapsedTimeDelegate != null)
             {
-                this.m_OnElapsedTimeDelegate(a);
+                this.m_OnElapsedTimeDelegate(ElapsedTime);
             }
         }
 
         /// <summary>
-        /// The handler's value written to b is what the component sees after the call returns.
+        /// The handler's value written to Cancel is what the component sees after the call returns.
         /// </summary>
-        public void OnCorruptZipHeader(short a, ref bool b)
+        public void OnCorruptZipHeader(short HeadFlags, ref bool Cancel)
         {
             if (this.m_OnCorruptZipHeaderDelegate != null)
             {
-                this.m_OnCorruptZipHeaderDelegate(a, ref b);
+                this.m_OnCorruptZipHeaderDelegate(HeadFlags, ref Cancel);
             }
         }
 

@@ -47,63 +47,63 @@ namespace ZTVXSuite
         }
 
         /// <summary>
-        /// c is passed by ref, so a handler's assignment to it is what the native component reads
+        /// Extract is passed by ref, so a handler's assignment to it is what the native component reads
         /// back after this call returns.
         /// </summary>
-        public void OnExtractBegin(string a, int b, ref bool c)
+        public void OnExtractBegin(string FileName, int Count, ref bool Extract)
         {
             if (this.m_OnExtractBeginDelegate != null)
             {
-                this.m_OnExtractBeginDelegate(a, b, ref c);
+                this.m_OnExtractBeginDelegate(FileName, Count, ref Extract);
                 return;
             }
         }
 
-        public void OnExtractEnd(string a, bool b)
+        public void OnExtractEnd(string FileName, bool CRC_PASS)
         {
             if (this.m_OnExtractEndDelegate != null)
             {
-                this.m_OnExtractEndDelegate(a, b);
+                this.m_OnExtractEndDelegate(FileName, CRC_PASS);
                 return;
             }
         }
 
         /// <summary>
-        /// With no handler attached, b and c go back to the native component exactly as it passed
+        /// With no handler attached, NewFileName and OverwriteMode go back to the native component exactly as it passed
         /// them in, so its own defaults apply. The same holds for every ref parameter in this
         /// class.
         /// </summary>
-        public void OnExtractFileExists(string a, ref string b, ref ztvOverwriteMode c)
+        public void OnExtractFileExists(string FileName, ref string NewFileName, ref ztvOverwriteMode OverwriteMode)
         {
             if (this.m_OnExtractFileExistsDelegate != null)
             {
-                this.m_OnExtractFileExistsDelegate(a, ref b, ref c);
+                this.m_OnExtractFileExistsDelegate(FileName, ref NewFileName, ref OverwriteMode);
                 return;
             }
         }
 
         /// <summary>
-        /// a and d are ref and are returned to the caller after the handler runs. b and c are
+        /// VolumeName and Cancel are ref and are returned to the caller after the handler runs. VolumeID and fExists are
         /// passed in only.
         /// </summary>
-        public void OnNextVolume(ref string a, int b, bool c, ref bool d)
+        public void OnNextVolume(ref string VolumeName, int VolumeID, bool fExists, ref bool Cancel)
         {
             if (this.m_OnNextVolumeDelegate != null)
             {
-                this.m_OnNextVolumeDelegate(ref a, b, c, ref d);
+                this.m_OnNextVolumeDelegate(ref VolumeName, VolumeID, fExists, ref Cancel);
                 return;
             }
         }
 
         /// <summary>
-        /// b and c are ref. A handler that sets them hands its values back to the native component.
+        /// Password and TryAgain are ref. A handler that sets them hands its values back to the native component.
         /// Without a handler they stay as received.
         /// </summary>
-        public void OnGetPassword(string a, ref string b, ref bool c)
+        public void OnGetPassword(string FileName, ref string Password, ref bool TryAgain)
         {
             if (this.m_OnGetPasswordDelegate != null)
             {
-                this.m_OnGetPasswordDelegate(a, ref b, ref c);
+                this.m_OnGetPasswordDelegate(FileName, ref Password, ref TryAgain);
                 return;
             }
         }
@@ -126,38 +126,38 @@ namespace ZTVXSuite
             }
         }
 
-        public void OnError(string a, string b, string c, int d)
+        public void OnError(string FileName, string ExtendedMsg, string VolumeID, int ECode)
         {
             if (this.m_OnErrorDelegate != null)
             {
-                this.m_OnErrorDelegate(a, b, c, d);
+                this.m_OnErrorDelegate(FileName, ExtendedMsg, VolumeID, ECode);
                 return;
             }
         }
 
-        public void OnExtractProgress(short a, short b)
+        public void OnExtractProgress(short ProgressByFile, short ProgressByArchive)
         {
             if (this.m_OnExtractProgressDelegate != null)
             {
-                this.m_OnExtractProgressDelegate(a, b);
+                this.m_OnExtractProgressDelegate(ProgressByFile, ProgressByArchive);
                 return;
             }
         }
 
-        public void OnRemoveTempfile(string a)
+        public void OnRemoveTempfile(string FileName)
         {
             if (this.m_OnRemoveTempfileDelegate != null)
             {
-                this.m_OnRemoveTempfileDelegate(a);
+                this.m_OnRemoveTempfileDelegate(FileName);
                 return;
             }
         }
 
-        public void OnElapsedTime(float a)
+        public void OnElapsedTime(float ElapsedTime)
         {
             if (this.m_OnElapsedTimeDelegate != null)
             {
-                this.m_OnElapsedTimeDelegate(a);
+                this.m_OnElapsedTimeDelegate(ElapsedTime);
                 return;
             }
         }

@@ -59,20 +59,20 @@ namespace ZTVXSuite
             }
         }
         
-        public void OnChangeDir(string a)
+        public void OnChangeDir(string Dir)
         {
             if ((this.m_OnChangeDirDelegate != null))
             {
-                this.m_OnChangeDirDelegate(a);
+                this.m_OnChangeDirDelegate(Dir);
                 return;
             }
         }
         
-        public void OnChangeSearchFile(string a)
+        public void OnChangeSearchFile(string FileName)
         {
             if ((this.m_OnChangeSearchFileDelegate != null))
             {
-                this.m_OnChangeSearchFileDelegate(a);
+                this.m_OnChangeSearchFileDelegate(FileName);
                 return;
             }
         }
@@ -86,20 +86,20 @@ namespace ZTVXSuite
             }
         }
         
-        public void OnError(string a, string b, string c, int d)
+        public void OnError(string FileName, string ExtendedMsg, string VolumeID, int ECode)
         {
             if ((this.m_OnErrorDelegate != null))
             {
-                this.m_OnErrorDelegate(a, b, c, d);
+                this.m_OnErrorDelegate(FileName, ExtendedMsg, VolumeID, ECode);
                 return;
             }
         }
         
-        public void OnExcludeFile(string a)
+        public void OnExcludeFile(string FileName)
         {
             if ((this.m_OnExcludeFileDelegate != null))
             {
-                this.m_OnExcludeFileDelegate(a);
+                this.m_OnExcludeFileDelegate(FileName);
                 return;
             }
         }
@@ -108,11 +108,11 @@ namespace ZTVXSuite
         /// Any change the handler makes to the ref flag goes back to the component. With no
         /// handler, the flag is returned exactly as the component passed it in.
         /// </summary>
-        public void OnGetZipFirstDisk(ref bool a)
+        public void OnGetZipFirstDisk(ref bool Cancel)
         {
             if ((this.m_OnGetZipFirstDiskDelegate != null))
             {
-                this.m_OnGetZipFirstDiskDelegate(ref a);
+                this.m_OnGetZipFirstDiskDelegate(ref Cancel);
                 return;
             }
         }
@@ -121,95 +121,95 @@ namespace ZTVXSuite
         /// The handler gets the string together with a ref flag. Only the flag is written back to
         /// the component.
         /// </summary>
-        public void OnGetZipNextDisk(string a, ref bool b)
+        public void OnGetZipNextDisk(string VolumeName, ref bool Cancel)
         {
             if ((this.m_OnGetZipNextDiskDelegate != null))
             {
-                this.m_OnGetZipNextDiskDelegate(a, ref b);
+                this.m_OnGetZipNextDiskDelegate(VolumeName, ref Cancel);
                 return;
             }
         }
         
-        public void OnGetZipLastDisk(ref bool a)
+        public void OnGetZipLastDisk(ref bool Cancel)
         {
             if ((this.m_OnGetZipLastDiskDelegate != null))
             {
-                this.m_OnGetZipLastDiskDelegate(ref a);
+                this.m_OnGetZipLastDiskDelegate(ref Cancel);
                 return;
             }
         }
         
-        public void OnMatch(string a, int b)
+        public void OnMatch(string FileName, int Offset)
         {
             if ((this.m_OnMatchDelegate != null))
             {
-                this.m_OnMatchDelegate(a, b);
+                this.m_OnMatchDelegate(FileName, Offset);
                 return;
             }
         }
         
-        public void OnMatchInFile(string a)
+        public void OnMatchInFile(string SearchFile)
         {
             if ((this.m_OnMatchInFileDelegate != null))
             {
-                this.m_OnMatchInFileDelegate(a);
+                this.m_OnMatchInFileDelegate(SearchFile);
                 return;
             }
         }
         
         /// <summary>
-        /// The ref flag c is the only value the handler can send back. The string and the int are
+        /// The ref flag SearchThisFile is the only value the handler can send back. The string and the int are
         /// input only.
         /// </summary>
-        public void OnSearchBegin(string a, int b, ref bool c)
+        public void OnSearchBegin(string FileName, int Count, ref bool SearchThisFile)
         {
             if ((this.m_OnSearchBeginDelegate != null))
             {
-                this.m_OnSearchBeginDelegate(a, b, ref c);
+                this.m_OnSearchBeginDelegate(FileName, Count, ref SearchThisFile);
                 return;
             }
         }
         
-        public void OnSearchEnd(int a)
+        public void OnSearchEnd(int matches)
         {
             if ((this.m_OnSearchEndDelegate != null))
             {
-                this.m_OnSearchEndDelegate(a);
+                this.m_OnSearchEndDelegate(matches);
                 return;
             }
         }
         
-        public void OnFinish(int a, int b, int c)
+        public void OnFinish(int Files, int matches, int Bytes)
         {
             if ((this.m_OnFinishDelegate != null))
             {
-                this.m_OnFinishDelegate(a, b, c);
+                this.m_OnFinishDelegate(Files, matches, Bytes);
                 return;
             }
         }
         
         /// <summary>
-        /// Both b and c are written back to the component. If no handler is set, they come back
+        /// Both Password and TryAgain are written back to the component. If no handler is set, they come back
         /// unchanged, so the component gets whatever values it passed in.
         /// </summary>
-        public void OnGetPassword(string a, ref string b, ref bool c)
+        public void OnGetPassword(string FileName, ref string Password, ref bool TryAgain)
         {
             if ((this.m_OnGetPasswordDelegate != null))
             {
-                this.m_OnGetPasswordDelegate(a, ref b, ref c);
+                this.m_OnGetPasswordDelegate(FileName, ref Password, ref TryAgain);
                 return;
             }
         }
         
         /// <summary>
-        /// The handler may replace the string in a and set the flag in d, and both go back to the
-        /// component. The values in b and c are input only.
+        /// The handler may replace the string in VolumeName and set the flag in Cancel, and both go back to the
+        /// component. The values in VolumeID and fExists are input only.
         /// </summary>
-        public void OnNextVolume(ref string a, int b, bool c, ref bool d)
+        public void OnNextVolume(ref string VolumeName, int VolumeID, bool fExists, ref bool Cancel)
         {
             if ((this.m_OnNextVolumeDelegate != null))
             {
-                this.m_OnNextVolumeDelegate(ref a, b, c, ref d);
+                this.m_OnNextVolumeDelegate(ref VolumeName, VolumeID, fExists, ref Cancel);
                 return;
             }
         }
@@ -217,11 +217,11 @@ namespace ZTVXSuite
         /// <summary>
         /// Both values arrive as 16-bit shorts and are passed through without widening or scaling.
         /// </summary>
-        public void OnProgress(short a, short b)
+        public void OnProgress(short ProgressByFile, short ProgressByArchive)
         {
             if ((this.m_OnProgressDelegate != null))
             {
-                this.m_OnProgressDelegate(a, b);
+                this.m_OnProgressDelegate(ProgressByFile, ProgressByArchive);
                 return;
             }
         }
@@ -229,11 +229,11 @@ namespace ZTVXSuite
         /// <summary>
         /// The single-precision value is forwarded as it arrives, with no change of units.
         /// </summary>
-        public void OnElapsedTime(float a)
+        public void OnElapsedTime(float ElapsedTime)
         {
             if ((this.m_OnElapsedTimeDelegate != null))
             {
-                this.m_OnElapsedTimeDelegate(a);
+                this.m_OnElapsedTimeDelegate(ElapsedTime);
                 return;
             }
         }

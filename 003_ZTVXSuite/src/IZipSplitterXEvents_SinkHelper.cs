@@ -57,175 +57,175 @@ namespace ZTVXSuite
         /// is attached, the event is dropped and any ref argument goes back to the component
         /// unchanged.
         /// </summary>
-        public void OnProgress(short a, short b)
+        public void OnProgress(short ProgressByFile, short ProgressByArchive)
         {
             if (m_OnProgressDelegate != null)
             {
-                m_OnProgressDelegate(a, b);
+                m_OnProgressDelegate(ProgressByFile, ProgressByArchive);
             }
         }
 
         /// <summary>
-        /// The ref parameters a and d are passed straight through to the handler. Whatever the
+        /// The ref parameters VolumeName and Cancel are passed straight through to the handler. Whatever the
         /// handler assigns is what the component reads back once this method returns.
         /// </summary>
-        public void OnNextVolume(ref string a, int b, bool c, ref bool d)
+        public void OnNextVolume(ref string VolumeName, int VolumeID, bool fExists, ref bool Cancel)
         {
             if (m_OnNextVolumeDelegate != null)
             {
-                m_OnNextVolumeDelegate(ref a, b, c, ref d);
+                m_OnNextVolumeDelegate(ref VolumeName, VolumeID, fExists, ref Cancel);
             }
         }
 
-        public void OnSplitNewVolume(int a, string b)
+        public void OnSplitNewVolume(int Index, string NewVolumeName)
         {
             if (m_OnSplitNewVolumeDelegate != null)
             {
-                m_OnSplitNewVolumeDelegate(a, b);
+                m_OnSplitNewVolumeDelegate(Index, NewVolumeName);
             }
         }
 
         /// <summary>
-        /// If no handler is attached, b keeps the value the component passed in. Any decision
-        /// carried by b then comes from the component's own default.
+        /// If no handler is attached, DeleteToRecycleBin keeps the value the component passed in. Any decision
+        /// carried by DeleteToRecycleBin then comes from the component's own default.
         /// </summary>
-        public void OnSplitDeleteVolume(string a, ref bool b)
+        public void OnSplitDeleteVolume(string VolumeName, ref bool DeleteToRecycleBin)
         {
             if (m_OnSplitDeleteVolumeDelegate != null)
             {
-                m_OnSplitDeleteVolumeDelegate(a, ref b);
+                m_OnSplitDeleteVolumeDelegate(VolumeName, ref DeleteToRecycleBin);
             }
         }
 
-        public void OnSplitBegin(string a, string b, ref bool c)
+        public void OnSplitBegin(string Archive, string TempFileName, ref bool Cancel)
         {
             if (m_OnSplitBeginDelegate != null)
             {
-                m_OnSplitBeginDelegate(a, b, ref c);
+                m_OnSplitBeginDelegate(Archive, TempFileName, ref Cancel);
             }
         }
 
-        public void OnSplitEnd(int a)
+        public void OnSplitEnd(int VolumesCreated)
         {
             if (m_OnSplitEndDelegate != null)
             {
-                m_OnSplitEndDelegate(a);
+                m_OnSplitEndDelegate(VolumesCreated);
             }
         }
 
-        public void OnSplitProgress(short a, short b)
+        public void OnSplitProgress(short ByFile, short ByArchive)
         {
             if (m_OnSplitProgressDelegate != null)
             {
-                m_OnSplitProgressDelegate(a, b);
+                m_OnSplitProgressDelegate(ByFile, ByArchive);
             }
         }
 
-        public void OnBegin(string a, int b, ref bool c)
+        public void OnBegin(string FileName, int Count, ref bool Extract)
         {
             if (m_OnBeginDelegate != null)
             {
-                m_OnBeginDelegate(a, b, ref c);
+                m_OnBeginDelegate(FileName, Count, ref Extract);
             }
         }
 
-        public void OnDeleteFile(string a, int b, int c)
+        public void OnDeleteFile(string FileName, int Count, int MaxCount)
         {
             if (m_OnDeleteFileDelegate != null)
             {
-                m_OnDeleteFileDelegate(a, b, c);
+                m_OnDeleteFileDelegate(FileName, Count, MaxCount);
             }
         }
 
         /// <summary>
         /// This event has no data beyond the ref flag, so the handler's only effect on the
-        /// component is the value it leaves in a.
+        /// component is the value it leaves in Abort.
         /// </summary>
-        public void OnDiskWriteProtectErr(ref bool a)
+        public void OnDiskWriteProtectErr(ref bool Abort)
         {
             if (m_OnDiskWriteProtectErrDelegate != null)
             {
-                m_OnDiskWriteProtectErrDelegate(ref a);
+                m_OnDiskWriteProtectErrDelegate(ref Abort);
             }
         }
 
-        public void OnDiskInDrvErr(ref bool a)
+        public void OnDiskInDrvErr(ref bool Abort)
         {
             if (m_OnDiskInDrvErrDelegate != null)
             {
-                m_OnDiskInDrvErrDelegate(ref a);
+                m_OnDiskInDrvErrDelegate(ref Abort);
             }
         }
 
         /// <summary>
-        /// The handler can change the overwrite mode through c. If no handler is attached, the mode
+        /// The handler can change the overwrite mode through OverwriteMode. If no handler is attached, the mode
         /// the component supplied is returned unchanged.
         /// </summary>
-        public void OnDiskSpanFileExists(string a, DateTime b, ref ztvOverwriteMode c)
+        public void OnDiskSpanFileExists(string FileName, DateTime FileDate, ref ztvOverwriteMode OverwriteMode)
         {
             if (m_OnDiskSpanFileExistsDelegate != null)
             {
-                m_OnDiskSpanFileExistsDelegate(a, b, ref c);
+                m_OnDiskSpanFileExistsDelegate(FileName, FileDate, ref OverwriteMode);
             }
         }
 
-        public void OnEnd(string a, bool b)
+        public void OnEnd(string FileName, bool CRC_PASS)
         {
             if (m_OnEndDelegate != null)
             {
-                m_OnEndDelegate(a, b);
+                m_OnEndDelegate(FileName, CRC_PASS);
             }
         }
 
-        public void OnError(string a, string b, string c, int d)
+        public void OnError(string FileName, string ExtendedMsg, string VolumeID, int ECode)
         {
             if (m_OnErrorDelegate != null)
             {
-                m_OnErrorDelegate(a, b, c, d);
+                m_OnErrorDelegate(FileName, ExtendedMsg, VolumeID, ECode);
             }
         }
 
-        public void OnRecurseDir(string a)
+        public void OnRecurseDir(string Directory)
         {
             if (m_OnRecurseDirDelegate != null)
             {
-                m_OnRecurseDirDelegate(a);
+                m_OnRecurseDirDelegate(Directory);
             }
         }
 
-        public void OnInsertDisk(string a, ref bool b)
+        public void OnInsertDisk(string VolumeName, ref bool Cancel)
         {
             if (m_OnInsertDiskDelegate != null)
             {
-                m_OnInsertDiskDelegate(a, ref b);
+                m_OnInsertDiskDelegate(VolumeName, ref Cancel);
             }
         }
 
-        public void OnNonWriteableArchive(string a, ref bool b)
+        public void OnNonWriteableArchive(string ArchiveFile, ref bool WriteToFile)
         {
             if (m_OnNonWriteableArchiveDelegate != null)
             {
-                m_OnNonWriteableArchiveDelegate(a, ref b);
+                m_OnNonWriteableArchiveDelegate(ArchiveFile, ref WriteToFile);
             }
         }
 
-        public void OnRead(int a, int b)
+        public void OnRead(int Offset, int Filenum)
         {
             if (m_OnReadDelegate != null)
             {
-                m_OnReadDelegate(a, b);
+                m_OnReadDelegate(Offset, Filenum);
             }
         }
 
         /// <summary>
-        /// Both the name in b and the flag in c go back to the component. A handler must leave both
+        /// Both the name in NewFileName and the flag in Rename go back to the component. A handler must leave both
         /// with valid values, because they are passed back as they stand after the call.
         /// </summary>
-        public void OnRenameDupeFile(string a, ref string b, ref bool c)
+        public void OnRenameDupeFile(string FileName, ref string NewFileName, ref bool Rename)
         {
             if (m_OnRenameDupeFileDelegate != null)
             {
-                m_OnRenameDupeFileDelegate(a, ref b, ref c);
+                m_OnRenameDupeFileDelegate(FileName, ref NewFileName, ref Rename);
             }
         }
 
@@ -249,19 +249,19 @@ namespace ZTVXSuite
             }
         }
 
-        public void OnElapsedTime(float a)
+        public void OnElapsedTime(float ElapsedTime)
         {
             if (m_OnElapsedTimeDelegate != null)
             {
-                m_OnElapsedTimeDelegate(a);
+                m_OnElapsedTimeDelegate(ElapsedTime);
             }
         }
 
-        public void OnTmpFileMoveBegin(string a, string b, ref bool c)
+        public void OnTmpFileMoveBegin(string Archive, string TempFileName, ref bool Cancel)
         {
             if (m_OnTmpFileMoveBeginDelegate != null)
             {
-                m_OnTmpFileMoveBeginDelegate(a, b, ref c);
+                m_OnTmpFileMoveBeginDelegate(Archive, TempFileName, ref Cancel);
             }
         }
 
@@ -274,42 +274,42 @@ namespace ZTVXSuite
         }
 
         /// <summary>
-        /// Only e goes back to the component. The four strings are input only, and changes the
+        /// Only Cancel goes back to the component. The four strings are input only, and changes the
         /// handler makes to them are not returned.
         /// </summary>
-        public void OnClearDisk(string a, string b, string c, string d, ref bool e)
+        public void OnClearDisk(string Drive, string RequiredSpace, string FreeSpace, string TotalSpace, ref bool Cancel)
         {
             if (m_OnClearDiskDelegate != null)
             {
-                m_OnClearDiskDelegate(a, b, c, d, ref e);
+                m_OnClearDiskDelegate(Drive, RequiredSpace, FreeSpace, TotalSpace, ref Cancel);
             }
         }
 
-        public void OnFileScanStatus(string a, int b, string c)
+        public void OnFileScanStatus(string FileName, int FilesCount, string FilesSize)
         {
             if (m_OnFileScanStatusDelegate != null)
             {
-                m_OnFileScanStatusDelegate(a, b, c);
+                m_OnFileScanStatusDelegate(FileName, FilesCount, FilesSize);
             }
         }
 
         /// <summary>
-        /// Of the nine arguments, only i is returned to the component. The two DateTime values and
+        /// Of the nine arguments, only Replace is returned to the component. The two DateTime values and
         /// the two ints are passed through as received.
         /// </summary>
-        public void OnReplaceFile(string a, string b, DateTime c, DateTime d, string e, string f, int g, int h, ref bool i)
+        public void OnReplaceFile(string FileName, string NewFileName, DateTime OldDate, DateTime NewDate, string FileSize, string NewFileSize, int Attr, int NewAttr, ref bool Replace)
         {
             if (m_OnReplaceFileDelegate != null)
             {
-                m_OnReplaceFileDelegate(a, b, c, d, e, f, g, h, ref i);
+                m_OnReplaceFileDelegate(FileName, NewFileName, OldDate, NewDate, FileSize, NewFileSize, Attr, NewAttr, ref Replace);
             }
         }
 
-        public void OnExcludeFile(string a)
+        public void OnExcludeFile(string FileName)
         {
             if (m_OnExcludeFileDelegate != null)
             {
-                m_OnExcludeFileDelegate(a);
+                m_OnExcludeFileDelegate(FileName);
             }
         }
 

@@ -61,14 +61,14 @@ namespace ZTVXSuite
         }
 
         /// <summary>
-        /// c is by reference, so whatever the handler leaves in it is what the native component
+        /// Extract is by reference, so whatever the handler leaves in it is what the native component
         /// reads after the call returns.
         /// </summary>
-        public void OnBegin(string a, int b, ref bool c)
+        public void OnBegin(string FileName, int Count, ref bool Extract)
         {
             if (this.m_OnBeginDelegate != null)
             {
-                this.m_OnBeginDelegate(a, b, ref c);
+                this.m_OnBeginDelegate(FileName, Count, ref Extract);
                 return;
             }
         }
@@ -82,97 +82,97 @@ namespace ZTVXSuite
             }
         }
 
-        public void OnEnd(string a, bool b)
+        public void OnEnd(string FileName, bool CRC_PASS)
         {
             if (this.m_OnEndDelegate != null)
             {
-                this.m_OnEndDelegate(a, b);
+                this.m_OnEndDelegate(FileName, CRC_PASS);
                 return;
             }
         }
 
-        public void OnError(string a, string b, string c, int d)
+        public void OnError(string FileName, string ExtendedMsg, string VolumeID, int ECode)
         {
             if (this.m_OnErrorDelegate != null)
             {
-                this.m_OnErrorDelegate(a, b, c, d);
+                this.m_OnErrorDelegate(FileName, ExtendedMsg, VolumeID, ECode);
                 return;
             }
         }
 
         /// <summary>
-        /// b and e go back to the native caller. With combined delegates, each handler sees the
+        /// NewFileName and OverwriteMode go back to the native caller. With combined delegates, each handler sees the
         /// value the previous one left, and the last write wins.
         /// </summary>
-        public void OnFileExists(string a, ref string b, int c, DateTime d, ref ztvOverwriteMode e)
+        public void OnFileExists(string FileName, ref string NewFileName, int FSize, DateTime FDate, ref ztvOverwriteMode OverwriteMode)
         {
             if (this.m_OnFileExistsDelegate != null)
             {
-                this.m_OnFileExistsDelegate(a, ref b, c, d, ref e);
+                this.m_OnFileExistsDelegate(FileName, ref NewFileName, FSize, FDate, ref OverwriteMode);
                 return;
             }
         }
 
         /// <summary>
-        /// Both b and c go back by reference; without a handler they stay as the component passed
+        /// Both Password and TryAgain go back by reference; without a handler they stay as the component passed
         /// them.
         /// </summary>
-        public void OnGetPassword(string a, ref string b, ref bool c)
+        public void OnGetPassword(string FileName, ref string Password, ref bool TryAgain)
         {
             if (this.m_OnGetPasswordDelegate != null)
             {
-                this.m_OnGetPasswordDelegate(a, ref b, ref c);
+                this.m_OnGetPasswordDelegate(FileName, ref Password, ref TryAgain);
                 return;
             }
         }
 
-        public void OnProgress(short a, short b)
+        public void OnProgress(short ProgressByFile, short ProgressByArchive)
         {
             if (this.m_OnProgressDelegate != null)
             {
-                this.m_OnProgressDelegate(a, b);
+                this.m_OnProgressDelegate(ProgressByFile, ProgressByArchive);
                 return;
             }
         }
 
         /// <summary>
-        /// a and d are written back to the component; if no handler is set, both stay as passed in.
+        /// VolumeName and Cancel are written back to the component; if no handler is set, both stay as passed in.
         /// </summary>
-        public void OnNextVolume(ref string a, int b, bool c, ref bool d)
+        public void OnNextVolume(ref string VolumeName, int VolumeID, bool fExists, ref bool Cancel)
         {
             if (this.m_OnNextVolumeDelegate != null)
             {
-                this.m_OnNextVolumeDelegate(ref a, b, c, ref d);
+                this.m_OnNextVolumeDelegate(ref VolumeName, VolumeID, fExists, ref Cancel);
                 return;
             }
         }
 
         /// <summary>
-        /// b returns to the component with the handler's value, or unchanged without a handler.
+        /// NewFileName returns to the component with the handler's value, or unchanged without a handler.
         /// </summary>
-        public void OnRenameFile(string a, ref string b)
+        public void OnRenameFile(string FileName, ref string NewFileName)
         {
             if (this.m_OnRenameFileDelegate != null)
             {
-                this.m_OnRenameFileDelegate(a, ref b);
+                this.m_OnRenameFileDelegate(FileName, ref NewFileName);
                 return;
             }
         }
 
-        public void OnElapsedTime(float a)
+        public void OnElapsedTime(float ElapsedTime)
         {
             if (this.m_OnElapsedTimeDelegate != null)
             {
-                this.m_OnElapsedTimeDelegate(a);
+                this.m_OnElapsedTimeDelegate(ElapsedTime);
                 return;
             }
         }
 
-        public void OnExcludeFile(string a)
+        public void OnExcludeFile(string FileName)
         {
             if (this.m_OnExcludeFileDelegate != null)
             {
-                this.m_OnExcludeFileDelegate(a);
+                this.m_OnExcludeFileDelegate(FileName);
                 return;
             }
         }
@@ -218,70 +218,70 @@ namespace ZTVXSuite
         }
 
         /// <summary>
-        /// b flows back to the component after the handler runs.
+        /// DeleteToRecycleBin flows back to the component after the handler runs.
         /// </summary>
-        public void OnSplitDeleteVolume(string a, ref bool b)
+        public void OnSplitDeleteVolume(string VolumeName, ref bool DeleteToRecycleBin)
         {
             if (this.m_OnSplitDeleteVolumeDelegate != null)
             {
-                this.m_OnSplitDeleteVolumeDelegate(a, ref b);
+                this.m_OnSplitDeleteVolumeDelegate(VolumeName, ref DeleteToRecycleBin);
                 return;
             }
         }
 
-        public void OnEnd(int a)
+        public void OnEnd(int VolumesCreated)
         {
             if (this.m_OnEndDelegate != null)
             {
-                this.m_OnEndDelegate(a);
+                this.m_OnEndDelegate(VolumesCreated);
                 return;
             }
         }
 
-        public void OnError(string a, string b, string c, int d)
+        public void OnError(string FileName, string ExtendedMsg, string VolumeID, int ECode)
         {
             if (this.m_OnErrorDelegate != null)
             {
-                this.m_OnErrorDelegate(a, b, c, d);
+                this.m_OnErrorDelegate(FileName, ExtendedMsg, VolumeID, ECode);
                 return;
             }
         }
 
         /// <summary>
-        /// As with OnSplitDeleteVolume, the handler's value of b is what the component reads.
+        /// As with OnSplitDeleteVolume, the handler's value of Overwrite is what the component reads.
         /// </summary>
-        public void OnFileExists(string a, ref bool b)
+        public void OnFileExists(string SplitArchiveFile, ref bool Overwrite)
         {
             if (this.m_OnFileExistsDelegate != null)
             {
-                this.m_OnFileExistsDelegate(a, ref b);
+                this.m_OnFileExistsDelegate(SplitArchiveFile, ref Overwrite);
                 return;
             }
         }
 
-        public void OnProgress(short a, short b)
+        public void OnProgress(short ProgressByFile, short ProgressByArchive)
         {
             if (this.m_OnProgressDelegate != null)
             {
-                this.m_OnProgressDelegate(a, b);
+                this.m_OnProgressDelegate(ProgressByFile, ProgressByArchive);
                 return;
             }
         }
 
-        public void OnSplitNewVolume(int a, string b)
+        public void OnSplitNewVolume(int Index, string NewVolumeName)
         {
             if (this.m_OnSplitNewVolumeDelegate != null)
             {
-                this.m_OnSplitNewVolumeDelegate(a, b);
+                this.m_OnSplitNewVolumeDelegate(Index, NewVolumeName);
                 return;
             }
         }
 
-        public void OnElapsedTime(float a)
+        public void OnElapsedTime(float ElapsedTime)
         {
             if (this.m_OnElapsedTimeDelegate != null)
             {
-                this.m_OnElapsedTimeDelegate(a);
+                this.m_OnElapsedTimeDelegate(ElapsedTime);
                 return;
             }
         }
