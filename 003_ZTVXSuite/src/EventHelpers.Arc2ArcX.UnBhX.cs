@@ -501,7 +501,7 @@ namespace ZTVXSuite
             // does not support it, FindConnectionPoint fails with a COM error that surfaces as an
             // exception, and m_ConnectionPoint stays null.
             this.m_ConnectionPointContainer.FindConnectionPoint(ref riid, out ppCP);
-            this.m_ConnectionPoint = (IConnectionPoint) ppCP;
+            this.m_ConnectionPoint = ppCP;
             // Init always creates a fresh list. It runs only when m_ConnectionPoint is null, and
             // the remove methods always null the list together with the connection point.
             this.m_aEventSinkHelpers = new System.Collections.ArrayList();

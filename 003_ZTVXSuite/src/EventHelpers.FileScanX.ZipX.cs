@@ -22,7 +22,7 @@ namespace ZTVXSuite
             // Returns at once when no delegate is set. Most calls reach sinks that were added for
             // other events.
             if (m_OnRootDirChangeDelegate != null)
-                m_OnRootDirChangeDelegate((string)(Dir));
+                m_OnRootDirChangeDelegate(Dir);
         }
         
         public IFileScanXEvents_OnRootDirChangeEventHandler m_OnRootDirChangeDelegate;
@@ -30,7 +30,7 @@ namespace ZTVXSuite
         public void OnRecurseDir (string Directory)
         {
             if (m_OnRecurseDirDelegate != null)
-                m_OnRecurseDirDelegate((string)(Directory));
+                m_OnRecurseDirDelegate(Directory);
         }
         
         public IFileScanXEvents_OnRecurseDirEventHandler m_OnRecurseDirDelegate;
@@ -38,7 +38,7 @@ namespace ZTVXSuite
         public void OnScanFile (string FileName, int FilesCount, string FilesSize)
         {
             if (m_OnScanFileDelegate != null)
-                m_OnScanFileDelegate((string)(FileName), (int)(FilesCount), (string)(FilesSize));
+                m_OnScanFileDelegate(FileName, FilesCount, FilesSize);
         }
         
         public IFileScanXEvents_OnScanFileEventHandler m_OnScanFileDelegate;
@@ -46,7 +46,7 @@ namespace ZTVXSuite
         public void OnFinished (int FilesCount, string FilesSize)
         {
             if (m_OnFinishedDelegate != null)
-                m_OnFinishedDelegate((int)(FilesCount), (string)(FilesSize));
+                m_OnFinishedDelegate(FilesCount, FilesSize);
         }
         
         public IFileScanXEvents_OnFinishedEventHandler m_OnFinishedDelegate;
@@ -54,7 +54,7 @@ namespace ZTVXSuite
         public void OnListFoundFiles (string FileName, string Attr, string Size, System.DateTime DateTime, string FullPath)
         {
             if (m_OnListFoundFilesDelegate != null)
-                m_OnListFoundFilesDelegate((string)(FileName), (string)(Attr), (string)(Size), (System.DateTime)(DateTime), (string)(FullPath));
+                m_OnListFoundFilesDelegate(FileName, Attr, Size, DateTime, FullPath);
         }
         
         public IFileScanXEvents_OnListFoundFilesEventHandler m_OnListFoundFilesDelegate;
@@ -142,7 +142,7 @@ namespace ZTVXSuite
             // If the container has no connection point for this Guid, the call throws. The add
             // that triggered Init then fails and m_ConnectionPoint stays null.
             m_ConnectionPointContainer.FindConnectionPoint(ref tmpGuid, out pCP);
-            m_ConnectionPoint = ((System.Runtime.InteropServices.ComTypes.IConnectionPoint)(pCP));
+            m_ConnectionPoint = pCP;
             // The list is recreated with each new connection point, so every cookie held in it was
             // issued by the current m_ConnectionPoint.
             m_aEventSinkHelpers = new System.Collections.ArrayList();
@@ -169,10 +169,10 @@ namespace ZTVXSuite
                     // calls every advised sink for every event. Sinks whose delegate for that
                     // event is null ignore the call. Advise runs before the delegate and list
                     // entry are set, so if it throws, nothing is recorded.
-                    m_ConnectionPoint.Advise(((object)(eventSinkHelper)), out cookie);
+                    m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
                     eventSinkHelper.m_dwCookie = cookie;
                     eventSinkHelper.m_OnRootDirChangeDelegate = value;
-                    m_aEventSinkHelpers.Add(((object)(eventSinkHelper)));
+                    m_aEventSinkHelpers.Add(eventSinkHelper);
                 }
                 finally
                 {
@@ -241,10 +241,10 @@ namespace ZTVXSuite
                     }
                     ZTVXSuite.IFileScanXEvents_SinkHelper eventSinkHelper = new ZTVXSuite.IFileScanXEvents_SinkHelper();
                     int cookie = 0;
-                    m_ConnectionPoint.Advise(((object)(eventSinkHelper)), out cookie);
+                    m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
                     eventSinkHelper.m_dwCookie = cookie;
                     eventSinkHelper.m_OnRecurseDirDelegate = value;
-                    m_aEventSinkHelpers.Add(((object)(eventSinkHelper)));
+                    m_aEventSinkHelpers.Add(eventSinkHelper);
                 }
                 finally
                 {
@@ -298,10 +298,10 @@ namespace ZTVXSuite
                     }
                     ZTVXSuite.IFileScanXEvents_SinkHelper eventSinkHelper = new ZTVXSuite.IFileScanXEvents_SinkHelper();
                     int cookie = 0;
-                    m_ConnectionPoint.Advise(((object)(eventSinkHelper)), out cookie);
+                    m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
                     eventSinkHelper.m_dwCookie = cookie;
                     eventSinkHelper.m_OnScanFileDelegate = value;
-                    m_aEventSinkHelpers.Add(((object)(eventSinkHelper)));
+                    m_aEventSinkHelpers.Add(eventSinkHelper);
                 }
                 finally
                 {
@@ -355,10 +355,10 @@ namespace ZTVXSuite
                     }
                     ZTVXSuite.IFileScanXEvents_SinkHelper eventSinkHelper = new ZTVXSuite.IFileScanXEvents_SinkHelper();
                     int cookie = 0;
-                    m_ConnectionPoint.Advise(((object)(eventSinkHelper)), out cookie);
+                    m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
                     eventSinkHelper.m_dwCookie = cookie;
                     eventSinkHelper.m_OnFinishedDelegate = value;
-                    m_aEventSinkHelpers.Add(((object)(eventSinkHelper)));
+                    m_aEventSinkHelpers.Add(eventSinkHelper);
                 }
                 finally
                 {
@@ -412,10 +412,10 @@ namespace ZTVXSuite
                     }
                     ZTVXSuite.IFileScanXEvents_SinkHelper eventSinkHelper = new ZTVXSuite.IFileScanXEvents_SinkHelper();
                     int cookie = 0;
-                    m_ConnectionPoint.Advise(((object)(eventSinkHelper)), out cookie);
+                    m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
                     eventSinkHelper.m_dwCookie = cookie;
                     eventSinkHelper.m_OnListFoundFilesDelegate = value;
-                    m_aEventSinkHelpers.Add(((object)(eventSinkHelper)));
+                    m_aEventSinkHelpers.Add(eventSinkHelper);
                 }
                 finally
                 {
@@ -469,10 +469,10 @@ namespace ZTVXSuite
                     }
                     ZTVXSuite.IFileScanXEvents_SinkHelper eventSinkHelper = new ZTVXSuite.IFileScanXEvents_SinkHelper();
                     int cookie = 0;
-                    m_ConnectionPoint.Advise(((object)(eventSinkHelper)), out cookie);
+                    m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
                     eventSinkHelper.m_dwCookie = cookie;
                     eventSinkHelper.m_OnListBeginDelegate = value;
-                    m_aEventSinkHelpers.Add(((object)(eventSinkHelper)));
+                    m_aEventSinkHelpers.Add(eventSinkHelper);
                 }
                 finally
                 {
@@ -526,10 +526,10 @@ namespace ZTVXSuite
                     }
                     ZTVXSuite.IFileScanXEvents_SinkHelper eventSinkHelper = new ZTVXSuite.IFileScanXEvents_SinkHelper();
                     int cookie = 0;
-                    m_ConnectionPoint.Advise(((object)(eventSinkHelper)), out cookie);
+                    m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
                     eventSinkHelper.m_dwCookie = cookie;
                     eventSinkHelper.m_OnListEndDelegate = value;
-                    m_aEventSinkHelpers.Add(((object)(eventSinkHelper)));
+                    m_aEventSinkHelpers.Add(eventSinkHelper);
                 }
                 finally
                 {
@@ -607,7 +607,7 @@ namespace ZTVXSuite
         public void OnTmpFileProgress (short BytesWrittenLo, short BytesWrittenHi)
         {
             if (m_OnTmpFileProgressDelegate != null)
-                m_OnTmpFileProgressDelegate((short)(BytesWrittenLo), (short)(BytesWrittenHi));
+                m_OnTmpFileProgressDelegate(BytesWrittenLo, BytesWrittenHi);
         }
         
         public IZipXEvents_OnTmpFileProgressEventHandler m_OnTmpFileProgressDelegate;
@@ -619,7 +619,7 @@ namespace ZTVXSuite
         public void OnTmpFileMoveBegin (string Source, string Dest, ref bool DoOperation)
         {
             if (m_OnTmpFileMoveBeginDelegate != null)
-                m_OnTmpFileMoveBeginDelegate((string)(Source), (string)(Dest), ref DoOperation);
+                m_OnTmpFileMoveBeginDelegate(Source, Dest, ref DoOperation);
         }
         
         public IZipXEvents_OnTmpFileMoveBeginEventHandler m_OnTmpFileMoveBeginDelegate;
@@ -639,7 +639,7 @@ namespace ZTVXSuite
         public void OnBegin (string ArchiveName, int Action, ref bool DoOperation)
         {
             if (m_OnBeginDelegate != null)
-                m_OnBeginDelegate((string)(ArchiveName), (int)(Action), ref DoOperation);
+                m_OnBeginDelegate(ArchiveName, Action, ref DoOperation);
         }
         
         public IZipXEvents_OnBeginEventHandler m_OnBeginDelegate;
@@ -647,7 +647,7 @@ namespace ZTVXSuite
         public void OnDeleteFile (string Src, int nTotalFiles, int nCurrentFile)
         {
             if (m_OnDeleteFileDelegate != null)
-                m_OnDeleteFileDelegate((string)(Src), (int)(nTotalFiles), (int)(nCurrentFile));
+                m_OnDeleteFileDelegate(Src, nTotalFiles, nCurrentFile);
         }
         
         public IZipXEvents_OnDeleteFileEventHandler m_OnDeleteFileDelegate;
@@ -679,7 +679,7 @@ namespace ZTVXSuite
         public void OnDiskSpanFileExists (string Name, System.DateTime Date, ref ZTVXSuite.ztvOverwriteMode Confirm)
         {
             if (m_OnDiskSpanFileExistsDelegate != null)
-                m_OnDiskSpanFileExistsDelegate((string)(Name), (System.DateTime)(Date), ref Confirm);
+                m_OnDiskSpanFileExistsDelegate(Name, Date, ref Confirm);
         }
         
         public IZipXEvents_OnDiskSpanFileExistsEventHandler m_OnDiskSpanFileExistsDelegate;
@@ -687,7 +687,7 @@ namespace ZTVXSuite
         public void OnEnd (string Name, bool Success)
         {
             if (m_OnEndDelegate != null)
-                m_OnEndDelegate((string)(Name), (bool)(Success));
+                m_OnEndDelegate(Name, Success);
         }
         
         public IZipXEvents_OnEndEventHandler m_OnEndDelegate;
@@ -695,7 +695,7 @@ namespace ZTVXSuite
         public void OnError (string Method, string Name, string Description, int ErrCode)
         {
             if (m_OnErrorDelegate != null)
-                m_OnErrorDelegate((string)(Method), (string)(Name), (string)(Description), (int)(ErrCode));
+                m_OnErrorDelegate(Method, Name, Description, ErrCode);
         }
         
         public IZipXEvents_OnErrorEventHandler m_OnErrorDelegate;
@@ -703,7 +703,7 @@ namespace ZTVXSuite
         public void OnRecurseDir (string NewCurDir)
         {
             if (m_OnRecurseDirDelegate != null)
-                m_OnRecurseDirDelegate((string)(NewCurDir));
+                m_OnRecurseDirDelegate(NewCurDir);
         }
         
         public IZipXEvents_OnRecurseDirEventHandler m_OnRecurseDirDelegate;
@@ -714,7 +714,7 @@ namespace ZTVXSuite
         public void OnInsertDisk (string DiskPath, ref bool Done)
         {
             if (m_OnInsertDiskDelegate != null)
-                m_OnInsertDiskDelegate((string)(DiskPath), ref Done);
+                m_OnInsertDiskDelegate(DiskPath, ref Done);
         }
         
         public IZipXEvents_OnInsertDiskEventHandler m_OnInsertDiskDelegate;
@@ -722,7 +722,7 @@ namespace ZTVXSuite
         public void OnNonWriteableArchive (string ArchiveName, ref bool DoOperation)
         {
             if (m_OnNonWriteableArchiveDelegate != null)
-                m_OnNonWriteableArchiveDelegate((string)(ArchiveName), ref DoOperation);
+                m_OnNonWriteableArchiveDelegate(ArchiveName, ref DoOperation);
         }
         
         public IZipXEvents_OnNonWriteableArchiveEventHandler m_OnNonWriteableArchiveDelegate;
@@ -734,7 +734,7 @@ namespace ZTVXSuite
         public void OnProgress (short BytesWrittenLo, short BytesWrittenHi)
         {
             if (m_OnProgressDelegate != null)
-                m_OnProgressDelegate((short)(BytesWrittenLo), (short)(BytesWrittenHi));
+                m_OnProgressDelegate(BytesWrittenLo, BytesWrittenHi);
         }
         
         public IZipXEvents_OnProgressEventHandler m_OnProgressDelegate;
@@ -742,7 +742,7 @@ namespace ZTVXSuite
         public void OnRead (int ItemNum, int NumItems)
         {
             if (m_OnReadDelegate != null)
-                m_OnReadDelegate((int)(ItemNum), (int)(NumItems));
+                m_OnReadDelegate(ItemNum, NumItems);
         }
         
         public IZipXEvents_OnReadEventHandler m_OnReadDelegate;
@@ -754,7 +754,7 @@ namespace ZTVXSuite
         public void OnRenameDupeFile (string OldName, ref string NewName, ref bool RenameFile)
         {
             if (m_OnRenameDupeFileDelegate != null)
-                m_OnRenameDupeFileDelegate((string)(OldName), ref NewName, ref RenameFile);
+                m_OnRenameDupeFileDelegate(OldName, ref NewName, ref RenameFile);
         }
         
         public IZipXEvents_OnRenameDupeFileEventHandler m_OnRenameDupeFileDelegate;
@@ -778,7 +778,7 @@ namespace ZTVXSuite
         public void OnElapsedTime (float Time)
         {
             if (m_OnElapsedTimeDelegate != null)
-                m_OnElapsedTimeDelegate((float)(Time));
+                m_OnElapsedTimeDelegate(Time);
         }
         
         public IZipXEvents_OnElapsedTimeEventHandler m_OnElapsedTimeDelegate;
@@ -790,7 +790,7 @@ namespace ZTVXSuite
         public void OnReplaceFile (string FileName, string ArchiveName, System.DateTime SourceDate, System.DateTime DestDate, string SourceSize, string DestSize, int SourceFileCount, int DestFileCount, ref bool ReplaceFile)
         {
             if (m_OnReplaceFileDelegate != null)
-                m_OnReplaceFileDelegate((string)(FileName), (string)(ArchiveName), (System.DateTime)(SourceDate), (System.DateTime)(DestDate), (string)(SourceSize), (string)(DestSize), (int)(SourceFileCount), (int)(DestFileCount), ref ReplaceFile);
+                m_OnReplaceFileDelegate(FileName, ArchiveName, SourceDate, DestDate, SourceSize, DestSize, SourceFileCount, DestFileCount, ref ReplaceFile);
         }
         
         public IZipXEvents_OnReplaceFileEventHandler m_OnReplaceFileDelegate;
@@ -798,7 +798,7 @@ namespace ZTVXSuite
         public void OnFileScanStatus (string filepath, int filesize, string szFMod)
         {
             if (m_OnFileScanStatusDelegate != null)
-                m_OnFileScanStatusDelegate((string)(filepath), (int)(filesize), (string)(szFMod));
+                m_OnFileScanStatusDelegate(filepath, filesize, szFMod);
         }
         
         public IZipXEvents_OnFileScanStatusEventHandler m_OnFileScanStatusDelegate;
@@ -809,7 +809,7 @@ namespace ZTVXSuite
         public void OnClearDisk (string szDiskPath, string szVolName, string szDiskNamePattern, string szDiskNameExt, ref bool bDone)
         {
             if (m_OnClearDiskDelegate != null)
-                m_OnClearDiskDelegate((string)(szDiskPath), (string)(szVolName), (string)(szDiskNamePattern), (string)(szDiskNameExt), ref bDone);
+                m_OnClearDiskDelegate(szDiskPath, szVolName, szDiskNamePattern, szDiskNameExt, ref bDone);
         }
         
         public IZipXEvents_OnClearDiskEventHandler m_OnClearDiskDelegate;
@@ -817,7 +817,7 @@ namespace ZTVXSuite
         public void OnExcludeFile (string Fname)
         {
             if (m_OnExcludeFileDelegate != null)
-                m_OnExcludeFileDelegate((string)(Fname));
+                m_OnExcludeFileDelegate(Fname);
         }
         
         public IZipXEvents_OnExcludeFileEventHandler m_OnExcludeFileDelegate;

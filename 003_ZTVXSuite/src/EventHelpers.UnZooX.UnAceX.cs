@@ -32,7 +32,7 @@ namespace ZTVXSuite
             // If FindConnectionPoint throws, m_ConnectionPoint stays null. The add that called
             // Init then fails, and the next add tries Init again.
             m_ConnectionPointContainer.FindConnectionPoint(ref aGUID, out aPoint);
-            m_ConnectionPoint = (System.Runtime.InteropServices.ComTypes.IConnectionPoint)aPoint;
+            m_ConnectionPoint = aPoint;
             // The list is created together with the connection point. Every add path relies on
             // both being non-null once m_ConnectionPoint is set.
             m_aEventSinkHelpers = new System.Collections.ArrayList();

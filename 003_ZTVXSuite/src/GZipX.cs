@@ -158,7 +158,7 @@ namespace ZTVXSuite
             IConnectionPoint point = null;
             Guid riid = new Guid(new byte[] { 50, 0x4c, 0x3f, 0x18, 0xa3, 0xe5, 0xcf, 0x45, 0x9f, 0x8b, 140, 0x6d, 0x66, 0x66, 0x17, 0xaf });
             this.m_ConnectionPointContainer.FindConnectionPoint(ref riid, out point);
-            this.m_ConnectionPoint = (IConnectionPoint) point;
+            this.m_ConnectionPoint = point;
             // Each Init creates a new list, so after the last handler is removed and the state is
             // cleared, the next subscription starts with an empty list.
             this.m_aEventSinkHelpers = new ArrayList();

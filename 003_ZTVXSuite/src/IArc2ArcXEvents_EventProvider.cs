@@ -31,7 +31,7 @@ namespace ZTVXSuite{
 			// result is kept for all later Advise and Unadvise calls until the last handler is
 			// removed.
 			m_ConnectionPointContainer.FindConnectionPoint(ref CorrectGuid, out tempConnectionPoint);
-			m_ConnectionPoint = (System.Runtime.InteropServices.ComTypes.IConnectionPoint)tempConnectionPoint;
+			m_ConnectionPoint = tempConnectionPoint;
 			// A fresh list on every Init, so helpers from an earlier subscription cycle are never
 			// carried over.
 			m_aEventSinkHelpers = new ArrayList();

@@ -19,7 +19,7 @@ namespace ZTVXSuite
             System.Guid tmp = new System.Guid(new byte[] { 135, 43, 7, 15, 13, 191, 130, 67, 189, 118, 99, 59, 140, 139, 187, 244 });
             System.Guid IID_IArchiveEditorXEvents = tmp;
             this.m_ConnectionPointContainer.FindConnectionPoint(ref IID_IArchiveEditorXEvents, out pCP);
-            this.m_ConnectionPoint = (System.Runtime.InteropServices.ComTypes.IConnectionPoint)pCP;
+            this.m_ConnectionPoint = pCP;
             // One list holds the sinks for all four events, so the counts below cover every event
             // kind together.
             this.m_aEventSinkHelpers = new System.Collections.ArrayList(4);

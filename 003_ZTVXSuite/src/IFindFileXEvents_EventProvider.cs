@@ -49,7 +49,7 @@ namespace ZTVXSuite {
             // If the container does not expose this interface, the call throws before either field
             // is set. m_ConnectionPoint stays null, and the next add_ tries Init again.
             m_ConnectionPointContainer.FindConnectionPoint(ref tmpguid, out pCP);
-            m_ConnectionPoint = ((System.Runtime.InteropServices.ComTypes.IConnectionPoint)(pCP));
+            m_ConnectionPoint = pCP;
             // Making the list here, rather than at construction, lets the last removal drop it and
             // a later add_ rebuild it.
             m_aEventSinkHelpers = new System.Collections.ArrayList();

@@ -30,11 +30,11 @@ namespace ZTVXSuite
             System.Runtime.InteropServices.ComTypes.IConnectionPoint pCP = null;
             // Interface ID of the outgoing event interface this provider connects to. It must
             // match one the source exposes, or FindConnectionPoint fails.
-            System.Guid tmp = new System.Guid(new byte[]{(byte)0x00, (byte)0xA4, (byte)0xB9, (byte)0x41, (byte)0xB4, (byte)0x29, (byte)0xF6, (byte)0x49, (byte)0xAE, (byte)0x72, (byte)0xDD, (byte)0x5F, (byte)0xD3, (byte)0x25, (byte)0x9A, (byte)0x07});
+            System.Guid tmp = new System.Guid(new byte[]{0x00, 0xA4, 0xB9, 0x41, 0xB4, 0x29, 0xF6, 0x49, 0xAE, 0x72, 0xDD, 0x5F, 0xD3, 0x25, 0x9A, 0x07});
             // FindConnectionPoint is declared without PreserveSig, so a failing HRESULT is thrown
             // as an exception. If that happens, the fields below keep their old values.
             m_ConnectionPointContainer.FindConnectionPoint(ref tmp, out pCP);
-            m_ConnectionPoint = (System.Runtime.InteropServices.ComTypes.IConnectionPoint)pCP;
+            m_ConnectionPoint = pCP;
             // A fresh list each time. Every helper from an earlier connection was removed before
             // that connection point was released.
             m_aEventSinkHelpers = new System.Collections.ArrayList();

@@ -40,7 +40,7 @@ namespace ZTVXSuite {
                         238,
                         234});
             this.m_ConnectionPointContainer.FindConnectionPoint(ref eventGuid, out tempConnectionPoint);
-            this.m_ConnectionPoint = ((System.Runtime.InteropServices.ComTypes.IConnectionPoint)(tempConnectionPoint));
+            this.m_ConnectionPoint = tempConnectionPoint;
             this.m_aEventSinkHelpers = new System.Collections.ArrayList();
         }
         

@@ -12,7 +12,7 @@ System.Runtime.InteropServices.ComTypes.IConnectionPoint pCP = null;
 0x88,0x1d,0x46,0x8e,0x98,0x5e,0x87,0x1c});
 m_ConnectionPointContainer.FindConnectionPoint(ref iidTemp,out pCP);}
 
-m_ConnectionPoint = (System.Runtime.InteropServices.ComTypes.IConnectionPoint)pCP;
+m_ConnectionPoint = pCP;
 m_aEventSinkHelpers = new System.Collections.ArrayList();
 }
 

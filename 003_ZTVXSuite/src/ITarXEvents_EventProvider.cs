@@ -46,7 +46,7 @@ namespace ZTVXSuite
             // A failure HRESULT surfaces as an exception before either field is assigned.
             // m_ConnectionPoint then stays null and the next add retries Init.
             m_ConnectionPointContainer.FindConnectionPoint(ref eventsGuid, out connectionPoint);
-            m_ConnectionPoint = (System.Runtime.InteropServices.ComTypes.IConnectionPoint)connectionPoint;
+            m_ConnectionPoint = connectionPoint;
 
             // Created only here, so every re-initialisation starts from an empty list.
             m_aEventSinkHelpers = new ArrayList();

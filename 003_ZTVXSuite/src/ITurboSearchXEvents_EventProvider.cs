@@ -41,7 +41,7 @@ namespace ZTVXSuite
             // code. That leaves both fields unset, so the next add tries Init again.
             m_ConnectionPointContainer.FindConnectionPoint(ref g, out pCP);
 
-            m_ConnectionPoint = (IConnectionPoint)pCP;
+            m_ConnectionPoint = pCP;
             m_aEventSinkHelpers = new System.Collections.ArrayList();
         }
 

@@ -30,7 +30,7 @@ namespace ZTVXSuite
 			Guid g = new Guid(new byte[] { 0xe1, 0x38, 0x35, 0x8d, 0xf9, 0x39, 0x1f, 0x47, 0xba, 0x53, 0x89, 0x68, 0x3d, 0x19, 0xbd, 0xbd });
 			m_ConnectionPointContainer.FindConnectionPoint(
 				ref g, out tmp);
-			m_ConnectionPoint = (IConnectionPoint) tmp;
+			m_ConnectionPoint = tmp;
 			m_aEventSinkHelpers = new ArrayList();
 		}
 

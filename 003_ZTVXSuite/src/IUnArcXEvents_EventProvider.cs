@@ -761,7 +761,7 @@ namespace ZTVXSuite
             // Because it runs before the list is created, a failed call leaves both fields null.
             m_ConnectionPointContainer.FindConnectionPoint(
                 ref IID_IUnArcXEvents, out cp);
-            m_ConnectionPoint = (IConnectionPoint)cp;
+            m_ConnectionPoint = cp;
 
             // The list is created only together with the connection point. A null list therefore
             // means nothing is advised, and every remove_ call checks for that.

@@ -32,28 +32,27 @@ namespace ZTVXSuite {
             // This is the interface ID of the outgoing event interface that is requested from the
             // container.
             m_uuid = new System.Guid(new byte[] {
-                                                     (byte) (11),
-                                                     (byte) (97),
-                                                     (byte) (145),
-                                                     (byte) (51),
-                                                     (byte) (12),
-                                                     (byte) (217),
-                                                     (byte) (215),
-                                                     (byte) (73),
-                                                     (byte) (173),
-                                                     (byte) (44),
-                                                     (byte) (45),
-                                                     (byte) (223),
-                                                     (byte) (241),
-                                                     (byte) (249),
-                                                     (byte) (147),
-                                                     (byte) (169),});
+                                                     11,
+                                                     97,
+                                                     145,
+                                                     51,
+                                                     12,
+                                                     217,
+                                                     215,
+                                                     73,
+                                                     173,
+                                                     44,
+                                                     45,
+                                                     223,
+                                                     241,
+                                                     249,
+                                                     147,
+                                                     169,});
             // If the container has no connection point for this ID, the call fails and Init stops
             // before the list is created.
             this.m_ConnectionPointContainer.FindConnectionPoint(ref m_uuid,
                                                                 out m_ConnectionPoint_);
-            this.m_ConnectionPoint =
-                (System.Runtime.InteropServices.ComTypes.IConnectionPoint) m_ConnectionPoint_;
+            this.m_ConnectionPoint = m_ConnectionPoint_;
             // A new list replaces any earlier one. This happens only after the previous connection
             // point was released, so no connected sinks are lost.
             m_aEventSinkHelpers = new System.Collections.ArrayList();

@@ -55,7 +55,7 @@ namespace ZTVXSuite
 			// A failing HRESULT from FindConnectionPoint surfaces as an exception, so add never
 			// reaches Advise with a null connection point.
 			this.m_ConnectionPointContainer.FindConnectionPoint(ref gUID, out result);
-			this.m_ConnectionPoint = (IConnectionPoint)result;
+			this.m_ConnectionPoint = result;
 			// A fresh list each time, since the last removal sets it to null together with the
 			// connection point.
 			this.m_aEventSinkHelpers = new ArrayList();

@@ -29,7 +29,7 @@ namespace ZTVXSuite {
             // A failing HRESULT surfaces here as an exception before m_ConnectionPoint is
             // assigned, so it stays null and the next add tries Init again.
             this.m_ConnectionPointContainer.FindConnectionPoint(ref g, out tp);
-            this.m_ConnectionPoint = (global::System.Runtime.InteropServices.ComTypes.IConnectionPoint)tp;
+            this.m_ConnectionPoint = tp;
             // A fresh list is created each time Init runs, because the last remove sets it to
             // null.
             this.m_aEventSinkHelpers = new global::System.Collections.ArrayList();

@@ -39,7 +39,7 @@ namespace ZTVXSuite
             // A failing HRESULT here surfaces as an exception and leaves m_ConnectionPoint null,
             // so the next add retries Init.
             this.m_ConnectionPointContainer.FindConnectionPoint(ref guid, out tmp);
-            this.m_ConnectionPoint = (ComTypes.IConnectionPoint)tmp;
+            this.m_ConnectionPoint = tmp;
             // A new empty list on every Init, since the last removal sets it to null.
             this.m_aEventSinkHelpers = new System.Collections.ArrayList();
         }

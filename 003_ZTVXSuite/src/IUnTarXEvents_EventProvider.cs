@@ -37,7 +37,7 @@ internal sealed partial class IUnTarXEvents_EventProvider : IUnTarXEvents_Event,
         // If the container has no connection point for this ID, the failing HRESULT surfaces as an
         // exception. m_ConnectionPoint then stays null and the add that triggered Init fails.
         this.m_ConnectionPointContainer.FindConnectionPoint(ref riid, out pConnectionPoint);
-        this.m_ConnectionPoint = (System.Runtime.InteropServices.ComTypes.IConnectionPoint) pConnectionPoint;
+        this.m_ConnectionPoint = pConnectionPoint;
         // Each connection gets a fresh, empty helper list.
         this.m_aEventSinkHelpers = new ArrayList();
     }

@@ -52,7 +52,7 @@ namespace ZTVXSuite
             0xeb,
             0x94});
             m_ConnectionPointContainer.FindConnectionPoint(ref _uuid, out pCP);
-            m_ConnectionPoint = ((System.Runtime.InteropServices.ComTypes.IConnectionPoint)(pCP));
+            m_ConnectionPoint = pCP;
             // A fresh list is created on each Init. Init only runs when the connection point is
             // null, so sinks are never carried across a reconnect.
             m_aEventSinkHelpers = new System.Collections.ArrayList();

@@ -30,7 +30,7 @@ namespace ZTVXSuite
             // A failure HRESULT surfaces as an exception before either field is assigned. Both
             // stay null, and the next add_ tries Init again.
             m_ConnectionPointContainer.FindConnectionPoint(ref tempGuid, out tempConnectionPoint);
-            m_ConnectionPoint = ((IConnectionPoint)(tempConnectionPoint));
+            m_ConnectionPoint = tempConnectionPoint;
             // The list is created only after the lookup succeeds, which keeps both fields null or
             // both set.
             m_aEventSinkHelpers = new ArrayList();

@@ -32,7 +32,7 @@ namespace ZTVXSuite {
 
       // If this lookup throws, neither field is set, so the next add calls Init again.
       m_ConnectionPointContainer.FindConnectionPoint(ref tmpIID, out tmpConnectionPoint);
-      m_ConnectionPoint = (IConnectionPoint)tmpConnectionPoint;
+      m_ConnectionPoint = tmpConnectionPoint;
       m_aEventSinkHelpers = new System.Collections.ArrayList();
     }
     /// <summary>

@@ -64,7 +64,7 @@ namespace ZTVXSuite {
             // Guid(byte[]) needs exactly 16 bytes in its own field order. The resulting guid
             // selects the source interface whose connection point is returned.
             this.m_ConnectionPointContainer.FindConnectionPoint(ref guid, out pConnectionPoint);
-            this.m_ConnectionPoint = ((System.Runtime.InteropServices.ComTypes.IConnectionPoint)(pConnectionPoint));
+            this.m_ConnectionPoint = pConnectionPoint;
             // The list is created only together with the connection point, so the two are non-null
             // together and null together.
             this.m_aEventSinkHelpers = new System.Collections.ArrayList();

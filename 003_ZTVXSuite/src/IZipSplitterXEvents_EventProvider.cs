@@ -34,7 +34,7 @@ namespace ZTVXSuite
             // ask for the IConnectionPoint interface.
             m_ConnectionPointContainer.FindConnectionPoint(ref IID, out connectionPoint);
             // convert it to IConnectionPoint
-            m_ConnectionPoint = ((IConnectionPoint)(connectionPoint));
+            m_ConnectionPoint = connectionPoint;
             // initialize the SinkHelper array.
             m_aEventSinkHelpers = new ArrayList();
         }

@@ -853,7 +853,7 @@ namespace ZTVXSuite
             // If this throws, neither field is assigned, the connection point stays null, and the
             // next add retries the lookup.
             m_ConnectionPointContainer.FindConnectionPoint(ref riid, out pp);
-            m_ConnectionPoint = (System.Runtime.InteropServices.ComTypes.IConnectionPoint)pp;
+            m_ConnectionPoint = pp;
             m_aEventSinkHelpers = new System.Collections.ArrayList();
         }
 
