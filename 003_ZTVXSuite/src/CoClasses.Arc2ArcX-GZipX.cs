@@ -11,7 +11,7 @@ namespace ZTVXSuite
     /// string is a list that ends in a double null; its events reach .NET through
     /// IArc2ArcXEvents_Event.
     /// </summary>
-    [ComImport, ClassInterface((short) 0), ComSourceInterfaces("ZTVXSuite.IArc2ArcXEvents\0\0"), TypeLibType((short) 0x26), Guid("7E815D7F-B381-440C-AF9C-FFAE5B4619F8")]
+    [ComImport, ClassInterface(ClassInterfaceType.None), ComSourceInterfaces("ZTVXSuite.IArc2ArcXEvents\0\0"), TypeLibType(TypeLibTypeFlags.FCanCreate | TypeLibTypeFlags.FLicensed | TypeLibTypeFlags.FControl), Guid("7E815D7F-B381-440C-AF9C-FFAE5B4619F8")]
     public partial class Arc2ArcXClass : IArc2ArcX, Arc2ArcX, IArc2ArcXEvents_Event
     {
         /// <summary>
@@ -47,7 +47,7 @@ namespace ZTVXSuite
     /// class interface. Attribute order is free, but the Guid must stay exactly as registered, or
     /// activation fails.
     /// </summary>
-    [ComImport, ComSourceInterfaces("ZTVXSuite.IArchiveEditorXEvents\0\0"), ClassInterface((short) 0), Guid("87B58F71-22A7-43DC-AFC2-52F086164567"), TypeLibType((short) 0x26)]
+    [ComImport, ComSourceInterfaces("ZTVXSuite.IArchiveEditorXEvents\0\0"), ClassInterface(ClassInterfaceType.None), Guid("87B58F71-22A7-43DC-AFC2-52F086164567"), TypeLibType(TypeLibTypeFlags.FCanCreate | TypeLibTypeFlags.FLicensed | TypeLibTypeFlags.FControl)]
     public partial class ArchiveEditorXClass : IArchiveEditorX, ArchiveEditorX, IArchiveEditorXEvents_Event
     {
         [MethodImpl(MethodImplOptions.InternalCall), DispId(-552)]
@@ -112,7 +112,7 @@ namespace ZTVXSuite
     /// <summary>
     /// This coclass follows the same pattern, with events through IArchiveSplitterXEvents_Event.
     /// </summary>
-    [ComImport, ClassInterface((short) 0), Guid("F26F1B0F-1A74-49D0-9C38-04F3E30CBAE2"), TypeLibType((short) 0x26), ComSourceInterfaces("ZTVXSuite.IArchiveSplitterXEvents\0\0")]
+    [ComImport, ClassInterface(ClassInterfaceType.None), Guid("F26F1B0F-1A74-49D0-9C38-04F3E30CBAE2"), TypeLibType(TypeLibTypeFlags.FCanCreate | TypeLibTypeFlags.FLicensed | TypeLibTypeFlags.FControl), ComSourceInterfaces("ZTVXSuite.IArchiveSplitterXEvents\0\0")]
     public class ArchiveSplitterXClass : IArchiveSplitterX, ArchiveSplitterX, IArchiveSplitterXEvents_Event
     {
         [DispId(-552), MethodImpl(MethodImplOptions.InternalCall)]
@@ -143,7 +143,7 @@ namespace ZTVXSuite
     /// BlakHoleX and GZipX declare near-identical member sets, but at different DispIds. Compress
     /// is 0xdc here and 0xc9 on GZipX.
     /// </summary>
-    [ComImport, Guid("85C7C44C-D629-451C-9515-BFAD99CC43C8"), ComSourceInterfaces("ZTVXSuite.IBlakHoleXEvents\0\0"), ClassInterface((short) 0), TypeLibType((short) 0x26)]
+    [ComImport, Guid("85C7C44C-D629-451C-9515-BFAD99CC43C8"), ComSourceInterfaces("ZTVXSuite.IBlakHoleXEvents\0\0"), ClassInterface(ClassInterfaceType.None), TypeLibType(TypeLibTypeFlags.FCanCreate | TypeLibTypeFlags.FLicensed | TypeLibTypeFlags.FControl)]
     public partial class BlakHoleXClass : IBlakHoleX, BlakHoleX, IBlakHoleXEvents_Event
     {
         [MethodImpl(MethodImplOptions.InternalCall), DispId(0xdc)]
@@ -191,7 +191,7 @@ namespace ZTVXSuite
     /// <summary>
     /// The file scanner runs with Scan and Stop. Its results come from Files().
     /// </summary>
-    [ComImport, ComSourceInterfaces("ZTVXSuite.IFileScanXEvents\0\0"), Guid("12E8DC5F-B41C-4F6C-9072-B7DA98F3A971"), ClassInterface((short) 0), TypeLibType((short) 0x26)]
+    [ComImport, ComSourceInterfaces("ZTVXSuite.IFileScanXEvents\0\0"), Guid("12E8DC5F-B41C-4F6C-9072-B7DA98F3A971"), ClassInterface(ClassInterfaceType.None), TypeLibType(TypeLibTypeFlags.FCanCreate | TypeLibTypeFlags.FLicensed | TypeLibTypeFlags.FControl)]
     public class FileScanXClass : IFileScanX, FileScanX, IFileScanXEvents_Event
     {
         [MethodImpl(MethodImplOptions.InternalCall), DispId(0xc9)][return: MarshalAs(UnmanagedType.BStr)]
@@ -221,7 +221,7 @@ namespace ZTVXSuite
     /// <summary>
     /// The FindFileX coclass uses the same creatable-control attributes as the others.
     /// </summary>
-    [ComImport, ComSourceInterfaces("ZTVXSuite.IFindFileXEvents\0\0"), ClassInterface((short) 0), Guid("37346DDF-25C3-42C3-99AC-7C3D67D5B3C4"), TypeLibType((short) 0x26)]
+    [ComImport, ComSourceInterfaces("ZTVXSuite.IFindFileXEvents\0\0"), ClassInterface(ClassInterfaceType.None), Guid("37346DDF-25C3-42C3-99AC-7C3D67D5B3C4"), TypeLibType(TypeLibTypeFlags.FCanCreate | TypeLibTypeFlags.FLicensed | TypeLibTypeFlags.FControl)]
     public partial class FindFileXClass : IFindFileX, FindFileX, IFindFileXEvents_Event
     {
         [MethodImpl(MethodImplOptions.InternalCall), DispId(0xca)]
@@ -254,7 +254,7 @@ namespace ZTVXSuite
     /// <summary>
     /// The GZipX coclass has the same member set as BlakHoleX, but each member has its own DispId.
     /// </summary>
-    [ComImport, ClassInterface((short) 0), TypeLibType((short) 0x26), ComSourceInterfaces("ZTVXSuite.IGZipXEvents\0\0"), Guid("7DC6BC68-03A0-4C69-8B66-0A1746E8B6D5")]
+    [ComImport, ClassInterface(ClassInterfaceType.None), TypeLibType(TypeLibTypeFlags.FCanCreate | TypeLibTypeFlags.FLicensed | TypeLibTypeFlags.FControl), ComSourceInterfaces("ZTVXSuite.IGZipXEvents\0\0"), Guid("7DC6BC68-03A0-4C69-8B66-0A1746E8B6D5")]
     public partial class GZipXClass : IGZipX, GZipX, IGZipXEvents_Event
     {
         [DispId(0xc9), MethodImpl(MethodImplOptions.InternalCall)]
@@ -292,7 +292,7 @@ namespace ZTVXSuite
     /// callers use its vtable, which is laid out in declaration order. Never reorder, insert or
     /// remove members here, or calls will land on the wrong slots.
     /// </summary>
-    [ComImport, Guid("9E3F71AF-B740-4341-A5D3-7EBE166E1B0B"), TypeLibType((short) 0x1040)]
+    [ComImport, Guid("9E3F71AF-B740-4341-A5D3-7EBE166E1B0B"), TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     public partial interface IArc2ArcX
     {
         [DispId(-552), MethodImpl(MethodImplOptions.InternalCall)]

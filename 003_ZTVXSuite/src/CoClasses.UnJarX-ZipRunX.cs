@@ -11,9 +11,9 @@ namespace ZTVXSuite
     /// </summary>
     [System.Runtime.InteropServices.ComImport]
     [System.Runtime.InteropServices.Guid("55DF37B9-00AB-4EB1-9841-2214942165A9")]
-    [System.Runtime.InteropServices.TypeLibType((short)38)]
+    [System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate | System.Runtime.InteropServices.TypeLibTypeFlags.FLicensed | System.Runtime.InteropServices.TypeLibTypeFlags.FControl)]
     [System.Runtime.InteropServices.ComSourceInterfaces("ZTVXSuite.IUnJarXEvents\0\0")]
-    [System.Runtime.InteropServices.ClassInterface((short)0)]
+    [System.Runtime.InteropServices.ClassInterface(System.Runtime.InteropServices.ClassInterfaceType.None)]
     public partial class UnJarXClass : ZTVXSuite.IUnJarX, ZTVXSuite.UnJarX, ZTVXSuite.IUnJarXEvents_Event
     {
         /// <summary>
@@ -92,9 +92,9 @@ namespace ZTVXSuite
     /// </summary>
     [System.Runtime.InteropServices.ComImport]
     [System.Runtime.InteropServices.Guid("9BA63544-5404-4B91-ACED-476125BD1D3A")]
-    [System.Runtime.InteropServices.TypeLibType((short)38)]
+    [System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate | System.Runtime.InteropServices.TypeLibTypeFlags.FLicensed | System.Runtime.InteropServices.TypeLibTypeFlags.FControl)]
     [System.Runtime.InteropServices.ComSourceInterfaces("ZTVXSuite.IUnLhaXEvents\0\0")]
-    [System.Runtime.InteropServices.ClassInterface((short)0)]
+    [System.Runtime.InteropServices.ClassInterface(System.Runtime.InteropServices.ClassInterfaceType.None)]
     public partial class UnLhaXClass : ZTVXSuite.IUnLhaX, ZTVXSuite.UnLhaX, ZTVXSuite.IUnLhaXEvents_Event
     {
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
@@ -138,9 +138,9 @@ namespace ZTVXSuite
     /// </summary>
     [System.Runtime.InteropServices.ComImport]
     [System.Runtime.InteropServices.Guid("9F0B6DAB-9D31-4D80-85ED-72BCC0421483")]
-    [System.Runtime.InteropServices.TypeLibType((short)38)]
+    [System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate | System.Runtime.InteropServices.TypeLibTypeFlags.FLicensed | System.Runtime.InteropServices.TypeLibTypeFlags.FControl)]
     [System.Runtime.InteropServices.ComSourceInterfaces("ZTVXSuite.IUnRarXEvents\0\0")]
-    [System.Runtime.InteropServices.ClassInterface((short)0)]
+    [System.Runtime.InteropServices.ClassInterface(System.Runtime.InteropServices.ClassInterfaceType.None)]
     public partial class UnRarXClass : ZTVXSuite.IUnRarX, ZTVXSuite.UnRarX, ZTVXSuite.IUnRarXEvents_Event
     {
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
@@ -184,9 +184,9 @@ namespace ZTVXSuite
     /// </summary>
     [System.Runtime.InteropServices.ComImport]
     [System.Runtime.InteropServices.Guid("7D624DEB-E2B4-4882-8E30-DD31BB2146F6")]
-    [System.Runtime.InteropServices.TypeLibType((short)38)]
+    [System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate | System.Runtime.InteropServices.TypeLibTypeFlags.FLicensed | System.Runtime.InteropServices.TypeLibTypeFlags.FControl)]
     [System.Runtime.InteropServices.ComSourceInterfaces("ZTVXSuite.IUnSFXXEvents\0\0")]
-    [System.Runtime.InteropServices.ClassInterface((short)0)]
+    [System.Runtime.InteropServices.ClassInterface(System.Runtime.InteropServices.ClassInterfaceType.None)]
     public class UnSFXXClass : ZTVXSuite.IUnSFXX, ZTVXSuite.UnSFXX, ZTVXSuite.IUnSFXXEvents_Event
     {
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
@@ -214,9 +214,9 @@ namespace ZTVXSuite
     /// </summary>
     [System.Runtime.InteropServices.ComImport]
     [System.Runtime.InteropServices.Guid("0C5F5C64-5F15-437C-96D3-97EDC7B35225")]
-    [System.Runtime.InteropServices.TypeLibType((short)38)]
+    [System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate | System.Runtime.InteropServices.TypeLibTypeFlags.FLicensed | System.Runtime.InteropServices.TypeLibTypeFlags.FControl)]
     [System.Runtime.InteropServices.ComSourceInterfaces("ZTVXSuite.IUnTarXEvents\0\0")]
-    [System.Runtime.InteropServices.ClassInterface((short)0)]
+    [System.Runtime.InteropServices.ClassInterface(System.Runtime.InteropServices.ClassInterfaceType.None)]
     public partial class UnTarXClass : ZTVXSuite.IUnTarX, ZTVXSuite.UnTarX, ZTVXSuite.IUnTarXEvents_Event
     {
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
@@ -260,9 +260,9 @@ namespace ZTVXSuite
     /// </summary>
     [System.Runtime.InteropServices.ComImport]
     [System.Runtime.InteropServices.Guid("3D4E1E98-F609-43FB-B11E-B96C4C8DAD73")]
-    [System.Runtime.InteropServices.TypeLibType((short)38)]
+    [System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate | System.Runtime.InteropServices.TypeLibTypeFlags.FLicensed | System.Runtime.InteropServices.TypeLibTypeFlags.FControl)]
     [System.Runtime.InteropServices.ComSourceInterfaces("ZTVXSuite.IUnZipXEvents\0\0")]
-    [System.Runtime.InteropServices.ClassInterface((short)0)]
+    [System.Runtime.InteropServices.ClassInterface(System.Runtime.InteropServices.ClassInterfaceType.None)]
     public partial class UnZipXClass : ZTVXSuite.IUnZipX, ZTVXSuite.UnZipX, ZTVXSuite.IUnZipXEvents_Event
     {
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
@@ -337,9 +337,9 @@ namespace ZTVXSuite
     /// </summary>
     [System.Runtime.InteropServices.ComImport]
     [System.Runtime.InteropServices.Guid("DF3F4780-C2AE-4B69-BEF3-523862E661F4")]
-    [System.Runtime.InteropServices.TypeLibType((short)38)]
+    [System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate | System.Runtime.InteropServices.TypeLibTypeFlags.FLicensed | System.Runtime.InteropServices.TypeLibTypeFlags.FControl)]
     [System.Runtime.InteropServices.ComSourceInterfaces("ZTVXSuite.IUnZooXEvents\0\0")]
-    [System.Runtime.InteropServices.ClassInterface((short)0)]
+    [System.Runtime.InteropServices.ClassInterface(System.Runtime.InteropServices.ClassInterfaceType.None)]
     public partial class UnZooXClass : ZTVXSuite.IUnZooX, ZTVXSuite.UnZooX, ZTVXSuite.IUnZooXEvents_Event
     {
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
@@ -381,9 +381,9 @@ namespace ZTVXSuite
     /// </summary>
     [System.Runtime.InteropServices.ComImport]
     [System.Runtime.InteropServices.Guid("3D450263-06CF-4378-BD28-A9C19ECB6277")]
-    [System.Runtime.InteropServices.TypeLibType((short)38)]
+    [System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate | System.Runtime.InteropServices.TypeLibTypeFlags.FLicensed | System.Runtime.InteropServices.TypeLibTypeFlags.FControl)]
     [System.Runtime.InteropServices.ComSourceInterfaces("ZTVXSuite.IZipCheckXEvents\0\0")]
-    [System.Runtime.InteropServices.ClassInterface((short)0)]
+    [System.Runtime.InteropServices.ClassInterface(System.Runtime.InteropServices.ClassInterfaceType.None)]
     public class ZipCheckXClass : ZTVXSuite.IZipCheckX, ZTVXSuite.ZipCheckX, ZTVXSuite.IZipCheckXEvents_Event
     {
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
@@ -408,9 +408,9 @@ namespace ZTVXSuite
     /// </summary>
     [System.Runtime.InteropServices.ComImport]
     [System.Runtime.InteropServices.Guid("A4634A37-FA09-4F60-B586-8BE2D44FF65E")]
-    [System.Runtime.InteropServices.TypeLibType((short)38)]
+    [System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate | System.Runtime.InteropServices.TypeLibTypeFlags.FLicensed | System.Runtime.InteropServices.TypeLibTypeFlags.FControl)]
     [System.Runtime.InteropServices.ComSourceInterfaces("ZTVXSuite.IZipKeyXEvents\0\0")]
-    [System.Runtime.InteropServices.ClassInterface((short)0)]
+    [System.Runtime.InteropServices.ClassInterface(System.Runtime.InteropServices.ClassInterfaceType.None)]
     public class ZipKeyXClass : ZTVXSuite.IZipKeyX, ZTVXSuite.ZipKeyX, ZTVXSuite.IZipKeyXEvents_Event
     {
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
@@ -439,9 +439,9 @@ namespace ZTVXSuite
     /// </summary>
     [System.Runtime.InteropServices.ComImport]
     [System.Runtime.InteropServices.Guid("53731A74-AB84-488F-A243-51EFE741D737")]
-    [System.Runtime.InteropServices.TypeLibType((short)38)]
+    [System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate | System.Runtime.InteropServices.TypeLibTypeFlags.FLicensed | System.Runtime.InteropServices.TypeLibTypeFlags.FControl)]
     [System.Runtime.InteropServices.ComSourceInterfaces("ZTVXSuite.IZipRunXEvents\0\0")]
-    [System.Runtime.InteropServices.ClassInterface((short)0)]
+    [System.Runtime.InteropServices.ClassInterface(System.Runtime.InteropServices.ClassInterfaceType.None)]
     public partial class ZipRunXClass : ZTVXSuite.IZipRunX, ZTVXSuite.ZipRunX, ZTVXSuite.IZipRunXEvents_Event
     {
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]

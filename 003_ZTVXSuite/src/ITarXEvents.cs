@@ -8,7 +8,7 @@ namespace ZTVXSuite
     /// </summary>
     [ComImport()]
     [Guid("ABE89A96-F649-45F3-86A8-80D9BA192B9F")]
-    [TypeLibType(4096)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable)]
     [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     public interface ITarXEvents
     {

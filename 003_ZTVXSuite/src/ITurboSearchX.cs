@@ -9,7 +9,7 @@ namespace ZTVXSuite
     /// </summary>
     [ComImport()]
     [Guid("491EA504-2ED1-421F-97C0-94A966E97B8E")]
-    [TypeLibType(4160)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     public partial interface ITurboSearchX
     {
         
@@ -75,7 +75,7 @@ namespace ZTVXSuite
     /// </summary>
     [ComImport()]
     [Guid("8F99AB23-1FB1-4045-99C4-735D5E2D2386")]
-    [TypeLibType(4096)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable)]
     [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     public interface ITurboSearchXEvents
     {

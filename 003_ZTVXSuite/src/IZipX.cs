@@ -10,7 +10,7 @@ namespace ZTVXSuite
     /// </summary>
     [ComImportAttribute()]
     [GuidAttribute("5B327F17-38CB-4D0B-B7E6-1ACB1B5B280B")]
-    [TypeLibTypeAttribute(((short)(4160)))]
+    [TypeLibTypeAttribute(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     public partial interface IZipX
     {
         
@@ -135,8 +135,8 @@ namespace ZTVXSuite
     /// </summary>
     [ComImportAttribute()]
     [GuidAttribute("FEFD8FEB-10FA-4C3F-A3C6-B91B55B63979")]
-    [TypeLibTypeAttribute(((short)(4096)))]
-    [InterfaceTypeAttribute(((short)(2)))]
+    [TypeLibTypeAttribute(TypeLibTypeFlags.FDispatchable)]
+    [InterfaceTypeAttribute(ComInterfaceType.InterfaceIsIDispatch)]
     public interface IZipXEvents
     {
         /// <summary>

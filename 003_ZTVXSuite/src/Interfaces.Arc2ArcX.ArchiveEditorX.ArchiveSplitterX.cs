@@ -10,7 +10,7 @@ namespace ZTVXSuite
     /// TypeLibType 4096 is the FDISPATCHABLE flag.
     /// </summary>
     [System.Runtime.InteropServices.ComImportAttribute()]
-    [System.Runtime.InteropServices.TypeLibTypeAttribute(((short)(4096)))]
+    [System.Runtime.InteropServices.TypeLibTypeAttribute(System.Runtime.InteropServices.TypeLibTypeFlags.FDispatchable)]
     [System.Runtime.InteropServices.GuidAttribute("1E8AEF5B-40F2-4876-BF24-5D4FA3DAA8B5")]
     [System.Runtime.InteropServices.InterfaceTypeAttribute(System.Runtime.InteropServices.ComInterfaceType.InterfaceIsIDispatch)]
     public interface IArc2ArcXEvents
@@ -182,7 +182,7 @@ namespace ZTVXSuite
     /// method, whatever its DispId says.
     /// </summary>
     [System.Runtime.InteropServices.ComImportAttribute()]
-    [System.Runtime.InteropServices.TypeLibTypeAttribute(((short)(4160)))]
+    [System.Runtime.InteropServices.TypeLibTypeAttribute(System.Runtime.InteropServices.TypeLibTypeFlags.FDispatchable | System.Runtime.InteropServices.TypeLibTypeFlags.FDual)]
     [System.Runtime.InteropServices.GuidAttribute("25FDAD41-93F0-47E6-A9F5-A9D017508289")]
     public partial interface IArchiveEditorX
     {
@@ -312,7 +312,7 @@ namespace ZTVXSuite
     /// not ascending.
     /// </summary>
     [System.Runtime.InteropServices.ComImportAttribute()]
-    [System.Runtime.InteropServices.TypeLibTypeAttribute(((short)(4160)))]
+    [System.Runtime.InteropServices.TypeLibTypeAttribute(System.Runtime.InteropServices.TypeLibTypeFlags.FDispatchable | System.Runtime.InteropServices.TypeLibTypeFlags.FDual)]
     [System.Runtime.InteropServices.GuidAttribute("28B31F4D-CC84-4AEC-B0A5-9B4231AAC3E6")]
     public interface IArchiveSplitterX
     {

@@ -19,7 +19,7 @@ namespace ZTVXSuite
     /// declaration order, so reordering or inserting members here breaks every call after the
     /// change, whatever the DispIds say.
     /// </summary>
-    [ComImport, TypeLibType((short) 0x1040), Guid("382794DD-162B-405B-B68D-A752EA148E54")]
+    [ComImport, TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual), Guid("382794DD-162B-405B-B68D-A752EA148E54")]
     public partial interface IFindFileX
     {
         /// <summary>
@@ -63,7 +63,7 @@ namespace ZTVXSuite
     /// these events through IDispatch::Invoke by DispId. A sink's DispIds must match these values
     /// exactly, and nothing checks the method names.
     /// </summary>
-    [ComImport, TypeLibType((short) 0x1000), Guid("61A8C840-2144-40D8-95E6-73092138287D"), InterfaceType((short) 2)]
+    [ComImport, TypeLibType(TypeLibTypeFlags.FDispatchable), Guid("61A8C840-2144-40D8-95E6-73092138287D"), InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     public interface IFindFileXEvents
     {
         /// <summary>
@@ -154,7 +154,7 @@ namespace ZTVXSuite
     /// This is a dual interface like IFindFileX, so declaration order must match the component's
     /// vtable and must not be changed.
     /// </summary>
-    [ComImport, Guid("D809BEC4-6AB8-4E10-ADE8-B4CF80331D0C"), TypeLibType((short) 0x1040)]
+    [ComImport, Guid("D809BEC4-6AB8-4E10-ADE8-B4CF80331D0C"), TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     public partial interface IGZipX
     {
         /// <summary>

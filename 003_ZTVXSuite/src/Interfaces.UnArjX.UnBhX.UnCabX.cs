@@ -102,7 +102,7 @@ namespace ZTVXSuite
     /// </summary>
     [ComImport()]
     [Guid("29585C18-C619-452D-B4ED-D629414C8102")]
-    [TypeLibType(((short)(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)))]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     public partial interface IUnBhX
     {
         
@@ -169,7 +169,7 @@ namespace ZTVXSuite
     /// </summary>
     [ComImport()]
     [Guid("30D027B5-8B10-4E98-9ED4-CEA1D281A88C")]
-    [TypeLibType((System.Int16)(TypeLibTypeFlags.FDispatchable))]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable)]
     [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     public interface IUnBhXEvents
     {
@@ -230,7 +230,7 @@ namespace ZTVXSuite
     /// </summary>
     [ComImport()]
     [Guid("D0ED461E-B6E1-4B5D-A80D-F07F8343853F")]
-    [TypeLibType(((short)(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)))]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     public partial interface IUnCabX
     {
         

@@ -6,9 +6,9 @@ namespace ZTVXSuite {
     /// or the event is dropped or routed to the wrong handler.
     /// </summary>
     [System.Runtime.InteropServices.ComImport()]
-    [System.Runtime.InteropServices.TypeLibType(((short)(4096)))]
+    [System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FDispatchable)]
     [System.Runtime.InteropServices.Guid("1969B6FA-4628-42A9-9C20-42EA1CD93804")]
-    [System.Runtime.InteropServices.InterfaceType(((short)(2)))]
+    [System.Runtime.InteropServices.InterfaceType(System.Runtime.InteropServices.ComInterfaceType.InterfaceIsIDispatch)]
     public interface IUnRarXEvents {
         
         /// <summary>
@@ -133,7 +133,7 @@ namespace ZTVXSuite {
     /// its members must therefore follow the type library.
     /// </summary>
     [System.Runtime.InteropServices.ComImport()]
-    [System.Runtime.InteropServices.TypeLibType(((short)(4160)))]
+    [System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FDispatchable | System.Runtime.InteropServices.TypeLibTypeFlags.FDual)]
     [System.Runtime.InteropServices.Guid("5D3DC3C2-1E94-4869-ACF1-737811AA9DCF")]
     public interface IUnSFXX {
         
@@ -170,8 +170,8 @@ namespace ZTVXSuite {
     /// OverwriteMode.
     /// </summary>
     [System.Runtime.InteropServices.ComImport()]
-    [System.Runtime.InteropServices.TypeLibType(((short)(4096)))]
-    [System.Runtime.InteropServices.InterfaceType(((short)(2)))]
+    [System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FDispatchable)]
+    [System.Runtime.InteropServices.InterfaceType(System.Runtime.InteropServices.ComInterfaceType.InterfaceIsIDispatch)]
     [System.Runtime.InteropServices.Guid("24CED1EB-D3BC-4EF9-8808-4960A248C469")]
     public interface IUnSFXXEvents {
         
@@ -200,7 +200,7 @@ namespace ZTVXSuite {
     /// their DispIds say.
     /// </summary>
     [System.Runtime.InteropServices.ComImport()]
-    [System.Runtime.InteropServices.TypeLibType(((short)(4160)))]
+    [System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FDispatchable | System.Runtime.InteropServices.TypeLibTypeFlags.FDual)]
     [System.Runtime.InteropServices.Guid("CC490795-917C-4CB2-AC9F-C8BC6B80827D")]
     public partial interface IUnTarX {
         
@@ -264,8 +264,8 @@ namespace ZTVXSuite {
     /// the two sinks on the strength of DispIds alone.
     /// </summary>
     [System.Runtime.InteropServices.ComImport()]
-    [System.Runtime.InteropServices.TypeLibType(((short)(4096)))]
-    [System.Runtime.InteropServices.InterfaceType(((short)(2)))]
+    [System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FDispatchable)]
+    [System.Runtime.InteropServices.InterfaceType(System.Runtime.InteropServices.ComInterfaceType.InterfaceIsIDispatch)]
     [System.Runtime.InteropServices.Guid("718D8C1E-A83F-43DF-8735-4ED88E0FD800")]
     public interface IUnTarXEvents {
         

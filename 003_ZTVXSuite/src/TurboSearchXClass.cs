@@ -11,7 +11,7 @@ namespace ZTVXSuite
 	[ClassInterface(ClassInterfaceType.None)]
 	[ComSourceInterfaces(typeof(ZTVXSuite.ITurboSearchXEvents))]
 	[ComImport()]
-	[TypeLibType(38)]
+	[TypeLibType(TypeLibTypeFlags.FCanCreate | TypeLibTypeFlags.FLicensed | TypeLibTypeFlags.FControl)]
 	public partial class TurboSearchXClass : ITurboSearchX, TurboSearchX, ITurboSearchXEvents_Event
 	{
 		[DispId(201)]

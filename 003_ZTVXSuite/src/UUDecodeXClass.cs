@@ -11,7 +11,7 @@ namespace ZTVXSuite
 	[ClassInterface(ClassInterfaceType.None)]
 	[ComSourceInterfaces(typeof(ZTVXSuite.IUUDecodeXEvents))]
 	[ComImport()]
-	[TypeLibType(38)]
+	[TypeLibType(TypeLibTypeFlags.FCanCreate | TypeLibTypeFlags.FLicensed | TypeLibTypeFlags.FControl)]
 	public class UUDecodeXClass : IUUDecodeX, UUDecodeX, IUUDecodeXEvents_Event
 	{
 		[DispId(209)]

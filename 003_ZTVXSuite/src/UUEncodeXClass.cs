@@ -11,7 +11,7 @@ namespace ZTVXSuite
 	[ClassInterface(ClassInterfaceType.None)]
 	[ComSourceInterfaces(typeof(ZTVXSuite.IUUEncodeXEvents))]
 	[ComImport()]
-	[TypeLibType(38)]
+	[TypeLibType(TypeLibTypeFlags.FCanCreate | TypeLibTypeFlags.FLicensed | TypeLibTypeFlags.FControl)]
 	public partial class UUEncodeXClass : IUUEncodeX, UUEncodeX, IUUEncodeXEvents_Event
 	{
 		[DispId(212)]

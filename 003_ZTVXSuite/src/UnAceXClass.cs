@@ -11,7 +11,7 @@ namespace ZTVXSuite
 	[ClassInterface(ClassInterfaceType.None)]
 	[ComSourceInterfaces(typeof(ZTVXSuite.IUnAceXEvents))]
 	[ComImport()]
-	[TypeLibType(38)]
+	[TypeLibType(TypeLibTypeFlags.FCanCreate | TypeLibTypeFlags.FLicensed | TypeLibTypeFlags.FControl)]
 	public partial class UnAceXClass : IUnAceX, UnAceX, IUnAceXEvents_Event
 	{
 		[DispId(211)]

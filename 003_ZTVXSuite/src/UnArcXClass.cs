@@ -11,7 +11,7 @@ namespace ZTVXSuite
 	[ClassInterface(ClassInterfaceType.None)]
 	[ComSourceInterfaces(typeof(ZTVXSuite.IUnArcXEvents))]
 	[ComImport()]
-	[TypeLibType(38)]
+	[TypeLibType(TypeLibTypeFlags.FCanCreate | TypeLibTypeFlags.FLicensed | TypeLibTypeFlags.FControl)]
 	public partial class UnArcXClass : IUnArcX, UnArcX, IUnArcXEvents_Event
 	{
 		[DispId(210)]

@@ -6,7 +6,7 @@ namespace ZTVXSuite
     /// These values must equal the integers the component uses, so they cannot be renumbered.
     /// Casting an integer outside the named set yields an unnamed enum value, not an exception.
     /// </summary>
-    [TypeLibType(((short)(2)))]
+    [TypeLibType(TypeLibTypeFlags.FCanCreate)]
     [Guid("0B01B509-5475-4108-8336-4456434330E0")]
     public enum reMsgTypes
     {
