@@ -817,12 +817,12 @@ namespace ZTVXSuite
             }
         }
 
-        public IUnBhXEvents_EventProvider(object RCWType)
+        public IUnBhXEvents_EventProvider(object RCWConnectionPointContainer)
         {
             // An explicit cast of a COM object asks the object for IConnectionPointContainer and
             // throws InvalidCastException if the object does not implement it. Init later relies
             // on this field being set.
-            this.m_ConnectionPointContainer = (IConnectionPointContainer) RCWType;
+            this.m_ConnectionPointContainer = (IConnectionPointContainer) RCWConnectionPointContainer;
         }
     }
 }

@@ -26,11 +26,11 @@ namespace ZTVXSuite{
 		private void Init()
 		{
 			System.Runtime.InteropServices.ComTypes.IConnectionPoint tempConnectionPoint = null;
-			Guid CorrectGuid = new Guid(new byte[] { 0x5b, 0xef, 0x8a, 0x1e, 0xf2, 0x40, 0x76, 0x48, 0xbf, 0x24, 0x5d, 0x4f, 0xa3, 0xda, 0xa8, 0xb5 });
-			// Looks up the connection point for the event interface identified by CorrectGuid. The
+			Guid eventsGuid = new Guid(new byte[] { 0x5b, 0xef, 0x8a, 0x1e, 0xf2, 0x40, 0x76, 0x48, 0xbf, 0x24, 0x5d, 0x4f, 0xa3, 0xda, 0xa8, 0xb5 });
+			// Looks up the connection point for the event interface identified by eventsGuid. The
 			// result is kept for all later Advise and Unadvise calls until the last handler is
 			// removed.
-			m_ConnectionPointContainer.FindConnectionPoint(ref CorrectGuid, out tempConnectionPoint);
+			m_ConnectionPointContainer.FindConnectionPoint(ref eventsGuid, out tempConnectionPoint);
 			m_ConnectionPoint = tempConnectionPoint;
 			// A fresh list on every Init, so helpers from an earlier subscription cycle are never
 			// carried over.

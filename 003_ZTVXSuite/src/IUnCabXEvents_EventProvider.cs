@@ -27,11 +27,11 @@ namespace ZTVXSuite {
         /// </summary>
         private void Init()
         {
-            System.Runtime.InteropServices.ComTypes.IConnectionPoint m_ConnectionPoint_ = null;
-            System.Guid m_uuid;
+            System.Runtime.InteropServices.ComTypes.IConnectionPoint connectionPoint = null;
+            System.Guid uuid;
             // This is the interface ID of the outgoing event interface that is requested from the
             // container.
-            m_uuid = new System.Guid(new byte[] {
+            uuid = new System.Guid(new byte[] {
                                                      11,
                                                      97,
                                                      145,
@@ -50,9 +50,9 @@ namespace ZTVXSuite {
                                                      169,});
             // If the container has no connection point for this ID, the call fails and Init stops
             // before the list is created.
-            this.m_ConnectionPointContainer.FindConnectionPoint(ref m_uuid,
-                                                                out m_ConnectionPoint_);
-            this.m_ConnectionPoint = m_ConnectionPoint_;
+            this.m_ConnectionPointContainer.FindConnectionPoint(ref uuid,
+                                                                out connectionPoint);
+            this.m_ConnectionPoint = connectionPoint;
             // A new list replaces any earlier one. This happens only after the previous connection
             // point was released, so no connected sinks are lost.
             m_aEventSinkHelpers = new System.Collections.ArrayList();

@@ -5,7 +5,7 @@ namespace ZTVXSuite {
         /// It is called only under the lock, from an add accessor.
         /// </summary>
         private void Init() {
-            global::System.Runtime.InteropServices.ComTypes.IConnectionPoint tp = null;
+            global::System.Runtime.InteropServices.ComTypes.IConnectionPoint connectionPoint = null;
             // Interface ID of the outgoing event interface whose connection point this provider
             // uses.
             global::System.Guid g = new global::System.Guid(new byte[16] {
@@ -28,8 +28,8 @@ namespace ZTVXSuite {
             });
             // A failing HRESULT surfaces here as an exception before m_ConnectionPoint is
             // assigned, so it stays null and the next add tries Init again.
-            this.m_ConnectionPointContainer.FindConnectionPoint(ref g, out tp);
-            this.m_ConnectionPoint = tp;
+            this.m_ConnectionPointContainer.FindConnectionPoint(ref g, out connectionPoint);
+            this.m_ConnectionPoint = connectionPoint;
             // A fresh list is created each time Init runs, because the last remove sets it to
             // null.
             this.m_aEventSinkHelpers = new global::System.Collections.ArrayList();

@@ -846,14 +846,14 @@ namespace ZTVXSuite
         /// </summary>
         private void Init()
         {
-            System.Runtime.InteropServices.ComTypes.IConnectionPoint pp = null;
+            System.Runtime.InteropServices.ComTypes.IConnectionPoint connectionPoint = null;
             // This is the interface ID of the outgoing event interface. FindConnectionPoint throws
             // a COMException if the component exposes no connection point for it.
             System.Guid riid = new System.Guid(new byte[] { 0x7e, 50, 0x95, 0x52, 0x7f, 0xbd, 0x29, 0x4a, 0x98, 0xdd, 0x7f, 20, 0x7d, 0xcf, 0xb2, 0x2a });
             // If this throws, neither field is assigned, the connection point stays null, and the
             // next add retries the lookup.
-            m_ConnectionPointContainer.FindConnectionPoint(ref riid, out pp);
-            m_ConnectionPoint = pp;
+            m_ConnectionPointContainer.FindConnectionPoint(ref riid, out connectionPoint);
+            m_ConnectionPoint = connectionPoint;
             m_aEventSinkHelpers = new System.Collections.ArrayList();
         }
 
