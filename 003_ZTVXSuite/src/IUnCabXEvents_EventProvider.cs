@@ -72,17 +72,17 @@ namespace ZTVXSuite {
                 if(this.m_ConnectionPoint == null) {
                     this.Init();
                 }
-                IUnCabXEvents_SinkHelper m_EventSinkHelper = new IUnCabXEvents_SinkHelper();
+                IUnCabXEvents_SinkHelper sinkHelper = new IUnCabXEvents_SinkHelper();
                 int cookie = 0;
                 // If Advise throws, the helper is never added to the list, so the list holds only
                 // sinks that have a cookie.
-                this.m_ConnectionPoint.Advise(m_EventSinkHelper, out cookie);
+                this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
                 // The cookie has to be stored on the helper because remove needs it for Unadvise.
-                m_EventSinkHelper.m_dwCookie = cookie;
+                sinkHelper.m_dwCookie = cookie;
                 // The helper has only its OnActivate delegate set. Remove matches on that delegate
                 // alone, so a handler added for one event is not found by another event's remove.
-                m_EventSinkHelper.m_OnActivateDelegate = handler;
-                m_aEventSinkHelpers.Add(m_EventSinkHelper);
+                sinkHelper.m_OnActivateDelegate = handler;
+                m_aEventSinkHelpers.Add(sinkHelper);
             }
         }
 
@@ -99,20 +99,20 @@ namespace ZTVXSuite {
                     // indexed again.
                     int cnt = m_aEventSinkHelpers.Count;
                     for (int i = 0; i < cnt; i++) {
-                        IUnCabXEvents_SinkHelper m_EventSinkHelper =
+                        IUnCabXEvents_SinkHelper sinkHelper =
                             (IUnCabXEvents_SinkHelper)m_aEventSinkHelpers[i];
                         // Delegate equality compares target and method. If the same handler was
                         // added twice it has two sinks, and each remove call drops only the first
                         // match. A handler that was never added leaves everything unchanged.
-                        if(m_EventSinkHelper.m_OnActivateDelegate != null
-                           && m_EventSinkHelper.m_OnActivateDelegate.Equals(handler)) {
+                        if(sinkHelper.m_OnActivateDelegate != null
+                           && sinkHelper.m_OnActivateDelegate.Equals(handler)) {
                             // The helper leaves the list before Unadvise. If Unadvise throws, the
                             // list no longer holds a sink that is still connected.
                             m_aEventSinkHelpers.RemoveAt(i);
                             // The cookie saved at Advise time picks out exactly this sink's
                             // connection. Other sinks on the same connection point keep receiving
                             // events.
-                            this.m_ConnectionPoint.Unadvise(m_EventSinkHelper.m_dwCookie);
+                            this.m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
                             // Reaching here means the list held other sinks before this removal,
                             // so the connection point stays in use and only this sink's connection
                             // is dropped.
@@ -145,12 +145,12 @@ namespace ZTVXSuite {
                 if(this.m_ConnectionPoint == null) {
                     this.Init();
                 }
-                IUnCabXEvents_SinkHelper m_EventSinkHelper = new IUnCabXEvents_SinkHelper();
+                IUnCabXEvents_SinkHelper sinkHelper = new IUnCabXEvents_SinkHelper();
                 int cookie = 0;
-                this.m_ConnectionPoint.Advise(m_EventSinkHelper, out cookie);
-                m_EventSinkHelper.m_dwCookie = cookie;
-                m_EventSinkHelper.m_OnDeactivateDelegate = handler;
-                m_aEventSinkHelpers.Add(m_EventSinkHelper);
+                this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
+                sinkHelper.m_dwCookie = cookie;
+                sinkHelper.m_OnDeactivateDelegate = handler;
+                m_aEventSinkHelpers.Add(sinkHelper);
             }
         }
 
@@ -164,12 +164,12 @@ namespace ZTVXSuite {
                 if(m_aEventSinkHelpers != null) {
                     int cnt = m_aEventSinkHelpers.Count;
                     for (int i = 0; i < cnt; i++) {
-                        IUnCabXEvents_SinkHelper m_EventSinkHelper =
+                        IUnCabXEvents_SinkHelper sinkHelper =
                             (IUnCabXEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if(m_EventSinkHelper.m_OnDeactivateDelegate != null
-                           && m_EventSinkHelper.m_OnDeactivateDelegate.Equals(handler)) {
+                        if(sinkHelper.m_OnDeactivateDelegate != null
+                           && sinkHelper.m_OnDeactivateDelegate.Equals(handler)) {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            this.m_ConnectionPoint.Unadvise(m_EventSinkHelper.m_dwCookie);
+                            this.m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
                             if(cnt > 1) {
                                 break;
                             }
@@ -193,12 +193,12 @@ namespace ZTVXSuite {
                 if(this.m_ConnectionPoint == null) {
                     this.Init();
                 }
-                IUnCabXEvents_SinkHelper m_EventSinkHelper = new IUnCabXEvents_SinkHelper();
+                IUnCabXEvents_SinkHelper sinkHelper = new IUnCabXEvents_SinkHelper();
                 int cookie = 0;
-                this.m_ConnectionPoint.Advise(m_EventSinkHelper, out cookie);
-                m_EventSinkHelper.m_dwCookie = cookie;
-                m_EventSinkHelper.m_OnProgressDelegate = handler;
-                m_aEventSinkHelpers.Add(m_EventSinkHelper);
+                this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
+                sinkHelper.m_dwCookie = cookie;
+                sinkHelper.m_OnProgressDelegate = handler;
+                m_aEventSinkHelpers.Add(sinkHelper);
             }
         }
 
@@ -212,12 +212,12 @@ namespace ZTVXSuite {
                 if(m_aEventSinkHelpers != null) {
                     int cnt = m_aEventSinkHelpers.Count;
                     for (int i = 0; i < cnt; i++) {
-                        IUnCabXEvents_SinkHelper m_EventSinkHelper =
+                        IUnCabXEvents_SinkHelper sinkHelper =
                             (IUnCabXEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if(m_EventSinkHelper.m_OnProgressDelegate != null
-                           && m_EventSinkHelper.m_OnProgressDelegate.Equals(handler)) {
+                        if(sinkHelper.m_OnProgressDelegate != null
+                           && sinkHelper.m_OnProgressDelegate.Equals(handler)) {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            this.m_ConnectionPoint.Unadvise(m_EventSinkHelper.m_dwCookie);
+                            this.m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
                             if(cnt > 1) {
                                 break;
                             }
@@ -241,12 +241,12 @@ namespace ZTVXSuite {
                 if(this.m_ConnectionPoint == null) {
                     this.Init();
                 }
-                IUnCabXEvents_SinkHelper m_EventSinkHelper = new IUnCabXEvents_SinkHelper();
+                IUnCabXEvents_SinkHelper sinkHelper = new IUnCabXEvents_SinkHelper();
                 int cookie = 0;
-                this.m_ConnectionPoint.Advise(m_EventSinkHelper, out cookie);
-                m_EventSinkHelper.m_dwCookie = cookie;
-                m_EventSinkHelper.m_OnBeginDelegate = handler;
-                m_aEventSinkHelpers.Add(m_EventSinkHelper);
+                this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
+                sinkHelper.m_dwCookie = cookie;
+                sinkHelper.m_OnBeginDelegate = handler;
+                m_aEventSinkHelpers.Add(sinkHelper);
             }
         }
 
@@ -260,12 +260,12 @@ namespace ZTVXSuite {
                 if(m_aEventSinkHelpers != null) {
                     int cnt = m_aEventSinkHelpers.Count;
                     for (int i = 0; i < cnt; i++) {
-                        IUnCabXEvents_SinkHelper m_EventSinkHelper =
+                        IUnCabXEvents_SinkHelper sinkHelper =
                             (IUnCabXEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if(m_EventSinkHelper.m_OnBeginDelegate != null
-                           && m_EventSinkHelper.m_OnBeginDelegate.Equals(handler)) {
+                        if(sinkHelper.m_OnBeginDelegate != null
+                           && sinkHelper.m_OnBeginDelegate.Equals(handler)) {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            this.m_ConnectionPoint.Unadvise(m_EventSinkHelper.m_dwCookie);
+                            this.m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
                             if(cnt > 1) {
                                 break;
                             }
@@ -289,12 +289,12 @@ namespace ZTVXSuite {
                 if(this.m_ConnectionPoint == null) {
                     this.Init();
                 }
-                IUnCabXEvents_SinkHelper m_EventSinkHelper = new IUnCabXEvents_SinkHelper();
+                IUnCabXEvents_SinkHelper sinkHelper = new IUnCabXEvents_SinkHelper();
                 int cookie = 0;
-                this.m_ConnectionPoint.Advise(m_EventSinkHelper, out cookie);
-                m_EventSinkHelper.m_dwCookie = cookie;
-                m_EventSinkHelper.m_OnEndDelegate = handler;
-                m_aEventSinkHelpers.Add(m_EventSinkHelper);
+                this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
+                sinkHelper.m_dwCookie = cookie;
+                sinkHelper.m_OnEndDelegate = handler;
+                m_aEventSinkHelpers.Add(sinkHelper);
             }
         }
 
@@ -308,12 +308,12 @@ namespace ZTVXSuite {
                 if(m_aEventSinkHelpers != null) {
                     int cnt = m_aEventSinkHelpers.Count;
                     for (int i = 0; i < cnt; i++) {
-                        IUnCabXEvents_SinkHelper m_EventSinkHelper =
+                        IUnCabXEvents_SinkHelper sinkHelper =
                             (IUnCabXEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if(m_EventSinkHelper.m_OnEndDelegate != null
-                           && m_EventSinkHelper.m_OnEndDelegate.Equals(handler)) {
+                        if(sinkHelper.m_OnEndDelegate != null
+                           && sinkHelper.m_OnEndDelegate.Equals(handler)) {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            this.m_ConnectionPoint.Unadvise(m_EventSinkHelper.m_dwCookie);
+                            this.m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
                             if(cnt > 1) {
                                 break;
                             }
@@ -337,12 +337,12 @@ namespace ZTVXSuite {
                 if(this.m_ConnectionPoint == null) {
                     this.Init();
                 }
-                IUnCabXEvents_SinkHelper m_EventSinkHelper = new IUnCabXEvents_SinkHelper();
+                IUnCabXEvents_SinkHelper sinkHelper = new IUnCabXEvents_SinkHelper();
                 int cookie = 0;
-                this.m_ConnectionPoint.Advise(m_EventSinkHelper, out cookie);
-                m_EventSinkHelper.m_dwCookie = cookie;
-                m_EventSinkHelper.m_OnErrorDelegate = handler;
-                m_aEventSinkHelpers.Add(m_EventSinkHelper);
+                this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
+                sinkHelper.m_dwCookie = cookie;
+                sinkHelper.m_OnErrorDelegate = handler;
+                m_aEventSinkHelpers.Add(sinkHelper);
             }
         }
 
@@ -356,12 +356,12 @@ namespace ZTVXSuite {
                 if(m_aEventSinkHelpers != null) {
                     int cnt = m_aEventSinkHelpers.Count;
                     for (int i = 0; i < cnt; i++) {
-                        IUnCabXEvents_SinkHelper m_EventSinkHelper =
+                        IUnCabXEvents_SinkHelper sinkHelper =
                             (IUnCabXEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if(m_EventSinkHelper.m_OnErrorDelegate != null
-                           && m_EventSinkHelper.m_OnErrorDelegate.Equals(handler)) {
+                        if(sinkHelper.m_OnErrorDelegate != null
+                           && sinkHelper.m_OnErrorDelegate.Equals(handler)) {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            this.m_ConnectionPoint.Unadvise(m_EventSinkHelper.m_dwCookie);
+                            this.m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
                             if(cnt > 1) {
                                 break;
                             }
@@ -385,12 +385,12 @@ namespace ZTVXSuite {
                 if(this.m_ConnectionPoint == null) {
                     this.Init();
                 }
-                IUnCabXEvents_SinkHelper m_EventSinkHelper = new IUnCabXEvents_SinkHelper();
+                IUnCabXEvents_SinkHelper sinkHelper = new IUnCabXEvents_SinkHelper();
                 int cookie = 0;
-                this.m_ConnectionPoint.Advise(m_EventSinkHelper, out cookie);
-                m_EventSinkHelper.m_dwCookie = cookie;
-                m_EventSinkHelper.m_OnFileExistsDelegate = handler;
-                m_aEventSinkHelpers.Add(m_EventSinkHelper);
+                this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
+                sinkHelper.m_dwCookie = cookie;
+                sinkHelper.m_OnFileExistsDelegate = handler;
+                m_aEventSinkHelpers.Add(sinkHelper);
             }
         }
 
@@ -404,12 +404,12 @@ namespace ZTVXSuite {
                 if(m_aEventSinkHelpers != null) {
                     int cnt = m_aEventSinkHelpers.Count;
                     for (int i = 0; i < cnt; i++) {
-                        IUnCabXEvents_SinkHelper m_EventSinkHelper =
+                        IUnCabXEvents_SinkHelper sinkHelper =
                             (IUnCabXEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if(m_EventSinkHelper.m_OnFileExistsDelegate != null
-                           && m_EventSinkHelper.m_OnFileExistsDelegate.Equals(handler)) {
+                        if(sinkHelper.m_OnFileExistsDelegate != null
+                           && sinkHelper.m_OnFileExistsDelegate.Equals(handler)) {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            this.m_ConnectionPoint.Unadvise(m_EventSinkHelper.m_dwCookie);
+                            this.m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
                             if(cnt > 1) {
                                 break;
                             }
@@ -433,12 +433,12 @@ namespace ZTVXSuite {
                 if(this.m_ConnectionPoint == null) {
                     this.Init();
                 }
-                IUnCabXEvents_SinkHelper m_EventSinkHelper = new IUnCabXEvents_SinkHelper();
+                IUnCabXEvents_SinkHelper sinkHelper = new IUnCabXEvents_SinkHelper();
                 int cookie = 0;
-                this.m_ConnectionPoint.Advise(m_EventSinkHelper, out cookie);
-                m_EventSinkHelper.m_dwCookie = cookie;
-                m_EventSinkHelper.m_OnNextVolumeDelegate = handler;
-                m_aEventSinkHelpers.Add(m_EventSinkHelper);
+                this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
+                sinkHelper.m_dwCookie = cookie;
+                sinkHelper.m_OnNextVolumeDelegate = handler;
+                m_aEventSinkHelpers.Add(sinkHelper);
             }
         }
 
@@ -452,12 +452,12 @@ namespace ZTVXSuite {
                 if(m_aEventSinkHelpers != null) {
                     int cnt = m_aEventSinkHelpers.Count;
                     for (int i = 0; i < cnt; i++) {
-                        IUnCabXEvents_SinkHelper m_EventSinkHelper =
+                        IUnCabXEvents_SinkHelper sinkHelper =
                             (IUnCabXEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if(m_EventSinkHelper.m_OnNextVolumeDelegate != null
-                           && m_EventSinkHelper.m_OnNextVolumeDelegate.Equals(handler)) {
+                        if(sinkHelper.m_OnNextVolumeDelegate != null
+                           && sinkHelper.m_OnNextVolumeDelegate.Equals(handler)) {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            this.m_ConnectionPoint.Unadvise(m_EventSinkHelper.m_dwCookie);
+                            this.m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
                             if(cnt > 1) {
                                 break;
                             }
@@ -481,12 +481,12 @@ namespace ZTVXSuite {
                 if(this.m_ConnectionPoint == null) {
                     this.Init();
                 }
-                IUnCabXEvents_SinkHelper m_EventSinkHelper = new IUnCabXEvents_SinkHelper();
+                IUnCabXEvents_SinkHelper sinkHelper = new IUnCabXEvents_SinkHelper();
                 int cookie = 0;
-                this.m_ConnectionPoint.Advise(m_EventSinkHelper, out cookie);
-                m_EventSinkHelper.m_dwCookie = cookie;
-                m_EventSinkHelper.m_OnRenameFileDelegate = handler;
-                m_aEventSinkHelpers.Add(m_EventSinkHelper);
+                this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
+                sinkHelper.m_dwCookie = cookie;
+                sinkHelper.m_OnRenameFileDelegate = handler;
+                m_aEventSinkHelpers.Add(sinkHelper);
             }
         }
 
@@ -500,12 +500,12 @@ namespace ZTVXSuite {
                 if(m_aEventSinkHelpers != null) {
                     int cnt = m_aEventSinkHelpers.Count;
                     for (int i = 0; i < cnt; i++) {
-                        IUnCabXEvents_SinkHelper m_EventSinkHelper =
+                        IUnCabXEvents_SinkHelper sinkHelper =
                             (IUnCabXEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if(m_EventSinkHelper.m_OnRenameFileDelegate != null
-                           && m_EventSinkHelper.m_OnRenameFileDelegate.Equals(handler)) {
+                        if(sinkHelper.m_OnRenameFileDelegate != null
+                           && sinkHelper.m_OnRenameFileDelegate.Equals(handler)) {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            this.m_ConnectionPoint.Unadvise(m_EventSinkHelper.m_dwCookie);
+                            this.m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
                             if(cnt > 1) {
                                 break;
                             }
@@ -529,12 +529,12 @@ namespace ZTVXSuite {
                 if(this.m_ConnectionPoint == null) {
                     this.Init();
                 }
-                IUnCabXEvents_SinkHelper m_EventSinkHelper = new IUnCabXEvents_SinkHelper();
+                IUnCabXEvents_SinkHelper sinkHelper = new IUnCabXEvents_SinkHelper();
                 int cookie = 0;
-                this.m_ConnectionPoint.Advise(m_EventSinkHelper, out cookie);
-                m_EventSinkHelper.m_dwCookie = cookie;
-                m_EventSinkHelper.m_OnElapsedTimeDelegate = handler;
-                m_aEventSinkHelpers.Add(m_EventSinkHelper);
+                this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
+                sinkHelper.m_dwCookie = cookie;
+                sinkHelper.m_OnElapsedTimeDelegate = handler;
+                m_aEventSinkHelpers.Add(sinkHelper);
             }
         }
 
@@ -548,12 +548,12 @@ namespace ZTVXSuite {
                 if(m_aEventSinkHelpers != null) {
                     int cnt = m_aEventSinkHelpers.Count;
                     for (int i = 0; i < cnt; i++) {
-                        IUnCabXEvents_SinkHelper m_EventSinkHelper =
+                        IUnCabXEvents_SinkHelper sinkHelper =
                             (IUnCabXEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if(m_EventSinkHelper.m_OnElapsedTimeDelegate != null
-                           && m_EventSinkHelper.m_OnElapsedTimeDelegate.Equals(handler)) {
+                        if(sinkHelper.m_OnElapsedTimeDelegate != null
+                           && sinkHelper.m_OnElapsedTimeDelegate.Equals(handler)) {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            this.m_ConnectionPoint.Unadvise(m_EventSinkHelper.m_dwCookie);
+                            this.m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
                             if(cnt > 1) {
                                 break;
                             }
@@ -577,12 +577,12 @@ namespace ZTVXSuite {
                 if(this.m_ConnectionPoint == null) {
                     this.Init();
                 }
-                IUnCabXEvents_SinkHelper m_EventSinkHelper = new IUnCabXEvents_SinkHelper();
+                IUnCabXEvents_SinkHelper sinkHelper = new IUnCabXEvents_SinkHelper();
                 int cookie = 0;
-                this.m_ConnectionPoint.Advise(m_EventSinkHelper, out cookie);
-                m_EventSinkHelper.m_dwCookie = cookie;
-                m_EventSinkHelper.m_OnExcludeFileDelegate = handler;
-                m_aEventSinkHelpers.Add(m_EventSinkHelper);
+                this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
+                sinkHelper.m_dwCookie = cookie;
+                sinkHelper.m_OnExcludeFileDelegate = handler;
+                m_aEventSinkHelpers.Add(sinkHelper);
             }
         }
 
@@ -596,12 +596,12 @@ namespace ZTVXSuite {
                 if(m_aEventSinkHelpers != null) {
                     int cnt = m_aEventSinkHelpers.Count;
                     for (int i = 0; i < cnt; i++) {
-                        IUnCabXEvents_SinkHelper m_EventSinkHelper =
+                        IUnCabXEvents_SinkHelper sinkHelper =
                             (IUnCabXEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if(m_EventSinkHelper.m_OnExcludeFileDelegate != null
-                           && m_EventSinkHelper.m_OnExcludeFileDelegate.Equals(handler)) {
+                        if(sinkHelper.m_OnExcludeFileDelegate != null
+                           && sinkHelper.m_OnExcludeFileDelegate.Equals(handler)) {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            this.m_ConnectionPoint.Unadvise(m_EventSinkHelper.m_dwCookie);
+                            this.m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
                             if(cnt > 1) {
                                 break;
                             }

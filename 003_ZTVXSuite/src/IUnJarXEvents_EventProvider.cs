@@ -79,12 +79,12 @@ namespace ZTVXSuite
 					this.Init();
 				}
 				IUnJarXEvents_SinkHelper iUnJarXEvents_SinkHelper = new IUnJarXEvents_SinkHelper();
-				int num;
+				int cookie;
 				// Every subscription gets its own sink and its own Advise cookie, even for a
 				// handler already added. The cookie kept in the helper is what Unadvise needs to
 				// detach that sink later.
-				this.m_ConnectionPoint.Advise(iUnJarXEvents_SinkHelper, out num);
-				iUnJarXEvents_SinkHelper.m_dwCookie = num;
+				this.m_ConnectionPoint.Advise(iUnJarXEvents_SinkHelper, out cookie);
+				iUnJarXEvents_SinkHelper.m_dwCookie = cookie;
 				iUnJarXEvents_SinkHelper.m_OnActivateDelegate = handler;
 				// The helper is filled in and listed only after Advise returns, so a failing
 				// Advise leaves the list unchanged.
@@ -160,9 +160,9 @@ namespace ZTVXSuite
 					this.Init();
 				}
 				IUnJarXEvents_SinkHelper iUnJarXEvents_SinkHelper = new IUnJarXEvents_SinkHelper();
-				int num;
-				this.m_ConnectionPoint.Advise(iUnJarXEvents_SinkHelper, out num);
-				iUnJarXEvents_SinkHelper.m_dwCookie = num;
+				int cookie;
+				this.m_ConnectionPoint.Advise(iUnJarXEvents_SinkHelper, out cookie);
+				iUnJarXEvents_SinkHelper.m_dwCookie = cookie;
 				iUnJarXEvents_SinkHelper.m_OnBeginDelegate = handler;
 				this.m_aEventSinkHelpers.Add(iUnJarXEvents_SinkHelper);
 			}
@@ -217,9 +217,9 @@ namespace ZTVXSuite
 					this.Init();
 				}
 				IUnJarXEvents_SinkHelper iUnJarXEvents_SinkHelper = new IUnJarXEvents_SinkHelper();
-				int num;
-				this.m_ConnectionPoint.Advise(iUnJarXEvents_SinkHelper, out num);
-				iUnJarXEvents_SinkHelper.m_dwCookie = num;
+				int cookie;
+				this.m_ConnectionPoint.Advise(iUnJarXEvents_SinkHelper, out cookie);
+				iUnJarXEvents_SinkHelper.m_dwCookie = cookie;
 				iUnJarXEvents_SinkHelper.m_OnDeactivateDelegate = handler;
 				this.m_aEventSinkHelpers.Add(iUnJarXEvents_SinkHelper);
 			}
@@ -274,9 +274,9 @@ namespace ZTVXSuite
 					this.Init();
 				}
 				IUnJarXEvents_SinkHelper iUnJarXEvents_SinkHelper = new IUnJarXEvents_SinkHelper();
-				int num;
-				this.m_ConnectionPoint.Advise(iUnJarXEvents_SinkHelper, out num);
-				iUnJarXEvents_SinkHelper.m_dwCookie = num;
+				int cookie;
+				this.m_ConnectionPoint.Advise(iUnJarXEvents_SinkHelper, out cookie);
+				iUnJarXEvents_SinkHelper.m_dwCookie = cookie;
 				iUnJarXEvents_SinkHelper.m_OnEndDelegate = handler;
 				this.m_aEventSinkHelpers.Add(iUnJarXEvents_SinkHelper);
 			}
@@ -331,9 +331,9 @@ namespace ZTVXSuite
 					this.Init();
 				}
 				IUnJarXEvents_SinkHelper iUnJarXEvents_SinkHelper = new IUnJarXEvents_SinkHelper();
-				int num;
-				this.m_ConnectionPoint.Advise(iUnJarXEvents_SinkHelper, out num);
-				iUnJarXEvents_SinkHelper.m_dwCookie = num;
+				int cookie;
+				this.m_ConnectionPoint.Advise(iUnJarXEvents_SinkHelper, out cookie);
+				iUnJarXEvents_SinkHelper.m_dwCookie = cookie;
 				iUnJarXEvents_SinkHelper.m_OnErrorDelegate = handler;
 				this.m_aEventSinkHelpers.Add(iUnJarXEvents_SinkHelper);
 			}
@@ -388,9 +388,9 @@ namespace ZTVXSuite
 					this.Init();
 				}
 				IUnJarXEvents_SinkHelper iUnJarXEvents_SinkHelper = new IUnJarXEvents_SinkHelper();
-				int num;
-				this.m_ConnectionPoint.Advise(iUnJarXEvents_SinkHelper, out num);
-				iUnJarXEvents_SinkHelper.m_dwCookie = num;
+				int cookie;
+				this.m_ConnectionPoint.Advise(iUnJarXEvents_SinkHelper, out cookie);
+				iUnJarXEvents_SinkHelper.m_dwCookie = cookie;
 				iUnJarXEvents_SinkHelper.m_OnGetPasswordDelegate = handler;
 				this.m_aEventSinkHelpers.Add(iUnJarXEvents_SinkHelper);
 			}
@@ -445,9 +445,9 @@ namespace ZTVXSuite
 					this.Init();
 				}
 				IUnJarXEvents_SinkHelper iUnJarXEvents_SinkHelper = new IUnJarXEvents_SinkHelper();
-				int num;
-				this.m_ConnectionPoint.Advise(iUnJarXEvents_SinkHelper, out num);
-				iUnJarXEvents_SinkHelper.m_dwCookie = num;
+				int cookie;
+				this.m_ConnectionPoint.Advise(iUnJarXEvents_SinkHelper, out cookie);
+				iUnJarXEvents_SinkHelper.m_dwCookie = cookie;
 				iUnJarXEvents_SinkHelper.m_OnNextVolumeDelegate = handler;
 				this.m_aEventSinkHelpers.Add(iUnJarXEvents_SinkHelper);
 			}
@@ -503,9 +503,9 @@ namespace ZTVXSuite
 					this.Init();
 				}
 				IUnJarXEvents_SinkHelper iUnJarXEvents_SinkHelper = new IUnJarXEvents_SinkHelper();
-				int num;
-				this.m_ConnectionPoint.Advise(iUnJarXEvents_SinkHelper, out num);
-				iUnJarXEvents_SinkHelper.m_dwCookie = num;
+				int cookie;
+				this.m_ConnectionPoint.Advise(iUnJarXEvents_SinkHelper, out cookie);
+				iUnJarXEvents_SinkHelper.m_dwCookie = cookie;
 				iUnJarXEvents_SinkHelper.m_OnGetZipFirstDiskDelegate = handler;
 				this.m_aEventSinkHelpers.Add(iUnJarXEvents_SinkHelper);
 			}
@@ -560,9 +560,9 @@ namespace ZTVXSuite
 					this.Init();
 				}
 				IUnJarXEvents_SinkHelper iUnJarXEvents_SinkHelper = new IUnJarXEvents_SinkHelper();
-				int num;
-				this.m_ConnectionPoint.Advise(iUnJarXEvents_SinkHelper, out num);
-				iUnJarXEvents_SinkHelper.m_dwCookie = num;
+				int cookie;
+				this.m_ConnectionPoint.Advise(iUnJarXEvents_SinkHelper, out cookie);
+				iUnJarXEvents_SinkHelper.m_dwCookie = cookie;
 				iUnJarXEvents_SinkHelper.m_OnGetZipNextDiskDelegate = handler;
 				this.m_aEventSinkHelpers.Add(iUnJarXEvents_SinkHelper);
 			}
@@ -617,9 +617,9 @@ namespace ZTVXSuite
 					this.Init();
 				}
 				IUnJarXEvents_SinkHelper iUnJarXEvents_SinkHelper = new IUnJarXEvents_SinkHelper();
-				int num;
-				this.m_ConnectionPoint.Advise(iUnJarXEvents_SinkHelper, out num);
-				iUnJarXEvents_SinkHelper.m_dwCookie = num;
+				int cookie;
+				this.m_ConnectionPoint.Advise(iUnJarXEvents_SinkHelper, out cookie);
+				iUnJarXEvents_SinkHelper.m_dwCookie = cookie;
 				iUnJarXEvents_SinkHelper.m_OnGetZipLastDiskDelegate = handler;
 				this.m_aEventSinkHelpers.Add(iUnJarXEvents_SinkHelper);
 			}
@@ -674,9 +674,9 @@ namespace ZTVXSuite
 					this.Init();
 				}
 				IUnJarXEvents_SinkHelper iUnJarXEvents_SinkHelper = new IUnJarXEvents_SinkHelper();
-				int num;
-				this.m_ConnectionPoint.Advise(iUnJarXEvents_SinkHelper, out num);
-				iUnJarXEvents_SinkHelper.m_dwCookie = num;
+				int cookie;
+				this.m_ConnectionPoint.Advise(iUnJarXEvents_SinkHelper, out cookie);
+				iUnJarXEvents_SinkHelper.m_dwCookie = cookie;
 				iUnJarXEvents_SinkHelper.m_OnFileExistsDelegate = handler;
 				this.m_aEventSinkHelpers.Add(iUnJarXEvents_SinkHelper);
 			}
@@ -731,9 +731,9 @@ namespace ZTVXSuite
 					this.Init();
 				}
 				IUnJarXEvents_SinkHelper iUnJarXEvents_SinkHelper = new IUnJarXEvents_SinkHelper();
-				int num;
-				this.m_ConnectionPoint.Advise(iUnJarXEvents_SinkHelper, out num);
-				iUnJarXEvents_SinkHelper.m_dwCookie = num;
+				int cookie;
+				this.m_ConnectionPoint.Advise(iUnJarXEvents_SinkHelper, out cookie);
+				iUnJarXEvents_SinkHelper.m_dwCookie = cookie;
 				iUnJarXEvents_SinkHelper.m_OnProgressDelegate = handler;
 				this.m_aEventSinkHelpers.Add(iUnJarXEvents_SinkHelper);
 			}
@@ -788,9 +788,9 @@ namespace ZTVXSuite
 					this.Init();
 				}
 				IUnJarXEvents_SinkHelper iUnJarXEvents_SinkHelper = new IUnJarXEvents_SinkHelper();
-				int num;
-				this.m_ConnectionPoint.Advise(iUnJarXEvents_SinkHelper, out num);
-				iUnJarXEvents_SinkHelper.m_dwCookie = num;
+				int cookie;
+				this.m_ConnectionPoint.Advise(iUnJarXEvents_SinkHelper, out cookie);
+				iUnJarXEvents_SinkHelper.m_dwCookie = cookie;
 				iUnJarXEvents_SinkHelper.m_OnRenameFileDelegate = handler;
 				this.m_aEventSinkHelpers.Add(iUnJarXEvents_SinkHelper);
 			}
@@ -845,9 +845,9 @@ namespace ZTVXSuite
 					this.Init();
 				}
 				IUnJarXEvents_SinkHelper iUnJarXEvents_SinkHelper = new IUnJarXEvents_SinkHelper();
-				int num;
-				this.m_ConnectionPoint.Advise(iUnJarXEvents_SinkHelper, out num);
-				iUnJarXEvents_SinkHelper.m_dwCookie = num;
+				int cookie;
+				this.m_ConnectionPoint.Advise(iUnJarXEvents_SinkHelper, out cookie);
+				iUnJarXEvents_SinkHelper.m_dwCookie = cookie;
 				iUnJarXEvents_SinkHelper.m_OnElapsedTimeDelegate = handler;
 				this.m_aEventSinkHelpers.Add(iUnJarXEvents_SinkHelper);
 			}
@@ -903,9 +903,9 @@ namespace ZTVXSuite
 					this.Init();
 				}
 				IUnJarXEvents_SinkHelper iUnJarXEvents_SinkHelper = new IUnJarXEvents_SinkHelper();
-				int num;
-				this.m_ConnectionPoint.Advise(iUnJarXEvents_SinkHelper, out num);
-				iUnJarXEvents_SinkHelper.m_dwCookie = num;
+				int cookie;
+				this.m_ConnectionPoint.Advise(iUnJarXEvents_SinkHelper, out cookie);
+				iUnJarXEvents_SinkHelper.m_dwCookie = cookie;
 				iUnJarXEvents_SinkHelper.m_OnCorruptZipHeaderDelegate = handler;
 				this.m_aEventSinkHelpers.Add(iUnJarXEvents_SinkHelper);
 			}
@@ -960,9 +960,9 @@ namespace ZTVXSuite
 					this.Init();
 				}
 				IUnJarXEvents_SinkHelper iUnJarXEvents_SinkHelper = new IUnJarXEvents_SinkHelper();
-				int num;
-				this.m_ConnectionPoint.Advise(iUnJarXEvents_SinkHelper, out num);
-				iUnJarXEvents_SinkHelper.m_dwCookie = num;
+				int cookie;
+				this.m_ConnectionPoint.Advise(iUnJarXEvents_SinkHelper, out cookie);
+				iUnJarXEvents_SinkHelper.m_dwCookie = cookie;
 				iUnJarXEvents_SinkHelper.m_OnExcludeFileDelegate = handler;
 				this.m_aEventSinkHelpers.Add(iUnJarXEvents_SinkHelper);
 			}

@@ -905,11 +905,11 @@ namespace ZTVXSuite
                     int count = this.m_aEventSinkHelpers.Count;
                     for (int i = 0; i < count; i++)
                     {
-                        IZipXEvents_SinkHelper handler2 = (IZipXEvents_SinkHelper) this.m_aEventSinkHelpers[i];
-                        if ((handler2.m_OnDiskSpanFileExistsDelegate != null) && handler2.m_OnDiskSpanFileExistsDelegate.Equals(handler))
+                        IZipXEvents_SinkHelper helper = (IZipXEvents_SinkHelper) this.m_aEventSinkHelpers[i];
+                        if ((helper.m_OnDiskSpanFileExistsDelegate != null) && helper.m_OnDiskSpanFileExistsDelegate.Equals(handler))
                         {
                             this.m_aEventSinkHelpers.RemoveAt(i);
-                            this.m_ConnectionPoint.Unadvise(handler2.m_dwCookie);
+                            this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (count <= 1)
                             {
                                 Marshal.ReleaseComObject(this.m_ConnectionPoint);
@@ -941,11 +941,11 @@ namespace ZTVXSuite
                     int count = this.m_aEventSinkHelpers.Count;
                     for (int i = 0; i < count; i++)
                     {
-                        IZipXEvents_SinkHelper handler2 = (IZipXEvents_SinkHelper) this.m_aEventSinkHelpers[i];
-                        if ((handler2.m_OnDiskWriteProtectErrDelegate != null) && handler2.m_OnDiskWriteProtectErrDelegate.Equals(handler))
+                        IZipXEvents_SinkHelper helper = (IZipXEvents_SinkHelper) this.m_aEventSinkHelpers[i];
+                        if ((helper.m_OnDiskWriteProtectErrDelegate != null) && helper.m_OnDiskWriteProtectErrDelegate.Equals(handler))
                         {
                             this.m_aEventSinkHelpers.RemoveAt(i);
-                            this.m_ConnectionPoint.Unadvise(handler2.m_dwCookie);
+                            this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (count <= 1)
                             {
                                 Marshal.ReleaseComObject(this.m_ConnectionPoint);
@@ -1013,11 +1013,11 @@ namespace ZTVXSuite
                     int count = this.m_aEventSinkHelpers.Count;
                     for (int i = 0; i < count; i++)
                     {
-                        IZipXEvents_SinkHelper handler2 = (IZipXEvents_SinkHelper) this.m_aEventSinkHelpers[i];
-                        if ((handler2.m_OnEndDelegate != null) && handler2.m_OnEndDelegate.Equals(handler))
+                        IZipXEvents_SinkHelper helper = (IZipXEvents_SinkHelper) this.m_aEventSinkHelpers[i];
+                        if ((helper.m_OnEndDelegate != null) && helper.m_OnEndDelegate.Equals(handler))
                         {
                             this.m_aEventSinkHelpers.RemoveAt(i);
-                            this.m_ConnectionPoint.Unadvise(handler2.m_dwCookie);
+                            this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (count <= 1)
                             {
                                 Marshal.ReleaseComObject(this.m_ConnectionPoint);
@@ -1085,11 +1085,11 @@ namespace ZTVXSuite
                     int count = this.m_aEventSinkHelpers.Count;
                     for (int i = 0; i < count; i++)
                     {
-                        IZipXEvents_SinkHelper handler2 = (IZipXEvents_SinkHelper) this.m_aEventSinkHelpers[i];
-                        if ((handler2.m_OnExcludeFileDelegate != null) && handler2.m_OnExcludeFileDelegate.Equals(handler))
+                        IZipXEvents_SinkHelper helper = (IZipXEvents_SinkHelper) this.m_aEventSinkHelpers[i];
+                        if ((helper.m_OnExcludeFileDelegate != null) && helper.m_OnExcludeFileDelegate.Equals(handler))
                         {
                             this.m_aEventSinkHelpers.RemoveAt(i);
-                            this.m_ConnectionPoint.Unadvise(handler2.m_dwCookie);
+                            this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (count <= 1)
                             {
                                 Marshal.ReleaseComObject(this.m_ConnectionPoint);
@@ -1193,11 +1193,11 @@ namespace ZTVXSuite
                     int count = this.m_aEventSinkHelpers.Count;
                     for (int i = 0; i < count; i++)
                     {
-                        IZipXEvents_SinkHelper handler2 = (IZipXEvents_SinkHelper) this.m_aEventSinkHelpers[i];
-                        if ((handler2.m_OnNonWriteableArchiveDelegate != null) && handler2.m_OnNonWriteableArchiveDelegate.Equals(handler))
+                        IZipXEvents_SinkHelper helper = (IZipXEvents_SinkHelper) this.m_aEventSinkHelpers[i];
+                        if ((helper.m_OnNonWriteableArchiveDelegate != null) && helper.m_OnNonWriteableArchiveDelegate.Equals(handler))
                         {
                             this.m_aEventSinkHelpers.RemoveAt(i);
-                            this.m_ConnectionPoint.Unadvise(handler2.m_dwCookie);
+                            this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (count <= 1)
                             {
                                 Marshal.ReleaseComObject(this.m_ConnectionPoint);
@@ -1229,11 +1229,11 @@ namespace ZTVXSuite
                     int count = this.m_aEventSinkHelpers.Count;
                     for (int i = 0; i < count; i++)
                     {
-                        IZipXEvents_SinkHelper handler2 = (IZipXEvents_SinkHelper) this.m_aEventSinkHelpers[i];
-                        if ((handler2.m_OnProgressDelegate != null) && handler2.m_OnProgressDelegate.Equals(handler))
+                        IZipXEvents_SinkHelper helper = (IZipXEvents_SinkHelper) this.m_aEventSinkHelpers[i];
+                        if ((helper.m_OnProgressDelegate != null) && helper.m_OnProgressDelegate.Equals(handler))
                         {
                             this.m_aEventSinkHelpers.RemoveAt(i);
-                            this.m_ConnectionPoint.Unadvise(handler2.m_dwCookie);
+                            this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (count <= 1)
                             {
                                 Marshal.ReleaseComObject(this.m_ConnectionPoint);
