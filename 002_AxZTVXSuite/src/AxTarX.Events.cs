@@ -1,4 +1,4 @@
-namespace AxAlmeFen {
+namespace AxZTVXSuite {
     
     
     /// <summary>
