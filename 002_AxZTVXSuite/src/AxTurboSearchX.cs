@@ -9,7 +9,7 @@ using ZTVXSuite;
 
 namespace AxZTVXSuite
 {
-#if DUPLICATE_MULTICASTER // a copy of AxTurboSearchXEventMulticaster (AxTurboSearchX.2.cs) that does not implement ITurboSearchXEvents
+#if DUPLICATE_MULTICASTER // a copy of AxTurboSearchXEventMulticaster that does not implement ITurboSearchXEvents
     // --------------------------------------------------------------------
     /// <summary>
     /// Encapsulates eventing in a separate object, to hide those implementation
