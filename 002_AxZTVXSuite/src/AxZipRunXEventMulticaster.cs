@@ -1,135 +1,131 @@
 namespace AxZTVXSuite
 {
     using System;
-    using System.Runtime.InteropServices;
-    using System.Runtime.InteropServices.ComTypes;
     using System.Windows.Forms;
+    using System.Runtime.InteropServices;
     using ZTVXSuite;
 
     /// <summary>
-    /// ClassInterface None means COM sees only the IZipRunXEvents methods this class implements.
+    /// Event data for OnRemoveTempfile, carrying only the file name.
+    /// </summary>
+    public class IZipRunXEvents_OnRemoveTempfileEvent
+    {
+        public string fileName;
+        public IZipRunXEvents_OnRemoveTempfileEvent(string fileName)
+        {
+            this.fileName = fileName;
+        }
+    }
+
+    /// <summary>
+    /// With no class interface generated, COM reaches this class only through IZipRunXEvents.
     /// </summary>
     [ClassInterface(ClassInterfaceType.None)]
     public class AxZipRunXEventMulticaster : IZipRunXEvents
     {
-        private AxZipRunX parent;
 
         /// <summary>
-        /// The parent is both the target of every Raise call and the sender the handlers receive.
+        /// Every event is raised on this wrapper, with the wrapper as sender rather than the
+        /// multicaster.
         /// </summary>
+        private AxZipRunX parent;
+
         public AxZipRunXEventMulticaster(AxZipRunX parent)
         {
             this.parent = parent;
         }
 
-        public void OnActivate()
+        public virtual void OnExtractActivate()
         {
-            this.parent.RaiseOnOnActivate(this.parent, new EventArgs());
+            System.EventArgs e = new System.EventArgs();
+            parent.RaiseOnOnExtractActivate(parent, e);
         }
 
-        public void OnDeactivate()
+        public virtual void OnExtractDeactivate()
         {
-            this.parent.RaiseOnOnDeactivate(this.parent, new EventArgs());
+            System.EventArgs e = new System.EventArgs();
+            parent.RaiseOnOnExtractDeactivate(parent, e);
         }
 
-        /// <summary>
-        /// Each ref event follows the same three steps. It copies the arguments into an args
-        /// object, runs the handlers, then copies the fields back into the ref parameters. A
-        /// handler's change reaches the control only through that copy-back.
-        /// </summary>
-        public void OnElapsedTime(ref float elapsedTime)
+        public virtual void OnExtractBegin(string fileName, int count, ref bool extract)
         {
-            IZipRunXEvents_OnElapsedTimeEvent e = new IZipRunXEvents_OnElapsedTimeEvent(elapsedTime);
-            this.parent.RaiseOnOnElapsedTime(this.parent, e);
-            // If more than one handler is attached, each sees the previous one's edits, and the
-            // last value written is the one returned.
-            elapsedTime = e.elapsedTime;
-        }
-
-        public void OnError(string fileName, string extendedMsg, string volumeID, ref int eCode)
-        {
-            IZipRunXEvents_OnErrorEvent e = new IZipRunXEvents_OnErrorEvent(fileName, extendedMsg, volumeID, eCode);
-            this.parent.RaiseOnOnError(this.parent, e);
-            // A handler can replace the error code before the control acts on it.
-            eCode = e.eCode;
-        }
-
-        public void OnExtractActivate()
-        {
-            this.parent.RaiseOnOnExtractActivate(this.parent, new EventArgs());
-        }
-
-        public void OnExtractBegin(string fileName, ref int count, ref bool extract)
-        {
-            // The fileName passed in is copied into the args but never sent back. Only count and
-            // extract go back to the control.
             IZipRunXEvents_OnExtractBeginEvent e = new IZipRunXEvents_OnExtractBeginEvent(fileName, count, extract);
-            this.parent.RaiseOnOnExtractBegin(this.parent, e);
-            count = e.count;
+            parent.RaiseOnOnExtractBegin(parent, e);
+            // Read back only after the raise returns, so the control gets whatever choice the host
+            // handlers set on e; the ref parameter carries it back.
             extract = e.extract;
         }
 
-        public void OnExtractDeactivate()
-        {
-            this.parent.RaiseOnOnExtractDeactivate(this.parent, new EventArgs());
-        }
-
-        public void OnExtractEnd(string fileName, ref bool cRC_PASS)
+        public virtual void OnExtractEnd(string fileName, bool cRC_PASS)
         {
             IZipRunXEvents_OnExtractEndEvent e = new IZipRunXEvents_OnExtractEndEvent(fileName, cRC_PASS);
-            this.parent.RaiseOnOnExtractEnd(this.parent, e);
-            cRC_PASS = e.cRC_PASS;
+            parent.RaiseOnOnExtractEnd(parent, e);
         }
 
-        /// <summary>
-        /// Handlers choose the new name and the overwrite mode for a file that already exists. Both
-        /// fields go back to the control.
-        /// </summary>
-        public void OnExtractFileExists(string fileName, ref string newFileName, ref ztvOverwriteMode overwriteMode)
+        public virtual void OnExtractFileExists(string fileName, ref string newFileName, ref ztvOverwriteMode overwriteMode)
         {
             IZipRunXEvents_OnExtractFileExistsEvent e = new IZipRunXEvents_OnExtractFileExistsEvent(fileName, newFileName, overwriteMode);
-            this.parent.RaiseOnOnExtractFileExists(this.parent, e);
+            parent.RaiseOnOnExtractFileExists(parent, e);
+            // Both ref values are copied back, so a handler can rename the target file or change
+            // the overwrite mode.
             newFileName = e.newFileName;
             overwriteMode = e.overwriteMode;
         }
 
-        public void OnExtractProgress(ref short progressByFile, ref short progressByArchive)
+        public virtual void OnNextVolume(ref string volumeName, int volumeID, bool fExists, ref bool cancel)
         {
-            IZipRunXEvents_OnExtractProgressEvent e = new IZipRunXEvents_OnExtractProgressEvent(progressByFile, progressByArchive);
-            this.parent.RaiseOnOnExtractProgress(this.parent, e);
-            progressByFile = e.progressByFile;
-            progressByArchive = e.progressByArchive;
+            IZipRunXEvents_OnNextVolumeEvent e = new IZipRunXEvents_OnNextVolumeEvent(volumeName, volumeID, fExists, cancel);
+            parent.RaiseOnOnNextVolume(parent, e);
+            // Only volumeName and cancel go back to the control; volumeID and fExists are input
+            // only.
+            volumeName = e.volumeName;
+            cancel = e.cancel;
         }
 
-        /// <summary>
-        /// Both the password and tryAgain come back from the handler. The control reads them after
-        /// each prompt.
-        /// </summary>
-        public void OnGetPassword(string fileName, ref string password, ref bool tryAgain)
+        public virtual void OnGetPassword(string fileName, ref string password, ref bool tryAgain)
         {
             IZipRunXEvents_OnGetPasswordEvent e = new IZipRunXEvents_OnGetPasswordEvent(fileName, password, tryAgain);
-            this.parent.RaiseOnOnGetPassword(this.parent, e);
+            parent.RaiseOnOnGetPassword(parent, e);
+            // The host's password and retry choice reach the control only through these two
+            // assignments.
             password = e.password;
             tryAgain = e.tryAgain;
         }
 
-        /// <summary>
-        /// Only cancel is a ref parameter. The volume name, id and the exists flag are input only.
-        /// </summary>
-        public void OnNextVolume(string volumeName, int volumeID, bool fExists, ref bool cancel)
+        public virtual void OnActivate()
         {
-            IZipRunXEvents_OnNextVolumeEvent e = new IZipRunXEvents_OnNextVolumeEvent(volumeName, volumeID, fExists, cancel);
-            this.parent.RaiseOnOnNextVolume(this.parent, e);
-            cancel = e.cancel;
+            System.EventArgs e = new System.EventArgs();
+            parent.RaiseOnOnActivate(parent, e);
         }
 
-        /// <summary>
-        /// Both arguments are passed by value, so nothing the handler changes gets back to the
-        /// control.
-        /// </summary>
-        public void OnRemoveTempfile(string tempFile, bool success)
+        public virtual void OnDeactivate()
         {
-            this.parent.RaiseOnOnRemoveTempfile(this.parent, new IZipRunXEvents_OnRemoveTempfileEvent(tempFile, success));
+            System.EventArgs e = new System.EventArgs();
+            parent.RaiseOnOnDeactivate(parent, e);
+        }
+
+        public virtual void OnError(string fileName, string extendedMsg, string volumeID, int eCode)
+        {
+            IZipRunXEvents_OnErrorEvent e = new IZipRunXEvents_OnErrorEvent(fileName, extendedMsg, volumeID, eCode);
+            parent.RaiseOnOnError(parent, e);
+        }
+
+        public virtual void OnExtractProgress(short progressByFile, short progressByArchive)
+        {
+            IZipRunXEvents_OnExtractProgressEvent e = new IZipRunXEvents_OnExtractProgressEvent(progressByFile, progressByArchive);
+            parent.RaiseOnOnExtractProgress(parent, e);
+        }
+
+        public virtual void OnRemoveTempfile(string fileName)
+        {
+            IZipRunXEvents_OnRemoveTempfileEvent e = new IZipRunXEvents_OnRemoveTempfileEvent(fileName);
+            parent.RaiseOnOnRemoveTempfile(parent, e);
+        }
+
+        public virtual void OnElapsedTime(float elapsedTime)
+        {
+            IZipRunXEvents_OnElapsedTimeEvent e = new IZipRunXEvents_OnElapsedTimeEvent(elapsedTime);
+            parent.RaiseOnOnElapsedTime(parent, e);
         }
     }
 }
