@@ -203,9 +203,9 @@ namespace AxZTVXSuite
         private ZTVXSuite.IMakeSFXX ocx;
         private AxMakeSFXXEventMulticaster eventMulticaster;
         private AxHost.ConnectionPointCookie cookie;
-        private IMakeSFXXEvents_OnErrorEventHandler dx;
-        private IMakeSFXXEvents_OnFileExistsEventHandler dy;
-        private IMakeSFXXEvents_OnElapsedTimeEventHandler dz;
+        private IMakeSFXXEvents_OnErrorEventHandler onErrorHandler;
+        private IMakeSFXXEvents_OnFileExistsEventHandler onFileExistsHandler;
+        private IMakeSFXXEvents_OnElapsedTimeEventHandler onElapsedTimeHandler;
 
         /// <summary>
         /// The class id passed here must match the ClsidAttribute on the class. AxHost uses it to
@@ -388,12 +388,12 @@ namespace AxZTVXSuite
             [MethodImpl(MethodImplOptions.Synchronized)]
             add
             {
-                this.dx = (IMakeSFXXEvents_OnErrorEventHandler) System.Delegate.Combine(this.dx, value);
+                this.onErrorHandler = (IMakeSFXXEvents_OnErrorEventHandler) System.Delegate.Combine(this.onErrorHandler, value);
             }
             [MethodImpl(MethodImplOptions.Synchronized)]
             remove
             {
-                this.dx = (IMakeSFXXEvents_OnErrorEventHandler) System.Delegate.Remove(this.dx, value);
+                this.onErrorHandler = (IMakeSFXXEvents_OnErrorEventHandler) System.Delegate.Remove(this.onErrorHandler, value);
             }
         }
 
@@ -402,12 +402,12 @@ namespace AxZTVXSuite
             [MethodImpl(MethodImplOptions.Synchronized)]
             add
             {
-                this.dy = (IMakeSFXXEvents_OnFileExistsEventHandler) System.Delegate.Combine(this.dy, value);
+                this.onFileExistsHandler = (IMakeSFXXEvents_OnFileExistsEventHandler) System.Delegate.Combine(this.onFileExistsHandler, value);
             }
             [MethodImpl(MethodImplOptions.Synchronized)]
             remove
             {
-                this.dy = (IMakeSFXXEvents_OnFileExistsEventHandler) System.Delegate.Remove(this.dy, value);
+                this.onFileExistsHandler = (IMakeSFXXEvents_OnFileExistsEventHandler) System.Delegate.Remove(this.onFileExistsHandler, value);
             }
         }
 
@@ -416,12 +416,12 @@ namespace AxZTVXSuite
             [MethodImpl(MethodImplOptions.Synchronized)]
             add
             {
-                this.dz = (IMakeSFXXEvents_OnElapsedTimeEventHandler) System.Delegate.Combine(this.dz, value);
+                this.onElapsedTimeHandler = (IMakeSFXXEvents_OnElapsedTimeEventHandler) System.Delegate.Combine(this.onElapsedTimeHandler, value);
             }
             [MethodImpl(MethodImplOptions.Synchronized)]
             remove
             {
-                this.dz = (IMakeSFXXEvents_OnElapsedTimeEventHandler) System.Delegate.Remove(this.dz, value);
+                this.onElapsedTimeHandler = (IMakeSFXXEvents_OnElapsedTimeEventHandler) System.Delegate.Remove(this.onElapsedTimeHandler, value);
             }
         }
 
@@ -527,9 +527,9 @@ namespace AxZTVXSuite
         /// </summary>
         internal void RaiseOnOnError(object sender, IMakeSFXXEvents_OnErrorEvent e)
         {
-            if (this.dx != null)
+            if (this.onErrorHandler != null)
             {
-                this.dx(sender, e);
+                this.onErrorHandler(sender, e);
             }
         }
 
@@ -539,9 +539,9 @@ namespace AxZTVXSuite
         /// </summary>
         internal void RaiseOnOnFileExists(object sender, IMakeSFXXEvents_OnFileExistsEvent e)
         {
-            if (this.dy != null)
+            if (this.onFileExistsHandler != null)
             {
-                this.dy(sender, e);
+                this.onFileExistsHandler(sender, e);
             }
         }
 
@@ -551,9 +551,9 @@ namespace AxZTVXSuite
         /// </summary>
         internal void RaiseOnOnElapsedTime(object sender, IMakeSFXXEvents_OnElapsedTimeEvent e)
         {
-            if (this.dz != null)
+            if (this.onElapsedTimeHandler != null)
             {
-                this.dz(sender, e);
+                this.onElapsedTimeHandler(sender, e);
             }
         }
     }
