@@ -155,7 +155,7 @@ namespace AxZTVXSuite
                 {
                     throw new AxHost.InvalidActiveXStateException("Passwords", AxHost.ActiveXInvokeKind.PropertyGet);
                 }
-                return ((StdVCL.IStrings)(this.ocx.Passwords));
+                return this.ocx.Passwords;
             }
             set
             {
@@ -165,7 +165,7 @@ namespace AxZTVXSuite
                 }
                 // Hands over the caller's string list object. How the control treats it after that
                 // is up to the control.
-                this.ocx.Passwords = ((StdVCL.IStrings)(value));
+                this.ocx.Passwords = value;
             }
         }
     
@@ -611,7 +611,7 @@ namespace AxZTVXSuite
                 {
                     throw new AxHost.InvalidActiveXStateException("FileSpec", AxHost.ActiveXInvokeKind.PropertyGet);
                 }
-                return ((StdVCL.IStrings)(this.ocx.FileSpec));
+                return this.ocx.FileSpec;
             }
             set
             {
@@ -619,7 +619,7 @@ namespace AxZTVXSuite
                 {
                     throw new AxHost.InvalidActiveXStateException("FileSpec", AxHost.ActiveXInvokeKind.PropertySet);
                 }
-                this.ocx.FileSpec = ((StdVCL.IStrings)(value));
+                this.ocx.FileSpec = value;
             }
         }
     
@@ -715,7 +715,7 @@ namespace AxZTVXSuite
                 {
                     throw new AxHost.InvalidActiveXStateException("ArchiveExt", AxHost.ActiveXInvokeKind.PropertyGet);
                 }
-                return ((StdVCL.IStrings)(this.ocx.ArchiveExt));
+                return this.ocx.ArchiveExt;
             }
             set
             {
@@ -723,7 +723,7 @@ namespace AxZTVXSuite
                 {
                     throw new AxHost.InvalidActiveXStateException("ArchiveExt", AxHost.ActiveXInvokeKind.PropertySet);
                 }
-                this.ocx.ArchiveExt = ((StdVCL.IStrings)(value));
+                this.ocx.ArchiveExt = value;
             }
         }
     

@@ -410,7 +410,7 @@ namespace AxZTVXSuite
                 // The cookie connects eventMulticaster to the control's IUUEncodeXEvents
                 // connection point. Events reach the Raise methods below only while this
                 // connection exists.
-                cookie = new ConnectionPointCookie((object)ocx, (object)eventMulticaster, typeof(IUUEncodeXEvents));
+                cookie = new ConnectionPointCookie(ocx, eventMulticaster, typeof(IUUEncodeXEvents));
             }
             catch (Exception)
             {

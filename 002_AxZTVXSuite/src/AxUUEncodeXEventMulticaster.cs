@@ -20,52 +20,52 @@ namespace AxZTVXSuite {
         }
         
         public virtual void OnBegin(string fileName, int count, ref bool extract) {
-            IUUEncodeXEvents_OnBeginEvent e = ((IUUEncodeXEvents_OnBeginEvent)(new IUUEncodeXEvents_OnBeginEvent(fileName, count, extract)));
+            IUUEncodeXEvents_OnBeginEvent e = new IUUEncodeXEvents_OnBeginEvent(fileName, count, extract);
             this.parent.RaiseOnOnBegin(parent, e);
             // Read e.extract only after the raise, so any change a handler made reaches the
             // control through the ref parameter. Reading it before the raise would return the
             // value from before the handlers ran.
-            extract = ((bool)(e.extract));
+            extract = e.extract;
         }
         
         public virtual void OnDeleteFile(string fileName, int count, int maxCount) {
-            IUUEncodeXEvents_OnDeleteFileEvent e = ((IUUEncodeXEvents_OnDeleteFileEvent)(new IUUEncodeXEvents_OnDeleteFileEvent(fileName, count, maxCount)));
+            IUUEncodeXEvents_OnDeleteFileEvent e = new IUUEncodeXEvents_OnDeleteFileEvent(fileName, count, maxCount);
             this.parent.RaiseOnOnDeleteFile(parent, e);
         }
         
         public virtual void OnEnd(string fileName, bool cRC_PASS) {
-            IUUEncodeXEvents_OnEndEvent e = ((IUUEncodeXEvents_OnEndEvent)(new IUUEncodeXEvents_OnEndEvent(fileName, cRC_PASS)));
+            IUUEncodeXEvents_OnEndEvent e = new IUUEncodeXEvents_OnEndEvent(fileName, cRC_PASS);
             this.parent.RaiseOnOnEnd(parent, e);
         }
         
         public virtual void OnError(string fileName, string extendedMsg, string volumeID, int eCode) {
-            IUUEncodeXEvents_OnErrorEvent e = ((IUUEncodeXEvents_OnErrorEvent)(new IUUEncodeXEvents_OnErrorEvent(fileName, extendedMsg, volumeID, eCode)));
+            IUUEncodeXEvents_OnErrorEvent e = new IUUEncodeXEvents_OnErrorEvent(fileName, extendedMsg, volumeID, eCode);
             this.parent.RaiseOnOnError(parent, e);
         }
         
         public virtual void OnFileExists(string fileName, System.DateTime fileDate, ref ZTVXSuite.ztvOverwriteMode overwriteMode) {
-            IUUEncodeXEvents_OnFileExistsEvent e = ((IUUEncodeXEvents_OnFileExistsEvent)(new IUUEncodeXEvents_OnFileExistsEvent(fileName, fileDate, overwriteMode)));
+            IUUEncodeXEvents_OnFileExistsEvent e = new IUUEncodeXEvents_OnFileExistsEvent(fileName, fileDate, overwriteMode);
             this.parent.RaiseOnOnFileExists(parent, e);
             // Copied back after the handlers run, so the overwrite mode a handler picked is what
             // the control applies to the existing file.
-            overwriteMode = ((ZTVXSuite.ztvOverwriteMode)(e.overwriteMode));
+            overwriteMode = e.overwriteMode;
         }
         
         public virtual void OnRecurseDir(string directory) {
-            IUUEncodeXEvents_OnRecurseDirEvent e = ((IUUEncodeXEvents_OnRecurseDirEvent)(new IUUEncodeXEvents_OnRecurseDirEvent(directory)));
+            IUUEncodeXEvents_OnRecurseDirEvent e = new IUUEncodeXEvents_OnRecurseDirEvent(directory);
             this.parent.RaiseOnOnRecurseDir(parent, e);
         }
         
         public virtual void OnNonWriteableArchive(string archiveFile, ref bool writeToFile) {
-            IUUEncodeXEvents_OnNonWriteableArchiveEvent e = ((IUUEncodeXEvents_OnNonWriteableArchiveEvent)(new IUUEncodeXEvents_OnNonWriteableArchiveEvent(archiveFile, writeToFile)));
+            IUUEncodeXEvents_OnNonWriteableArchiveEvent e = new IUUEncodeXEvents_OnNonWriteableArchiveEvent(archiveFile, writeToFile);
             this.parent.RaiseOnOnNonWriteableArchive(parent, e);
             // Copied back after the raise, so the host decides whether the control still writes
             // when the archive is not writeable.
-            writeToFile = ((bool)(e.writeToFile));
+            writeToFile = e.writeToFile;
         }
         
         public virtual void OnProgress(short progressByFile, short progressByArchive) {
-            IUUEncodeXEvents_OnProgressEvent e = ((IUUEncodeXEvents_OnProgressEvent)(new IUUEncodeXEvents_OnProgressEvent(progressByFile, progressByArchive)));
+            IUUEncodeXEvents_OnProgressEvent e = new IUUEncodeXEvents_OnProgressEvent(progressByFile, progressByArchive);
             this.parent.RaiseOnOnProgress(parent, e);
         }
         
@@ -81,12 +81,12 @@ namespace AxZTVXSuite {
         }
         
         public virtual void OnElapsedTime(float elapsedTime) {
-            IUUEncodeXEvents_OnElapsedTimeEvent e = ((IUUEncodeXEvents_OnElapsedTimeEvent)(new IUUEncodeXEvents_OnElapsedTimeEvent(elapsedTime)));
+            IUUEncodeXEvents_OnElapsedTimeEvent e = new IUUEncodeXEvents_OnElapsedTimeEvent(elapsedTime);
             this.parent.RaiseOnOnElapsedTime(parent, e);
         }
         
         public virtual void OnFileScanStatus(string fileName, int filesCount, string filesSize) {
-            IUUEncodeXEvents_OnFileScanStatusEvent e = ((IUUEncodeXEvents_OnFileScanStatusEvent)(new IUUEncodeXEvents_OnFileScanStatusEvent(fileName, filesCount, filesSize)));
+            IUUEncodeXEvents_OnFileScanStatusEvent e = new IUUEncodeXEvents_OnFileScanStatusEvent(fileName, filesCount, filesSize);
             this.parent.RaiseOnOnFileScanStatus(parent, e);
         }
     }
