@@ -1018,8 +1018,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("ArcTypeName", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string _retVal = this.ocx.ArcTypeName();
-            return _retVal;
+            return this.ocx.ArcTypeName();
         }
     
         /// <summary>
@@ -1031,8 +1030,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("FileAttrToString", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string _retVal = this.ocx.FileAttrToString(attr, padChar);
-            return _retVal;
+            return this.ocx.FileAttrToString(attr, padChar);
         }
     
         public virtual string GetFileType(string fileName)
@@ -1041,8 +1039,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("GetFileType", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string _retVal = this.ocx.GetFileType(fileName);
-            return _retVal;
+            return this.ocx.GetFileType(fileName);
         }
     
         public virtual void SetAttributeState(ZTVXSuite.ztvFileAttr attr, bool value)
@@ -1078,8 +1075,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("GetAttributeState", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool _retVal = this.ocx.GetAttributeState(attr);
-            return _retVal;
+            return this.ocx.GetAttributeState(attr);
         }
     
         public virtual bool GetAttributeExState(ZTVXSuite.ztvFileAttr attr)
@@ -1088,8 +1084,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("GetAttributeExState", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool _retVal = this.ocx.GetAttributeExState(attr);
-            return _retVal;
+            return this.ocx.GetAttributeExState(attr);
         }
     
         /// <summary>
@@ -1101,8 +1096,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("GetZtvStr", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string _retVal = this.ocx.GetZtvStr(code);
-            return _retVal;
+            return this.ocx.GetZtvStr(code);
         }
     
         /// <summary>
@@ -1115,8 +1109,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("CalcRatio", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            short _retVal = this.ocx.CalcRatio(pkd, unPkd);
-            return _retVal;
+            return this.ocx.CalcRatio(pkd, unPkd);
         }
     
         /// <summary>

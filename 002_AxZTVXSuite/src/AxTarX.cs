@@ -1137,8 +1137,7 @@ namespace AxZTVXSuite
             {
                 throw new InvalidActiveXStateException("Count", ActiveXInvokeKind.MethodInvoke);
             }
-            int num = this.ocx.Count();
-            return num;
+            return this.ocx.Count();
         }
 
         public virtual bool GetAttributeState(ZTVXSuite.ztvFileAttr attr)
@@ -1147,8 +1146,7 @@ namespace AxZTVXSuite
             {
                 throw new InvalidActiveXStateException("GetAttributeState", ActiveXInvokeKind.MethodInvoke);
             }
-            bool flag = this.ocx.GetAttributeState(attr);
-            return flag;
+            return this.ocx.GetAttributeState(attr);
         }
 
         public virtual bool GetAttributeExState(ZTVXSuite.ztvFileAttr attr)
@@ -1157,8 +1155,7 @@ namespace AxZTVXSuite
             {
                 throw new InvalidActiveXStateException("GetAttributeExState", ActiveXInvokeKind.MethodInvoke);
             }
-            bool flag = this.ocx.GetAttributeExState(attr);
-            return flag;
+            return this.ocx.GetAttributeExState(attr);
         }
 
         public virtual bool GetCompressMethodState(ZTVXSuite.ztvCompressMethod cM)
@@ -1167,8 +1164,7 @@ namespace AxZTVXSuite
             {
                 throw new InvalidActiveXStateException("GetCompressMethodState", ActiveXInvokeKind.MethodInvoke);
             }
-            bool flag = this.ocx.GetCompressMethodState(cM);
-            return flag;
+            return this.ocx.GetCompressMethodState(cM);
         }
 
         public virtual string GetZtvStr(int code)
@@ -1177,8 +1173,7 @@ namespace AxZTVXSuite
             {
                 throw new InvalidActiveXStateException("GetZtvStr", ActiveXInvokeKind.MethodInvoke);
             }
-            string str = this.ocx.GetZtvStr(code);
-            return str;
+            return this.ocx.GetZtvStr(code);
         }
 
         /// <summary>
@@ -1190,8 +1185,7 @@ namespace AxZTVXSuite
             {
                 throw new InvalidActiveXStateException("CalcRatio", ActiveXInvokeKind.MethodInvoke);
             }
-            short num = this.ocx.CalcRatio(pkd, unPkd);
-            return num;
+            return this.ocx.CalcRatio(pkd, unPkd);
         }
 
         /// <summary>
@@ -1204,8 +1198,7 @@ namespace AxZTVXSuite
             {
                 throw new InvalidActiveXStateException("Compress", ActiveXInvokeKind.MethodInvoke);
             }
-            int num = this.ocx.Compress();
-            return num;
+            return this.ocx.Compress();
         }
 
         public virtual bool IsPasswordSupported(ZTVXSuite.ztvArcType arcType)
@@ -1214,8 +1207,7 @@ namespace AxZTVXSuite
             {
                 throw new InvalidActiveXStateException("IsPasswordSupported", ActiveXInvokeKind.MethodInvoke);
             }
-            bool flag = this.ocx.IsPasswordSupported(arcType);
-            return flag;
+            return this.ocx.IsPasswordSupported(arcType);
         }
 
         public virtual string ArcTypeName()
@@ -1224,8 +1216,7 @@ namespace AxZTVXSuite
             {
                 throw new InvalidActiveXStateException("ArcTypeName", ActiveXInvokeKind.MethodInvoke);
             }
-            string str = this.ocx.ArcTypeName();
-            return str;
+            return this.ocx.ArcTypeName();
         }
 
         /// <summary>
@@ -1237,8 +1228,7 @@ namespace AxZTVXSuite
             {
                 throw new InvalidActiveXStateException("FileAttrToString", ActiveXInvokeKind.MethodInvoke);
             }
-            string str = this.ocx.FileAttrToString(attr, padChar);
-            return str;
+            return this.ocx.FileAttrToString(attr, padChar);
         }
 
         public virtual string GetFileType(string fileName)
@@ -1247,8 +1237,7 @@ namespace AxZTVXSuite
             {
                 throw new InvalidActiveXStateException("GetFileType", ActiveXInvokeKind.MethodInvoke);
             }
-            string str = this.ocx.GetFileType(fileName);
-            return str;
+            return this.ocx.GetFileType(fileName);
         }
 
         /// <summary>

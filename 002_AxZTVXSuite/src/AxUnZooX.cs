@@ -625,8 +625,7 @@ namespace AxZTVXSuite
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("Extract", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int ersSink = this.ocx.Extract();
-            return ersSink;
+            return this.ocx.Extract();
         }
         
         public virtual string ArcTypeName()
@@ -635,8 +634,7 @@ namespace AxZTVXSuite
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("ArcTypeName", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string ersSink = this.ocx.ArcTypeName();
-            return ersSink;
+            return this.ocx.ArcTypeName();
         }
         
         /// <summary>
@@ -648,8 +646,7 @@ namespace AxZTVXSuite
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetFileType", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string ersSink = this.ocx.GetFileType(fileName);
-            return ersSink;
+            return this.ocx.GetFileType(fileName);
         }
         
         public virtual void AboutBox()
@@ -667,8 +664,7 @@ namespace AxZTVXSuite
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("Count", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int ersSink = this.ocx.Count();
-            return ersSink;
+            return this.ocx.Count();
         }
         
         /// <summary>
@@ -680,8 +676,7 @@ namespace AxZTVXSuite
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetZtvStr", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string ersSink = this.ocx.GetZtvStr(code);
-            return ersSink;
+            return this.ocx.GetZtvStr(code);
         }
         
         /// <summary>
@@ -693,8 +688,7 @@ namespace AxZTVXSuite
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("ExtractToString", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string ersSink = this.ocx.ExtractToString();
-            return ersSink;
+            return this.ocx.ExtractToString();
         }
         
         /// <summary>
@@ -707,8 +701,7 @@ namespace AxZTVXSuite
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("ExtractToMem", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            object ersSink = this.ocx.ExtractToMem();
-            return ersSink;
+            return this.ocx.ExtractToMem();
         }
         
         /// <summary>
