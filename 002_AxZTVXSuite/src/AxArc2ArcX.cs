@@ -140,8 +140,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("Count", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Count();
-            return retVal;
+            return this.ocx.Count();
         }
 
         public virtual string GetZtvStr(int code)
@@ -150,8 +149,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("GetZtvStr", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string retVal = this.ocx.GetZtvStr(code);
-            return retVal;
+            return this.ocx.GetZtvStr(code);
         }
 
         public event IArc2ArcXEvents_OnErrorEventHandler OnError;

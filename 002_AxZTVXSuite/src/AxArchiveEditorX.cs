@@ -283,8 +283,7 @@ namespace AxZTVXSuite
 		public virtual bool ArchiveChanged()
 		{
 			if( ocx == null ) throw new AxHost.InvalidActiveXStateException("ArchiveChanged", AxHost.ActiveXInvokeKind.MethodInvoke);
-			bool ret = ocx.ArchiveChanged();
-			return ret;
+			return ocx.ArchiveChanged();
 		}
 		#endregion //method ArchiveChanged
 
@@ -297,8 +296,7 @@ namespace AxZTVXSuite
 		public virtual Int32 BatchRenameFiles(String oldSpec, String newSpec, String path)
 		{
 			if( ocx == null ) throw new AxHost.InvalidActiveXStateException("BatchRenameFiles", AxHost.ActiveXInvokeKind.MethodInvoke);
-			Int32 ret = ocx.BatchRenameFiles(oldSpec, newSpec, path);
-			return ret;
+			return ocx.BatchRenameFiles(oldSpec, newSpec, path);
 		}
 		#endregion //method BatchRenameFiles
 
@@ -307,8 +305,7 @@ namespace AxZTVXSuite
 		public virtual Int32 GetFileCount()
 		{
 			if( ocx == null ) throw new AxHost.InvalidActiveXStateException("GetFileCount", AxHost.ActiveXInvokeKind.MethodInvoke);
-			Int32 ret = ocx.GetFileCount();
-			return ret;
+			return ocx.GetFileCount();
 		}
 		#endregion //method GetFileCount
 
@@ -321,8 +318,7 @@ namespace AxZTVXSuite
 		public virtual bool RestoreRecord(Int32 index)
 		{
 			if( ocx == null ) throw new AxHost.InvalidActiveXStateException("RestoreRecord", AxHost.ActiveXInvokeKind.MethodInvoke);
-			bool ret = ocx.RestoreRecord(index);
-			return ret;
+			return ocx.RestoreRecord(index);
 		}
 		#endregion //method RestoreRecord
 
@@ -361,8 +357,7 @@ namespace AxZTVXSuite
 		public virtual bool IsInitialized()
 		{
 			if( ocx == null ) throw new AxHost.InvalidActiveXStateException("IsInitialized", AxHost.ActiveXInvokeKind.MethodInvoke);
-			bool ret = ocx.IsInitialized();
-			return ret;
+			return ocx.IsInitialized();
 		}
 		#endregion //method IsInitialized
 
@@ -371,8 +366,7 @@ namespace AxZTVXSuite
 		public virtual bool GetAttributeState(ZTVXSuite.ztvFileAttr attr)
 		{
 			if( ocx == null ) throw new AxHost.InvalidActiveXStateException("GetAttributeState", AxHost.ActiveXInvokeKind.MethodInvoke);
-			bool ret = ocx.GetAttributeState(attr);
-			return ret;
+			return ocx.GetAttributeState(attr);
 		}
 		#endregion //method GetAttributeState
 
@@ -385,8 +379,7 @@ namespace AxZTVXSuite
 		public virtual string GetZtvStr(Int32 code)
 		{
 			if( ocx == null ) throw new AxHost.InvalidActiveXStateException("GetZtvStr", AxHost.ActiveXInvokeKind.MethodInvoke);
-			String ret = ocx.GetZtvStr(code);
-			return ret;
+			return ocx.GetZtvStr(code);
 		}
 		#endregion //method GetZtvStr
 
@@ -399,8 +392,7 @@ namespace AxZTVXSuite
 		public virtual Int32 get_FileAttr(Int32 index)
 		{
 			if( ocx == null ) throw new AxHost.InvalidActiveXStateException("get_FileAttr", AxHost.ActiveXInvokeKind.MethodInvoke);
-			Int32 ret = ocx.get_FileAttr(index);
-			return ret;
+			return ocx.get_FileAttr(index);
 		}
 		#endregion //method get_FileAttr
 
@@ -418,8 +410,7 @@ namespace AxZTVXSuite
 		public virtual string get_FileName(Int32 index)
 		{
 			if( ocx == null ) throw new AxHost.InvalidActiveXStateException("get_FileName", AxHost.ActiveXInvokeKind.MethodInvoke);
-			String ret = ocx.get_FileName(index);
-			return ret;
+			return ocx.get_FileName(index);
 		}
 		#endregion //method get_FileName
 
@@ -440,8 +431,7 @@ namespace AxZTVXSuite
 		public virtual DateTime get_FileDateTime(Int32 index)
 		{
 			if( ocx == null ) throw new AxHost.InvalidActiveXStateException("get_FileDateTime", AxHost.ActiveXInvokeKind.MethodInvoke);
-			DateTime ret = ocx.get_FileDateTime(index);
-			return ret;
+			return ocx.get_FileDateTime(index);
 		}
 		#endregion //method get_FileDateTime
 
@@ -459,8 +449,7 @@ namespace AxZTVXSuite
 		public virtual bool RecordChanged(Int32 index)
 		{
 			if( ocx == null ) throw new AxHost.InvalidActiveXStateException("RecordChanged", AxHost.ActiveXInvokeKind.MethodInvoke);
-			bool ret = ocx.RecordChanged(index);
-			return ret;
+			return ocx.RecordChanged(index);
 		}
 		#endregion //method RecordChanged
 

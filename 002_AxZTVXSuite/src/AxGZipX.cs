@@ -320,8 +320,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("Compress", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Compress();
-            return retVal;
+            return this.ocx.Compress();
         }
 
         public virtual void SetAttributeExState(ZTVXSuite.ztvFileAttr attr, bool value)

@@ -435,8 +435,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("CreateSfx", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue = this.ocx.CreateSfx();
-            return returnValue;
+            return this.ocx.CreateSfx();
         }
 
         public virtual string ArcTypeName()
@@ -445,8 +444,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("ArcTypeName", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string returnValue = this.ocx.ArcTypeName();
-            return returnValue;
+            return this.ocx.ArcTypeName();
         }
 
         public virtual void AboutBox()
@@ -468,8 +466,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("GetZtvStr", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string returnValue = this.ocx.GetZtvStr(code);
-            return returnValue;
+            return this.ocx.GetZtvStr(code);
         }
 
         /// <summary>

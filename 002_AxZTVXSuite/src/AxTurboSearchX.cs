@@ -961,8 +961,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("ArcTypeName", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string ret = ocx.ArcTypeName();
-            return ret;
+            return ocx.ArcTypeName();
         }
         public virtual string GetFileType(string fileName)
         {
@@ -970,8 +969,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("GetFileType", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string ret = ocx.GetFileType(fileName);
-            return ret;
+            return ocx.GetFileType(fileName);
         }
         public virtual void AboutBox()
         {
@@ -1003,8 +1001,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("GetAttributeState", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool ret = ocx.GetAttributeState(attr);
-            return ret;
+            return ocx.GetAttributeState(attr);
         }
         public virtual bool GetAttributeExState(ztvFileAttr attr)
         {
@@ -1012,8 +1009,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("GetAttributeExState", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool ret = ocx.GetAttributeExState(attr);
-            return ret;
+            return ocx.GetAttributeExState(attr);
         }
         public virtual bool GetSearchTypeState(ztvSearchTypes searchType)
         {
@@ -1021,8 +1017,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("GetSearchTypeState", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool ret = ocx.GetSearchTypeState(searchType);
-            return ret;
+            return ocx.GetSearchTypeState(searchType);
         }
         /// <summary>
         /// The code is passed to the component unchanged, and its returned string is returned as
@@ -1034,8 +1029,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("GetZtvStr", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string ret = ocx.GetZtvStr(code);
-            return ret;
+            return ocx.GetZtvStr(code);
         }
 
         // --------------------------------------------------

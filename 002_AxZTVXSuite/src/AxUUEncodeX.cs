@@ -340,8 +340,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("Compress", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            Int32 returnValue = ocx.Compress();
-            return returnValue;
+            return ocx.Compress();
         }
 
         public virtual bool IsPasswordSupported(ztvArcType arcType)
@@ -350,8 +349,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("IsPasswordSupported", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue = ocx.IsPasswordSupported(arcType);
-            return returnValue;
+            return ocx.IsPasswordSupported(arcType);
         }
 
         public virtual String ArcTypeName()
@@ -360,8 +358,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("ArcTypeName", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            String returnValue = ocx.ArcTypeName();
-            return returnValue;
+            return ocx.ArcTypeName();
         }
 
         public virtual void AboutBox()
@@ -379,8 +376,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("GetCompressMethodState", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue = ocx.GetCompressMethodState(cM);
-            return returnValue;
+            return ocx.GetCompressMethodState(cM);
         }
 
         /// <summary>
@@ -392,8 +388,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("GetZtvStr", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            String returnValue = ocx.GetZtvStr(code);
-            return returnValue;
+            return ocx.GetZtvStr(code);
         }
 
         /// <summary>

@@ -505,18 +505,14 @@ namespace AxZTVXSuite
         public virtual int Extract()
         {
             if (ocx == null) throw new AxHost.InvalidActiveXStateException("Extract", AxHost.ActiveXInvokeKind.MethodInvoke);
-            int retVal = ocx.Extract();
-
-            return retVal;
+            return ocx.Extract();
 
         }
 
         public virtual string ArcTypeName()
         {
             if (ocx == null) throw new AxHost.InvalidActiveXStateException("ArcTypeName", AxHost.ActiveXInvokeKind.MethodInvoke);
-            string retVal = ocx.ArcTypeName();
-
-            return retVal;
+            return ocx.ArcTypeName();
 
         }
 
@@ -527,9 +523,7 @@ namespace AxZTVXSuite
         public virtual string GetFileType(string fileName)
         {
             if (ocx == null) throw new AxHost.InvalidActiveXStateException("GetFileType", AxHost.ActiveXInvokeKind.MethodInvoke);
-            string retVal = ocx.GetFileType(fileName);
-
-            return retVal;
+            return ocx.GetFileType(fileName);
 
         }
 
@@ -547,9 +541,7 @@ namespace AxZTVXSuite
         public virtual int Count()
         {
             if (ocx == null) throw new AxHost.InvalidActiveXStateException("Count", AxHost.ActiveXInvokeKind.MethodInvoke);
-            int retVal = ocx.Count();
-
-            return retVal;
+            return ocx.Count();
 
         }
 
@@ -559,18 +551,14 @@ namespace AxZTVXSuite
         public virtual string GetZtvStr(int code)
         {
             if (ocx == null) throw new AxHost.InvalidActiveXStateException("GetZtvStr", AxHost.ActiveXInvokeKind.MethodInvoke);
-            string retVal = ocx.GetZtvStr(code);
-
-            return retVal;
+            return ocx.GetZtvStr(code);
 
         }
 
         public virtual string ExtractToString()
         {
             if (ocx == null) throw new AxHost.InvalidActiveXStateException("ExtractToString", AxHost.ActiveXInvokeKind.MethodInvoke);
-            string retVal = ocx.ExtractToString();
-
-            return retVal;
+            return ocx.ExtractToString();
 
         }
 
@@ -581,9 +569,7 @@ namespace AxZTVXSuite
         public virtual object ExtractToMem()
         {
             if (ocx == null) throw new AxHost.InvalidActiveXStateException("ExtractToMem", AxHost.ActiveXInvokeKind.MethodInvoke);
-            object retVal = ocx.ExtractToMem();
-
-            return retVal;
+            return ocx.ExtractToMem();
 
         }
 

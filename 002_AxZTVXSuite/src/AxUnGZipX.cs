@@ -110,8 +110,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("Extract", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Extract();
-            return retVal;
+            return this.ocx.Extract();
         }
 
         public event System.EventHandler OnActivate;

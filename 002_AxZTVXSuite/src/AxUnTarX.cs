@@ -500,8 +500,7 @@ namespace AxZTVXSuite
 				{
 					throw new AxHost.InvalidActiveXStateException("Extract", AxHost.ActiveXInvokeKind.MethodInvoke);
 				}
-				int returnValue = this.ocx.Extract();
-				return returnValue;
+				return this.ocx.Extract();
 			}
 
 
@@ -511,8 +510,7 @@ namespace AxZTVXSuite
 				{
 					throw new AxHost.InvalidActiveXStateException("ArcTypeName", AxHost.ActiveXInvokeKind.MethodInvoke);
 				}
-				string returnValue = this.ocx.ArcTypeName();
-				return returnValue;
+				return this.ocx.ArcTypeName();
 			}
 
 
@@ -522,8 +520,7 @@ namespace AxZTVXSuite
 				{
 					throw new AxHost.InvalidActiveXStateException("GetFileType", AxHost.ActiveXInvokeKind.MethodInvoke);
 				}
-				string returnValue = this.ocx.GetFileType(fileName);
-				return returnValue;
+				return this.ocx.GetFileType(fileName);
 			}
 
 
@@ -543,8 +540,7 @@ namespace AxZTVXSuite
 				{
 					throw new AxHost.InvalidActiveXStateException("Count", AxHost.ActiveXInvokeKind.MethodInvoke);
 				}
-				int returnValue = this.ocx.Count();
-				return returnValue;
+				return this.ocx.Count();
 			}
 
 
@@ -558,8 +554,7 @@ namespace AxZTVXSuite
 				{
 					throw new AxHost.InvalidActiveXStateException("GetZtvStr", AxHost.ActiveXInvokeKind.MethodInvoke);
 				}
-				string returnValue = this.ocx.GetZtvStr(code);
-				return returnValue;
+				return this.ocx.GetZtvStr(code);
 			}
 
 
@@ -569,8 +564,7 @@ namespace AxZTVXSuite
 				{
 					throw new AxHost.InvalidActiveXStateException("ExtractToString", AxHost.ActiveXInvokeKind.MethodInvoke);
 				}
-				string returnValue = this.ocx.ExtractToString();
-				return returnValue;
+				return this.ocx.ExtractToString();
 			}
 
 
@@ -580,8 +574,7 @@ namespace AxZTVXSuite
 				{
 					throw new AxHost.InvalidActiveXStateException("ExtractToMem", AxHost.ActiveXInvokeKind.MethodInvoke);
 				}
-				object returnValue = this.ocx.ExtractToMem();
-				return returnValue;
+				return this.ocx.ExtractToMem();
 			}
 
 

@@ -616,8 +616,7 @@ namespace AxZTVXSuite
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("ArcTypeName", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string ret = ocx.ArcTypeName();
-            return ret;
+            return ocx.ArcTypeName();
         }
 
         public virtual string GetFileType(string fileName)
@@ -626,8 +625,7 @@ namespace AxZTVXSuite
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetFileType", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string ret = ocx.GetFileType(fileName);
-            return ret;
+            return ocx.GetFileType(fileName);
         }
 
         public virtual void SetAttributeState(ZTVXSuite.ztvFileAttr attr, bool value)
@@ -667,8 +665,7 @@ namespace AxZTVXSuite
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetAttributeState", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool ret = ocx.GetAttributeState(attr);
-            return ret;
+            return ocx.GetAttributeState(attr);
         }
 
         public virtual bool GetAttributeExState(ZTVXSuite.ztvFileAttr attr)
@@ -677,8 +674,7 @@ namespace AxZTVXSuite
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetAttributeExState", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool ret = ocx.GetAttributeExState(attr);
-            return ret;
+            return ocx.GetAttributeExState(attr);
         }
 
         public virtual bool GetSearchTypeState(ZTVXSuite.ztvSearchTypes searchType)
@@ -687,8 +683,7 @@ namespace AxZTVXSuite
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetSearchTypeState", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool ret = ocx.GetSearchTypeState(searchType);
-            return ret;
+            return ocx.GetSearchTypeState(searchType);
         }
 
         /// <summary>
@@ -701,8 +696,7 @@ namespace AxZTVXSuite
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetZtvStr", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string ret = ocx.GetZtvStr(code);
-            return ret;
+            return ocx.GetZtvStr(code);
         }
 
         protected override void CreateSink()

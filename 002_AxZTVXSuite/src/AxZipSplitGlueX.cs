@@ -89,8 +89,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("GetZtvStr", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string retVal = this.ocx.GetZtvStr(code);
-            return retVal;
+            return this.ocx.GetZtvStr(code);
         }
 
         public virtual int GlueArchive()
@@ -99,8 +98,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("GlueArchive", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.GlueArchive();
-            return retVal;
+            return this.ocx.GlueArchive();
         }
 
         public event IZipSplitGlueXEvents_OnFileExistsEventHandler OnFileExists;

@@ -1457,8 +1457,7 @@ namespace AxZTVXSuite
                 throw new AxHost.InvalidActiveXStateException("Count", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
             // The value is returned unchanged, as in every method below.
-            int retVal = this.ocx.Count();
-            return retVal;
+            return this.ocx.Count();
         }
 
         public virtual bool GetAttributeState(ZTVXSuite.ztvFileAttr attr)
@@ -1467,8 +1466,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("GetAttributeState", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = this.ocx.GetAttributeState(attr);
-            return retVal;
+            return this.ocx.GetAttributeState(attr);
         }
 
         public virtual bool GetAttributeExState(ZTVXSuite.ztvFileAttr attr)
@@ -1477,8 +1475,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("GetAttributeExState", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = this.ocx.GetAttributeExState(attr);
-            return retVal;
+            return this.ocx.GetAttributeExState(attr);
         }
 
         public virtual bool GetCompressMethodState(ZTVXSuite.ztvCompressMethod cM)
@@ -1487,8 +1484,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("GetCompressMethodState", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = this.ocx.GetCompressMethodState(cM);
-            return retVal;
+            return this.ocx.GetCompressMethodState(cM);
         }
 
         public virtual string GetZtvStr(int code)
@@ -1497,8 +1493,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("GetZtvStr", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string retVal = this.ocx.GetZtvStr(code);
-            return retVal;
+            return this.ocx.GetZtvStr(code);
         }
 
         /// <summary>
@@ -1510,8 +1505,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("CalcRatio", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            short retVal = this.ocx.CalcRatio(pkd, unPkd);
-            return retVal;
+            return this.ocx.CalcRatio(pkd, unPkd);
         }
 
         public virtual string GetArchiveComment()
@@ -1520,8 +1514,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("GetArchiveComment", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string retVal = this.ocx.GetArchiveComment();
-            return retVal;
+            return this.ocx.GetArchiveComment();
         }
 
         public virtual int GetEncryptionMethod()
@@ -1530,8 +1523,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("GetEncryptionMethod", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.GetEncryptionMethod();
-            return retVal;
+            return this.ocx.GetEncryptionMethod();
         }
 
         public virtual string GetEncryptionMethodStr()
@@ -1540,8 +1532,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("GetEncryptionMethodStr", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string retVal = this.ocx.GetEncryptionMethodStr();
-            return retVal;
+            return this.ocx.GetEncryptionMethodStr();
         }
 
         /// <summary>
@@ -1554,8 +1545,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("Compress", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Compress();
-            return retVal;
+            return this.ocx.Compress();
         }
 
         public virtual int GetNumberOfVolumes()
@@ -1564,8 +1554,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("GetNumberOfVolumes", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.GetNumberOfVolumes();
-            return retVal;
+            return this.ocx.GetNumberOfVolumes();
         }
 
         public virtual string GetNumberOfVolumesStr()
@@ -1574,8 +1563,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("GetNumberOfVolumesStr", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string retVal = this.ocx.GetNumberOfVolumesStr();
-            return retVal;
+            return this.ocx.GetNumberOfVolumesStr();
         }
 
         public virtual string GetSizeOfArchiveStr()
@@ -1584,8 +1572,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("GetSizeOfArchiveStr", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string retVal = this.ocx.GetSizeOfArchiveStr();
-            return retVal;
+            return this.ocx.GetSizeOfArchiveStr();
         }
 
         public virtual string GetVolumeSizeInBytesStr()
@@ -1594,8 +1581,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("GetVolumeSizeInBytesStr", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string retVal = this.ocx.GetVolumeSizeInBytesStr();
-            return retVal;
+            return this.ocx.GetVolumeSizeInBytesStr();
         }
 
         public virtual bool IsPasswordSupported(ZTVXSuite.ztvArcType arcType)
@@ -1604,8 +1590,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("IsPasswordSupported", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = this.ocx.IsPasswordSupported(arcType);
-            return retVal;
+            return this.ocx.IsPasswordSupported(arcType);
         }
 
         public virtual string ArcTypeName()
@@ -1614,8 +1599,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("ArcTypeName", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string retVal = this.ocx.ArcTypeName();
-            return retVal;
+            return this.ocx.ArcTypeName();
         }
 
         /// <summary>
@@ -1627,8 +1611,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("FileAttrToString", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string retVal = this.ocx.FileAttrToString(attr, padChar);
-            return retVal;
+            return this.ocx.FileAttrToString(attr, padChar);
         }
 
         public virtual string GetFileType(string fileName)
@@ -1637,8 +1620,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("GetFileType", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string retVal = this.ocx.GetFileType(fileName);
-            return retVal;
+            return this.ocx.GetFileType(fileName);
         }
 
         /// <summary>

@@ -248,8 +248,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("Activate", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = this.ocx.Activate();
-            return retVal;
+            return this.ocx.Activate();
         }
 
         public virtual bool GetFileInfo(string fileName)
@@ -258,8 +257,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("GetFileInfo", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = this.ocx.GetFileInfo(fileName);
-            return retVal;
+            return this.ocx.GetFileInfo(fileName);
         }
 
         public virtual string GetFileType(string fileName)
@@ -268,8 +266,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("GetFileType", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string retVal = this.ocx.GetFileType(fileName);
-            return retVal;
+            return this.ocx.GetFileType(fileName);
         }
 
         public virtual bool IsArcValid(ZTVXSuite.ztvArcType arcType)
@@ -278,8 +275,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("IsArcValid", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = this.ocx.IsArcValid(arcType);
-            return retVal;
+            return this.ocx.IsArcValid(arcType);
         }
 
         public event System.EventHandler OnActivate;

@@ -928,8 +928,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("Count", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Count();
-            return retVal;
+            return this.ocx.Count();
         }
 
         public virtual bool GetAttributeState(ZTVXSuite.ztvFileAttr attr)
@@ -938,8 +937,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("GetAttributeState", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = this.ocx.GetAttributeState(attr);
-            return retVal;
+            return this.ocx.GetAttributeState(attr);
         }
 
         public virtual bool GetAttributeExState(ZTVXSuite.ztvFileAttr attr)
@@ -948,8 +946,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("GetAttributeExState", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = this.ocx.GetAttributeExState(attr);
-            return retVal;
+            return this.ocx.GetAttributeExState(attr);
         }
 
         public virtual bool GetCompressMethodState(ZTVXSuite.ztvCompressMethod cM)
@@ -958,8 +955,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("GetCompressMethodState", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = this.ocx.GetCompressMethodState(cM);
-            return retVal;
+            return this.ocx.GetCompressMethodState(cM);
         }
 
         public virtual string GetZtvStr(int code)
@@ -968,8 +964,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("GetZtvStr", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string retVal = this.ocx.GetZtvStr(code);
-            return retVal;
+            return this.ocx.GetZtvStr(code);
         }
 
         public virtual short CalcRatio(string pkd, string unPkd)
@@ -980,8 +975,7 @@ namespace AxZTVXSuite
             }
             // Both sizes are passed through as strings, in the same form PackedSize and
             // UnpackedSize return. The ratio comes back as a short.
-            short retVal = this.ocx.CalcRatio(pkd, unPkd);
-            return retVal;
+            return this.ocx.CalcRatio(pkd, unPkd);
         }
 
         public virtual string GetArchiveComment()
@@ -990,8 +984,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("GetArchiveComment", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string retVal = this.ocx.GetArchiveComment();
-            return retVal;
+            return this.ocx.GetArchiveComment();
         }
 
         public virtual void SetArchiveComment(string cmnt)
@@ -1018,8 +1011,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("GetFileComment", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string retVal = this.ocx.GetFileComment(fName);
-            return retVal;
+            return this.ocx.GetFileComment(fName);
         }
 
         /// <summary>
@@ -1041,8 +1033,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("GetFileCommentByIndex", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string retVal = this.ocx.GetFileCommentByIndex(index);
-            return retVal;
+            return this.ocx.GetFileCommentByIndex(index);
         }
 
         /// <summary>
@@ -1054,8 +1045,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("GetFileNameByIndex", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string retVal = this.ocx.GetFileNameByIndex(index);
-            return retVal;
+            return this.ocx.GetFileNameByIndex(index);
         }
 
         public virtual int GetCompressedFileCount()
@@ -1064,8 +1054,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("GetCompressedFileCount", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.GetCompressedFileCount();
-            return retVal;
+            return this.ocx.GetCompressedFileCount();
         }
 
         public virtual bool CompressBufToClipboard(int ptrBuf, int bufLen, ZTVXSuite.ztvDeflateType level, out int cRC, out int compSize)
@@ -1076,8 +1065,7 @@ namespace AxZTVXSuite
             }
             // The buffer address and length go through unchanged as ints. Both out values are
             // filled by the control before the result is returned.
-            bool retVal = this.ocx.CompressBufToClipboard(ptrBuf, bufLen, level, out cRC, out compSize);
-            return retVal;
+            return this.ocx.CompressBufToClipboard(ptrBuf, bufLen, level, out cRC, out compSize);
         }
 
         public virtual int CalcFileCRC32(string fileName)
@@ -1086,8 +1074,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("CalcFileCRC32", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.CalcFileCRC32(fileName);
-            return retVal;
+            return this.ocx.CalcFileCRC32(fileName);
         }
 
         public virtual int CalcBufCRC32(int ptrBuf, int bufLen)
@@ -1096,8 +1083,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("CalcBufCRC32", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.CalcBufCRC32(ptrBuf, bufLen);
-            return retVal;
+            return this.ocx.CalcBufCRC32(ptrBuf, bufLen);
         }
 
         public virtual bool CompressFileToClipboard(string inFile, ZTVXSuite.ztvDeflateType level, out int cRC, out int compSize)
@@ -1106,8 +1092,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("CompressFileToClipboard", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = this.ocx.CompressFileToClipboard(inFile, level, out cRC, out compSize);
-            return retVal;
+            return this.ocx.CompressFileToClipboard(inFile, level, out cRC, out compSize);
         }
 
         /// <summary>
@@ -1140,8 +1125,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("GetEncryptionMethod", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.GetEncryptionMethod();
-            return retVal;
+            return this.ocx.GetEncryptionMethod();
         }
 
         public virtual string GetEncryptionMethodStr()
@@ -1150,8 +1134,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("GetEncryptionMethodStr", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string retVal = this.ocx.GetEncryptionMethodStr();
-            return retVal;
+            return this.ocx.GetEncryptionMethodStr();
         }
 
         /// <summary>
@@ -1164,8 +1147,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("Compress", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Compress();
-            return retVal;
+            return this.ocx.Compress();
         }
 
         public virtual bool IsPasswordSupported(ZTVXSuite.ztvArcType arcType)
@@ -1174,8 +1156,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("IsPasswordSupported", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = this.ocx.IsPasswordSupported(arcType);
-            return retVal;
+            return this.ocx.IsPasswordSupported(arcType);
         }
 
         public virtual string ArcTypeName()
@@ -1184,8 +1165,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("ArcTypeName", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string retVal = this.ocx.ArcTypeName();
-            return retVal;
+            return this.ocx.ArcTypeName();
         }
 
         public virtual string FileAttrToString(ZTVXSuite.ztvFileAttr attr, short padChar)
@@ -1196,8 +1176,7 @@ namespace AxZTVXSuite
             }
             // padChar is a short and is handed to the control as-is. No conversion from char
             // happens in this wrapper.
-            string retVal = this.ocx.FileAttrToString(attr, padChar);
-            return retVal;
+            return this.ocx.FileAttrToString(attr, padChar);
         }
 
         public virtual string GetFileType(string fileName)
@@ -1206,8 +1185,7 @@ namespace AxZTVXSuite
             {
                 throw new AxHost.InvalidActiveXStateException("GetFileType", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string retVal = this.ocx.GetFileType(fileName);
-            return retVal;
+            return this.ocx.GetFileType(fileName);
         }
 
         /// <summary>
