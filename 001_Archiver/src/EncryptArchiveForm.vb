@@ -32,8 +32,8 @@ Public Class EncryptArchiveForm
         OpenFile.Filter = "ZIP file|*.zip|LHA file|*.lha|CAB file|*.cab|BH (BlackHole) file|*.bh|TAR |*.tar|GZip|*.gz|JAR|*.jar"
         OpenFile.Title = "Select archive to encode"
         OpenFile.RestoreDirectory = True
-        Dim filtered As DialogResult = OpenFile.ShowDialog()
-        If filtered = DialogResult.OK Then
+        Dim result As DialogResult = OpenFile.ShowDialog()
+        If result = DialogResult.OK Then
             Me.txtArchiveFile.Text = OpenFile.FileName
         End If
         OpenFile.Dispose()
@@ -105,8 +105,8 @@ Public Class EncryptArchiveForm
     End Sub
 
     Private Sub Encr_OnReplaceFile(ByVal e As Object) Handles Encr.OnReplaceFile
-        Dim Er As String = "Replace:" + Chr(13) + Chr(10) + e.fileName + Chr(13) + Chr(10) + "Size: " + e.fileSize + Chr(13) + Chr(10) + "Date: " + FormatDateTime(e.oldDate) + Chr(13) + Chr(10) + Chr(13) + Chr(10) + "With:" + Chr(13) + Chr(10) + e.newFileName + Chr(13) + Chr(10) + "Size: " + e.newFileSize + Chr(13) + Chr(10) + "Date: " + FormatDateTime(e.newDate) + Chr(13) + Chr(10)
-        If MsgBox(Er, MsgBoxStyle.OkCancel + MsgBoxStyle.Critical, "File overwrite confirmation") = MsgBoxResult.Ok Then e.replace = True
+        Dim prompt As String = "Replace:" + Chr(13) + Chr(10) + e.fileName + Chr(13) + Chr(10) + "Size: " + e.fileSize + Chr(13) + Chr(10) + "Date: " + FormatDateTime(e.oldDate) + Chr(13) + Chr(10) + Chr(13) + Chr(10) + "With:" + Chr(13) + Chr(10) + e.newFileName + Chr(13) + Chr(10) + "Size: " + e.newFileSize + Chr(13) + Chr(10) + "Date: " + FormatDateTime(e.newDate) + Chr(13) + Chr(10)
+        If MsgBox(prompt, MsgBoxStyle.OkCancel + MsgBoxStyle.Critical, "File overwrite confirmation") = MsgBoxResult.Ok Then e.replace = True
     End Sub
 
     Private Sub Encr_OnError(ByVal e As Object) Handles Encr.OnError

@@ -178,12 +178,12 @@ Public Class ExtractForm
         Try
             ' The new folder goes under the current path; e.g. "C:\Data" and "New Folder" give
             ' "C:\Data\New Folder".
-            Dim fff As String = cboPath.Text + "\" + newName
+            Dim newFolderPath As String = cboPath.Text + "\" + newName
             System.IO.Directory.CreateDirectory(cboPath.Text + "\" + newName)
             ' Refreshed before expanding so the tree contains the new folder.
             FolderTree.RefreshTree(Nothing)
-            FolderTree.ExpandANode(fff)
-            cboPath.Text = fff
+            FolderTree.ExpandANode(newFolderPath)
+            cboPath.Text = newFolderPath
         Catch ex As Exception
             ' On failure cboPath keeps its previous value.
             MsgBox("Could not create folder.", MsgBoxStyle.Critical, "Creating folder...")

@@ -59,18 +59,18 @@ Public Class FavouriteFoldersForm
         favoritesKey = userKey.OpenSubKey("Software", True).OpenSubKey("LS_Archiver", True).OpenSubKey("Favorites", True)
         Dim valueNames() As String = favoritesKey.GetValueNames()
         Dim ct As Integer
-        Dim More() As String
-        Dim Str As String
+        Dim archivesFound() As String
+        Dim folder As String
         If valueNames.Length > 0 Then
             For ct = 0 To valueNames.Length - 1
                 ' Names beginning with "D" are skipped; every other value is read as a folder
                 ' path.
                 If Not valueNames(ct)(0) = "D" Then
-                    Str = favoritesKey.GetValue(valueNames(ct))
+                    folder = favoritesKey.GetValue(valueNames(ct))
                     ' Only slots 0 to 11 hold patterns.
                     For dt As Integer = 0 To 11
-                        More = System.IO.Directory.GetFiles(Str, Exts.GetValue(dt))
-                        AddArchives(More)
+                        archivesFound = System.IO.Directory.GetFiles(folder, Exts.GetValue(dt))
+                        AddArchives(archivesFound)
                     Next
                 End If
             Next

@@ -55,7 +55,7 @@ Public Class MultiExtract
         FileType = New FileInfo
         FileType.SetName("*.*")
         Files.add(FileType)
-        Dim TmpS As String
+        Dim archiveName As String
         For i As Integer = 0 To ArchiveNameArray.Count - 1
             ' ArcType is read after ArchiveFile is set, so it describes the archive being
             ' extracted now.
@@ -65,8 +65,8 @@ Public Class MultiExtract
             Else
                 ' The target keeps everything up to and including the last dot. A name with no dot
                 ' gives an empty target, since LastIndexOf returns -1 and the length becomes 0.
-                TmpS = ArchiveNameArray.Item(i)
-                Extract.ExtractArchive(ZipTV.ArcType, ArchiveNameArray.Item(i), Files, TmpS.Substring(0, TmpS.LastIndexOf(".") + 1))
+                archiveName = ArchiveNameArray.Item(i)
+                Extract.ExtractArchive(ZipTV.ArcType, ArchiveNameArray.Item(i), Files, archiveName.Substring(0, archiveName.LastIndexOf(".") + 1))
             End If
         Next
 

@@ -7,7 +7,7 @@ Partial Public Class NewForm
     ''' load and set again when they are done, so a new listing waits for the previous icon pass to
     ''' finish.
     ''' </summary>
-    Private Shared Event1 As New System.Threading.ManualResetEvent(True)
+    Private Shared IconsLoaded As New System.Threading.ManualResetEvent(True)
     Private testTime As DateTime, LastSelectedCSI As ExpTreeLib.CShItem
     ''' <summary>
     ''' Compression method names for each archive type. The OldConfig indexes and the NewConfig
@@ -279,34 +279,34 @@ Partial Public Class NewForm
             sorted.AddRange(files)
             ' Blocks until the previous icon thread has finished with lv1.Items before the list is
             ' cleared.
-            Event1.WaitOne()
+            IconsLoaded.WaitOne()
             lv1.BeginUpdate()
             lv1.Items.Clear()
-            Dim foo As ExpTreeLib.CShItem
+            Dim item As ExpTreeLib.CShItem
             Dim lvi As System.Windows.Forms.ListViewItem
-            For Each foo In sorted
-                lvi = New System.Windows.Forms.ListViewItem(foo.DisplayName)
+            For Each item In sorted
+                lvi = New System.Windows.Forms.ListViewItem(item.DisplayName)
                 With lvi
-                    If Not foo.IsDisk And foo.IsFileSystem And Not foo.IsFolder Then
+                    If Not item.IsDisk And item.IsFileSystem And Not item.IsFolder Then
                         ' Sizes above 1024 bytes show in KB, for example 2048 bytes gives "2 KB".
                         ' Smaller sizes show in bytes, for example 500 gives "500 Bytes".
-                        If foo.Length > 1024 Then
-                            .SubItems.Add(Format(foo.Length / 1024, "#,### KB"))
+                        If item.Length > 1024 Then
+                            .SubItems.Add(Format(item.Length / 1024, "#,### KB"))
                         Else
-                            .SubItems.Add(Format(foo.Length, "##0 Bytes"))
+                            .SubItems.Add(Format(item.Length, "##0 Bytes"))
                         End If
                     Else
                         .SubItems.Add("")
                     End If
-                    .SubItems.Add(foo.TypeName)
-                    If foo.IsDisk Then
+                    .SubItems.Add(item.TypeName)
+                    If item.IsDisk Then
                         .SubItems.Add("")
-                    ElseIf foo.LastWriteTime = testTime Then
+                    ElseIf item.LastWriteTime = testTime Then
                         .SubItems.Add("")
                     Else
-                        .SubItems.Add(foo.LastWriteTime)
+                        .SubItems.Add(item.LastWriteTime)
                     End If
-                    .Tag = foo
+                    .Tag = item
                 End With
                 lv1.Items.Add(lvi)
             Next
@@ -325,7 +325,7 @@ Partial Public Class NewForm
         ' selection waits for it.
         thrd = New System.Threading.Thread(AddressOf DoLoadLv)
         thrd.SetApartmentState(System.Threading.ApartmentState.STA)
-        Event1.Reset()
+        IconsLoaded.Reset()
         thrd.Start()
     End Sub
     Private Sub DoLoadLv()
@@ -333,7 +333,7 @@ Partial Public Class NewForm
             lvi.ImageIndex = ExpTreeLib.SystemImageListManager.GetIconIndex( _
                              lvi.Tag, False)
         Next
-        Event1.Set()
+        IconsLoaded.Set()
     End Sub
     Private Sub FoldersTree1_PathSelected(ByVal Path As String)
         ModuleGUI.ActiveArchive.StoredFilesProperty = Path + "*.*"

@@ -32,12 +32,12 @@ Public Event GotAFile(ByVal file As FileInfo)
 
     Private Sub SendReadFile()
 
-        Dim myi As Integer
+        Dim slashIndex As Integer
         Dim aFile As New FileInfo
         ' Splits at the last backslash and keeps it on the path: "a\b.txt" gives "b.txt" and "a\".
-        myi = Browser.FileName.LastIndexOf("\")
-        If myi = -1 Then aFile.SetName(Browser.FileName) Else aFile.SetName(Browser.FileName.Remove(0, myi + 1))
-        If myi <> -1 Then aFile.SetPath(Browser.FileName.Substring(0, myi + 1)) Else aFile.SetPath("")
+        slashIndex = Browser.FileName.LastIndexOf("\")
+        If slashIndex = -1 Then aFile.SetName(Browser.FileName) Else aFile.SetName(Browser.FileName.Remove(0, slashIndex + 1))
+        If slashIndex <> -1 Then aFile.SetPath(Browser.FileName.Substring(0, slashIndex + 1)) Else aFile.SetPath("")
         aFile.SetUnpackedSize(Browser.UnpackedSize)
         aFile.SetPackedSize(Browser.PackedSize)
         aFile.SetRatio(Browser.Ratio)
@@ -54,15 +54,15 @@ Public Event GotAFile(ByVal file As FileInfo)
 
     Private Sub SendReadFolder(ByVal fileName As String)
 
-        Dim myi As Integer
+        Dim slashIndex As Integer
         ' fileName is relative to path, so text before its first backslash names a direct
         ' subfolder. No backslash means a file at this level.
-        myi = fileName.IndexOf("\")
-        If myi = -1 Then
+        slashIndex = fileName.IndexOf("\")
+        If slashIndex = -1 Then
             SendReadFile()
         Else
             Dim aFile As New FileInfo
-            aFile.SetName(fileName.Substring(0, myi))
+            aFile.SetName(fileName.Substring(0, slashIndex))
             aFile.SetAsDir()
             aFile.SetPath(path)
             ' Many entries share a subfolder, so each folder is reported only once per scan.
@@ -212,13 +212,13 @@ Public Event GotAFile(ByVal file As FileInfo)
 
     Public Sub SetArchiveParameters()
 
-        Dim mypoint As Integer
+        Dim dotIndex As Integer
         Dim str As String
         Browser.ArchiveFile = ActiveArchive.ArchiveNameProperty
         Browser.GetFileInfo(ActiveArchive.ArchiveNameProperty)
         ' The type is the text after the last dot, so "b.tar.gz" gives "gz".
-        mypoint = ActiveArchive.ArchiveNameProperty.LastIndexOf(".")
-        str = New String(ActiveArchive.ArchiveNameProperty.Remove(0, (mypoint + 1)))
+        dotIndex = ActiveArchive.ArchiveNameProperty.LastIndexOf(".")
+        str = New String(ActiveArchive.ArchiveNameProperty.Remove(0, (dotIndex + 1)))
         ActiveArchive.ArchiveTypeProperty = str
 
     End Sub

@@ -14,7 +14,7 @@ Public Class frmSetPassword
 
     End Sub
 
-    Private ok As String
+    Private firstEntry As String
     Private Encrypt As Integer
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
@@ -23,14 +23,14 @@ Public Class frmSetPassword
 
     Private Sub btnSetPassword_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetPassword.Click
         If txtPassword.Text.Equals("") Then DialogResult = DialogResult.Cancel : Dispose()
-        ' The title tracks the step: the first entry is kept in ok, then the title changes to ask
-        ' again.
+        ' The title tracks the step: the first entry is kept in firstEntry, then the title changes to
+        ' ask again.
         If Me.Text = "Enter Password" Then
-            ok = txtPassword.Text
+            firstEntry = txtPassword.Text
             txtPassword.Text = ""
             Me.Text = "Re-Enter Password"
-        ElseIf txtPassword.Text = ok Then
-            ActiveArchive.PasswordProperty = ok
+        ElseIf txtPassword.Text = firstEntry Then
+            ActiveArchive.PasswordProperty = firstEntry
             ' EncryptProperty must be set before Set is pressed; it is 0 otherwise.
             ActiveArchive.EncryptionTypeProperty = EncryptProperty
             DialogResult = DialogResult.OK
