@@ -17,7 +17,7 @@ Public Class _Decompress
         InitializeComponent()
 
         'Add any initialization after the InitializeComponent() call
-        F = New ProgressForm(Title)
+        ProgrForm = New ProgressForm(Title)
         ' Overwrite prompts stay off until ConfirmOverwrite is set.
         Me.Overwrite = False
         Me.showProgress = showProg
@@ -30,7 +30,7 @@ Public Class _Decompress
     ''' dialog closed without OK leaves the previous password, or Nothing, in place.
     ''' </summary>
     Private PasswordValue As String
-    Private WithEvents F As ProgressForm
+    Private WithEvents ProgrForm As ProgressForm
     Private WithEvents Pass As PasswordField
 
     ''' <summary>
@@ -51,9 +51,9 @@ Public Class _Decompress
     ''' the caller's ArchiveType.
     ''' </summary>
     Public Shadows Sub ShowAndExtract(ByVal ArchiveType As Integer, ByVal ArName As String, ByRef Files As FileArray, ByVal ExToDir As String)
-        F.time.Enabled = True
-        F.setInfo(ArName)
-        F.Show()
+        ProgrForm.time.Enabled = True
+        ProgrForm.setInfo(ArName)
+        ProgrForm.Show()
         ExtractArchive(ArchiveType, ArName, Files, ExToDir)
     End Sub
 
@@ -61,9 +61,9 @@ Public Class _Decompress
     ''' ArchiveType is ignored here. The type comes from ZipTv instead.
     ''' </summary>
     Public Shadows Sub ShellExtract(ByVal ArchiveType As Integer, ByVal ArName As String, ByRef Files As FileArray, ByVal ExToDir As String)
-        F.time.Enabled = True
-        F.setInfo(ArName)
-        F.Show()
+        ProgrForm.time.Enabled = True
+        ProgrForm.setInfo(ArName)
+        ProgrForm.Show()
         ' ArchiveFile must be assigned before ArcType is read on the next line, since ArcType is
         ' taken from the file set here.
         Me.ZipTv.ArchiveFile = ArName
@@ -73,8 +73,8 @@ Public Class _Decompress
 #Region " General Functions "
     Private Sub DoProgress(ByVal progressArchive As Integer, ByVal progressFile As Integer)
         If showProgress Then
-            F.setEntireProgressValue(progressArchive)
-            F.SetFileProgressValue(progressFile)
+            ProgrForm.setEntireProgressValue(progressArchive)
+            ProgrForm.SetFileProgressValue(progressFile)
         Else
             RaiseEvent OnProgress(progressArchive, progressFile)
         End If
@@ -94,8 +94,8 @@ Public Class _Decompress
     ''' </summary>
     Private Sub DoDeactivate()
         If showProgress Then
-            F.time.Enabled = False
-            F.Dispose()
+            ProgrForm.time.Enabled = False
+            ProgrForm.Dispose()
             Dispose()
             RaiseEvent OnFinish()
         Else : RaiseEvent OnFinish()
@@ -108,7 +108,7 @@ Public Class _Decompress
 
     Private Sub DoBegin(ByVal FileName As String, ByVal Count As Long, ByVal Extract As Boolean)
         ' Progress mode shows only the file name. Count and Extract reach event handlers only.
-        If showProgress Then F.setCurrentFile(FileName) Else RaiseEvent OnBegin(FileName, Count, Extract)
+        If showProgress Then ProgrForm.setCurrentFile(FileName) Else RaiseEvent OnBegin(FileName, Count, Extract)
     End Sub
 
     Event OnBegin(ByVal FileName As String, ByVal Count As Long, ByVal Extract As Boolean)
@@ -145,7 +145,7 @@ Public Class _Decompress
     ''' Password and TryAgain are ByRef to the control's event args, so whatever is assigned here is
     ''' what the control receives.
     ''' </summary>
-    Private Sub DoGetPassWord1(ByVal FileName As String, ByRef Password As String, ByRef TryAgain As Boolean)
+    Private Sub DoGetPassWord(ByVal FileName As String, ByRef Password As String, ByRef TryAgain As Boolean)
         If showProgress Then
             ' A new dialog is made for each prompt and disposed once the answer is read.
             Pass = New PasswordField
@@ -175,16 +175,16 @@ Public Class _Decompress
         If showProgress Then
             If ECode = 0 Then
                 MsgBox(FileName & ChrW(13) & ChrW(10) & "Can not decompress the specified archive !" & ChrW(13) & ChrW(10) & "Make sure that the specified file is an archive", 16, "There is an error while decompressing...")
-                F.time.Enabled = False
-                F.Dispose()
+                ProgrForm.time.Enabled = False
+                ProgrForm.Dispose()
             ElseIf ECode = 26517 Then
                 MsgBox("The password is incorrect !" & ChrW(13) & ChrW(10) & "Please input a valid password.", 16, "No valid password !")
             Else
                 ' Str puts a leading space before a non-negative number; for example Str(5) gives
                 ' " 5".
                 MsgBox(FileName & ChrW(13) & ChrW(10) & "Error: " & Str(ECode), 16, "There is an error while decompressing...")
-                F.time.Enabled = False
-                F.Dispose()
+                ProgrForm.time.Enabled = False
+                ProgrForm.Dispose()
             End If
         Else
             RaiseEvent OnError(FileName, ExtendedMsg, VolumeID, ECode)
@@ -202,17 +202,17 @@ Public Class _Decompress
     ''' here.
     ''' </summary>
     Private Sub Pass_InputFailled() Handles Pass.InputFailled
-        F.time.Enabled = False
-        F.Dispose()
+        ProgrForm.time.Enabled = False
+        ProgrForm.Dispose()
     End Sub
 
     ''' <summary>
-    ''' FType is Object, so the members below are bound late, at run time. Every control passed in
-    ''' must expose Visible, ConfirmOverwrites, ArchiveFile, ExtractDir and FileSpec, or the call
+    ''' extractor is Object, so the members below are bound late, at run time. Every control passed
+    ''' in must expose Visible, ConfirmOverwrites, ArchiveFile, ExtractDir and FileSpec, or the call
     ''' fails at run time rather than at compile time.
     ''' </summary>
-    Private Sub InitUnType(ByRef FType As Object, ByVal ArName As String, ByRef Files As FileArray, ByVal ExToDir As String)
-        With FType
+    Private Sub InitUnType(ByRef extractor As Object, ByVal ArName As String, ByRef Files As FileArray, ByVal ExToDir As String)
+        With extractor
             .Visible = False
             ' Always switched on for the controls. This class's ConfirmOverwrite only decides
             ' whether DoFileExist asks the user.
@@ -363,7 +363,7 @@ Public Class _Decompress
     End Sub
 
     Private Sub UnRar_OnGetPassword(ByVal sender As Object, ByVal e As AxZTVXSuite.IUnRarXEvents_OnGetPasswordEvent) Handles UnRar.OnGetPassword
-        DoGetPassWord1(e.fileName, e.password, e.tryAgain)
+        DoGetPassWord(e.fileName, e.password, e.tryAgain)
     End Sub
 
     Private Sub UnRar_OnError(ByVal sender As Object, ByVal e As AxZTVXSuite.IUnRarXEvents_OnErrorEvent) Handles UnRar.OnError
@@ -383,7 +383,7 @@ Public Class _Decompress
     End Sub
 
     Private Sub UnAce_OnGetPassword(ByVal sender As Object, ByVal e As AxZTVXSuite.IUnAceXEvents_OnGetPasswordEvent) Handles UnAce.OnGetPassword
-        DoGetPassWord1(e.fileName, e.password, e.tryAgain)
+        DoGetPassWord(e.fileName, e.password, e.tryAgain)
     End Sub
 
     Private Sub UnAce_OnError(ByVal sender As Object, ByVal e As AxZTVXSuite.IUnAceXEvents_OnErrorEvent) Handles UnAce.OnError
@@ -419,7 +419,7 @@ Public Class _Decompress
     End Sub
 
     Private Sub UnArj_OnGetPassword(ByVal sender As Object, ByVal e As AxZTVXSuite.IUnArjXEvents_OnGetPasswordEvent) Handles UnArj.OnGetPassword
-        DoGetPassWord1(e.fileName, e.password, e.tryAgain)
+        DoGetPassWord(e.fileName, e.password, e.tryAgain)
     End Sub
 
     Private Sub UnArj_OnError(ByVal sender As Object, ByVal e As AxZTVXSuite.IUnArjXEvents_OnErrorEvent) Handles UnArj.OnError
@@ -439,7 +439,7 @@ Public Class _Decompress
     End Sub
 
     Private Sub UnBh_OnGetPassword(ByVal sender As Object, ByVal e As AxZTVXSuite.IUnBhXEvents_OnGetPasswordEvent) Handles UnBh.OnGetPassword
-        DoGetPassWord1(e.fileName, e.password, e.tryAgain)
+        DoGetPassWord(e.fileName, e.password, e.tryAgain)
     End Sub
 
     Private Sub UnBh_OnError(ByVal sender As Object, ByVal e As AxZTVXSuite.IUnBhXEvents_OnErrorEvent) Handles UnBh.OnError
@@ -491,7 +491,7 @@ Public Class _Decompress
     End Sub
 
     Private Sub UnJar_OnGetPassword(ByVal sender As Object, ByVal e As AxZTVXSuite.IUnJarXEvents_OnGetPasswordEvent) Handles UnJar.OnGetPassword
-        DoGetPassWord1(e.fileName, e.password, e.tryAgain)
+        DoGetPassWord(e.fileName, e.password, e.tryAgain)
     End Sub
 
     Private Sub UnJar_OnError(ByVal sender As Object, ByVal e As AxZTVXSuite.IUnJarXEvents_OnErrorEvent) Handles UnJar.OnError
@@ -543,7 +543,7 @@ Public Class _Decompress
     End Sub
 
     Private Sub UnZip_OnGetPassword(ByVal sender As Object, ByVal e As AxZTVXSuite.IUnZipXEvents_OnGetPasswordEvent) Handles UnZip.OnGetPassword
-        DoGetPassWord1(e.fileName, e.password, e.tryAgain)
+        DoGetPassWord(e.fileName, e.password, e.tryAgain)
     End Sub
 
     Private Sub UnZip_OnError(ByVal sender As Object, ByVal e As AxZTVXSuite.IUnZipXEvents_OnErrorEvent) Handles UnZip.OnError
