@@ -77,11 +77,11 @@ Public Class EncryptArchiveForm
         Progress.Value = 100
     End Sub
 
-    Private Sub Encr_OnDiskInDrvErr(ByVal Abort As Object) Handles Encr.OnDiskInDrvErr
+    Private Sub Encr_OnDiskInDrvErr(ByVal e As Object) Handles Encr.OnDiskInDrvErr
         ' The event arguments are late-bound Objects, so member names such as abort are checked
         ' only when the event fires. Each handler sets its flag only on OK or Yes, and otherwise
         ' leaves the value it was given.
-        If MsgBox("OnDiskDrvErr Event" + Chr(10) + Chr(10) + "Insert disk, press OK when ready...", MsgBoxStyle.Critical + MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then Abort.abort = False
+        If MsgBox("OnDiskDrvErr Event" + Chr(10) + Chr(10) + "Insert disk, press OK when ready...", MsgBoxStyle.Critical + MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then e.abort = False
     End Sub
 
     Private Sub Encr_OnDiskSpanFileExists(ByVal e As Object) Handles Encr.OnDiskSpanFileExists

@@ -562,11 +562,11 @@ Public Class _ArchiveBuilder
 
     ''' <summary>
     ''' These are the archive-wide and per-file progress values from the control. They are forwarded
-    ''' unchanged, despite the parameter names.
+    ''' unchanged.
     ''' </summary>
-    Private Sub DoProgress(ByVal ArchiveName As Object, ByVal FileName As Object)
-        ProgrForm.setEntireProgressValue(ArchiveName)
-        ProgrForm.SetFileProgressValue(FileName)
+    Private Sub DoProgress(ByVal progressArchive As Object, ByVal progressFile As Object)
+        ProgrForm.setEntireProgressValue(progressArchive)
+        ProgrForm.SetFileProgressValue(progressFile)
     End Sub
 
     ''' <summary>
@@ -601,12 +601,12 @@ Public Class _ArchiveBuilder
     ''' Each prompt handler stops the progress timer while the modal box waits for the user and
     ''' restarts it afterwards.
     ''' </summary>
-    Private Sub DoDiskInDrvErr(ByVal Abort As Object)
+    Private Sub DoDiskInDrvErr(ByVal e As Object)
         ProgrForm.time.Enabled = False
         If MsgBox("Compressing Error" & vbLf & vbLf & _
                   "Insert disk, press OK when ready...", MsgBoxStyle.Critical + MsgBoxStyle.OkCancel, "Please insert disk") = MsgBoxResult.Ok Then
             ' Only OK changes abort; on Cancel the event keeps the value the control supplied.
-            Abort.abort = False
+            e.abort = False
         End If
         ProgrForm.time.Enabled = True
     End Sub

@@ -4,7 +4,7 @@ Partial Public Class _ArchiveEncryption
     Public Event OnDiskWriteProtectErr(ByVal e As Object)
     Public Event OnActivate()
     Public Event OnDeactivate()
-    Public Event OnDiskInDrvErr(ByVal Abort As Object)
+    Public Event OnDiskInDrvErr(ByVal e As Object)
     Public Event OnDiskSpanFileExists(ByVal e As Object)
     Public Event OnInsertDisk(ByVal e As Object)
     Public Event OnNonWriteableArchive(ByVal e As Object)
