@@ -206,7 +206,7 @@ Module ModuleGUI
     ''' <summary>
     ''' Auto picks the ANSI or Unicode DeleteFile export; True means the file was deleted.
     ''' </summary>
-    Public Declare Auto Function DeleteF Lib "KERNEL32.DLL" Alias "DeleteFile" (ByVal a As String) As Boolean
+    Public Declare Auto Function DeleteF Lib "KERNEL32.DLL" Alias "DeleteFile" (ByVal lpFileName As String) As Boolean
 
     ''' <summary>
     ''' Class Used to Manage Icons

@@ -16,10 +16,10 @@ Public Class _ArchiveBrowser
 
 
     Public Declare Auto Function CopyF Lib _
-         "KERNEL32.DLL" Alias "CopyFile" (ByVal a As String, ByVal s As String, ByVal d As Boolean) As Boolean
+         "KERNEL32.DLL" Alias "CopyFile" (ByVal lpExistingFileName As String, ByVal lpNewFileName As String, ByVal bFailIfExists As Boolean) As Boolean
 
     Public Declare Auto Function MoveF Lib _
-         "KERNEL32.DLL" Alias "MoveFile" (ByVal a As String, ByVal s As String) As Boolean
+         "KERNEL32.DLL" Alias "MoveFile" (ByVal lpExistingFileName As String, ByVal lpNewFileName As String) As Boolean
 
 
 #Region "Archive Scanning events"
