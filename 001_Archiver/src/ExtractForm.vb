@@ -90,7 +90,7 @@ Public Class ExtractForm
     Private Sub TreeView1_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs)
 
 
-        cboPath.Text = e.Node.FullPath.ToString.Replace("\\", "\")
+        cboPath.Text = e.Node.FullPath.Replace("\\", "\")
     End Sub
 
     Private Sub TreeView1_BeforeExpand(ByVal sender As Object, _

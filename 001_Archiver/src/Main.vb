@@ -68,7 +68,7 @@ Module Main
                         ti.SetName("*.*")
                         tlist.add(ti)
 
-                        Dcmp.ShellExtract(0, afile.ToString(), tlist, adir)
+                        Dcmp.ShellExtract(0, afile, tlist, adir)
                     Case "lsef"
                         Dim Dcmp As New _Decompress("LS Archive - Extracting", True) 'Caption, EnableCancel
                         Dim afile As String = cmds(1)
@@ -80,7 +80,7 @@ Module Main
                         ti.SetName("*.*")
                         tlist.add(ti)
 
-                        Dcmp.ShellExtract(0, afile.ToString(), tlist, adir)
+                        Dcmp.ShellExtract(0, afile, tlist, adir)
                     Case "lsat"
                         Dim CompArch As New CompressShellForm
 

@@ -196,7 +196,7 @@ Public Class Mapi
         If lastMsg.files <> IntPtr.Zero Then
             t = GetType(MapiFileDesc)
             sz = Marshal.SizeOf(t)
-            Dim ptr As Long = CType(lastMsg.files, IntPtr).ToInt64
+            Dim ptr As Long = lastMsg.files.ToInt64
             For i = 0 To lastMsg.fileCount - 1
                 Marshal.DestroyStructure(CType(ptr, IntPtr), t)
                 ptr = ptr + sz

@@ -53,7 +53,7 @@ Public Class MultiExtractForm
             FileListIcons.Images.Add(clsIcon.GetDefaultIcon(Name, clsIcon.IconSize.SmallIcon, ""))
             FilesToExtract.Items.Add(itm)
             'Add Archive to Multiextract component
-            MExtract.AddArchiveName(R.ToString, Path)
+            MExtract.AddArchiveName(R, Path)
             counter += 1
         Next
     End Sub
@@ -79,7 +79,7 @@ Public Class MultiExtractForm
         If result = DialogResult.OK Then
             For Q As Integer = 0 To 11
                 ' Only the top level of the chosen folder is searched, one pattern at a time.
-                ArchivesFound = IO.Directory.GetFiles(FolderBrowserDialog1.SelectedPath.ToString, CStr(FType.GetValue(Q)))
+                ArchivesFound = IO.Directory.GetFiles(FolderBrowserDialog1.SelectedPath, CStr(FType.GetValue(Q)))
                 AddArchives(ArchivesFound)
             Next
         End If

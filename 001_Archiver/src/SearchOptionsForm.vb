@@ -50,7 +50,7 @@ Public Class SearchOptionsForm
     End Sub
     Private Sub bOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bOk.Click
 
-        Searcher.IncludeHiddenFolders(CBool(cbHidden.Checked))
+        Searcher.IncludeHiddenFolders(cbHidden.Checked)
         ' The three mode buttons share GroupBox1, so only one branch below runs.
         If rbScanDrive.Checked Then
             Searcher.ScanAllDrives(False)

@@ -218,7 +218,7 @@ Public Event GotAFile(ByVal file As FileInfo)
         Browser.GetFileInfo(ActiveArchive.ArchiveNameProperty)
         ' The type is the text after the last dot, so "b.tar.gz" gives "gz".
         dotIndex = ActiveArchive.ArchiveNameProperty.LastIndexOf(".")
-        str = New String(ActiveArchive.ArchiveNameProperty.Remove(0, (dotIndex + 1)))
+        str = ActiveArchive.ArchiveNameProperty.Remove(0, (dotIndex + 1))
         ActiveArchive.ArchiveTypeProperty = str
 
     End Sub

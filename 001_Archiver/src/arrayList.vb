@@ -30,7 +30,7 @@ Public Class FileArray
 
     ' @return the element at the position pos in the list
     Public Function getAt(ByVal pos As Integer) As FileInfo
-        Return CType(ChangeType(FileList(pos), GetType(FileInfo)), FileInfo)
+        Return CType(FileList(pos), FileInfo)
 
     End Function
 
