@@ -171,8 +171,7 @@ Public Class CompressShellForm
         ' With no dot, LastIndexOf gives -1 and Remove(0, 0) keeps the whole name as the type. For
         ' example, "C:\a\b.zip" gives "zip" and "C:\a\b" gives "C:\a\b".
         Dim dotIndex As Integer = ActiveArchive.ArchiveNameProperty.LastIndexOf(".")
-        Dim s As String = ActiveArchive.ArchiveNameProperty.Remove(0, dotIndex + 1)
-        ActiveArchive.ArchiveTypeProperty = s
+        ActiveArchive.ArchiveTypeProperty = ActiveArchive.ArchiveNameProperty.Remove(0, dotIndex + 1)
         ' Browser must be assigned before any archive name is set.
         Browser.SetArchiveParameters()
         ChangeParam()

@@ -213,13 +213,11 @@ Public Event GotAFile(ByVal file As FileInfo)
     Public Sub SetArchiveParameters()
 
         Dim dotIndex As Integer
-        Dim str As String
         Browser.ArchiveFile = ActiveArchive.ArchiveNameProperty
         Browser.GetFileInfo(ActiveArchive.ArchiveNameProperty)
         ' The type is the text after the last dot, so "b.tar.gz" gives "gz".
         dotIndex = ActiveArchive.ArchiveNameProperty.LastIndexOf(".")
-        str = ActiveArchive.ArchiveNameProperty.Remove(0, (dotIndex + 1))
-        ActiveArchive.ArchiveTypeProperty = str
+        ActiveArchive.ArchiveTypeProperty = ActiveArchive.ArchiveNameProperty.Remove(0, (dotIndex + 1))
 
     End Sub
 
