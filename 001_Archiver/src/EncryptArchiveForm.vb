@@ -41,7 +41,7 @@ Public Class EncryptArchiveForm
 
     Private Sub btnDestination_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDestination.Click
         If Me.txtArchiveFile.Text = "" Then
-            MsgBox("Please select a source archive first.", 64, "LS Archiver")
+            MsgBox("Please select a source archive first.", MsgBoxStyle.Information, "LS Archiver")
             Exit Sub
         End If
 

@@ -18,9 +18,9 @@ Public Class Mapi
         ' A silent logon is tried first; only if it fails is the user shown the logon UI. Returns
         ' True when either attempt succeeded.
         _err = MAPILogon(hwnd, Nothing, Nothing, 0, 0, session)
-        If _err <> 0 Then _
+        If _err <> SUCCESS_SUCCESS Then _
         _err = MAPILogon(hwnd, Nothing, Nothing, MapiLogonUI, 0, session)
-        Return (_err = 0)
+        Return (_err = SUCCESS_SUCCESS)
     End Function
 
     Public Sub Reset()

@@ -167,22 +167,21 @@ Public Class _Decompress
     Event OnGetPassWord(ByVal FileName As String, ByRef Password As String, ByRef TryAgain As Boolean)
 
     ''' <summary>
-    ''' MsgBox style 16 shows the critical-stop icon. Code 0 and unlisted codes close the progress
-    ''' window. Code 26517 only shows its message and leaves the window open. No branch disposes
-    ''' this form or raises OnFinish.
+    ''' Code 0 and unlisted codes close the progress window. Code 26517 only shows its message and
+    ''' leaves the window open. No branch disposes this form or raises OnFinish.
     ''' </summary>
     Private Sub DoError(ByVal FileName As String, ByVal ExtendedMsg As String, ByVal VolumeID As String, ByVal ECode As Long)
         If showProgress Then
             If ECode = 0 Then
-                MsgBox(FileName & ChrW(13) & ChrW(10) & "Can not decompress the specified archive !" & ChrW(13) & ChrW(10) & "Make sure that the specified file is an archive", 16, "There is an error while decompressing...")
+                MsgBox(FileName & ChrW(13) & ChrW(10) & "Can not decompress the specified archive !" & ChrW(13) & ChrW(10) & "Make sure that the specified file is an archive", MsgBoxStyle.Critical, "There is an error while decompressing...")
                 ProgrForm.time.Enabled = False
                 ProgrForm.Dispose()
             ElseIf ECode = 26517 Then
-                MsgBox("The password is incorrect !" & ChrW(13) & ChrW(10) & "Please input a valid password.", 16, "No valid password !")
+                MsgBox("The password is incorrect !" & ChrW(13) & ChrW(10) & "Please input a valid password.", MsgBoxStyle.Critical, "No valid password !")
             Else
                 ' Str puts a leading space before a non-negative number; for example Str(5) gives
                 ' " 5".
-                MsgBox(FileName & ChrW(13) & ChrW(10) & "Error: " & Str(ECode), 16, "There is an error while decompressing...")
+                MsgBox(FileName & ChrW(13) & ChrW(10) & "Error: " & Str(ECode), MsgBoxStyle.Critical, "There is an error while decompressing...")
                 ProgrForm.time.Enabled = False
                 ProgrForm.Dispose()
             End If

@@ -1032,8 +1032,8 @@ Public Class frmMain
             Dim i As Integer
             i = m.Send("LS Archiver", "", True)
             m.Logoff()
-            If Not i = 0 Then
-                If Not i = 1 Then
+            If Not i = Mapi.SUCCESS_SUCCESS Then
+                If Not i = Mapi.MAPI_E_USER_ABORT Then
                     MessageBox.Show(Me, "Error encountered while trying to e-mail the archive", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If
             End If
