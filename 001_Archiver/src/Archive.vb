@@ -32,16 +32,16 @@ Public Class Archive
     ''' FilesNumber are not reset. Comment is Nothing until it is set.
     ''' </summary>
     Public Sub SetAllAttibutes()
-        StoredDirNames = 4
+        StoredDirNames = StoredName.Relative_Path
         SubFolders = True
         HiddenFolders = True
         StoreEmptySubDir = False
-        EncryptionType = 0
-        CompressionMethod = 1
-        CompressMethod = 1
-        DateAttribute = 0
+        EncryptionType = ZTVXSuite.ztvEncryptionMethod.emNone
+        CompressionMethod = ZTVXSuite.ztvCompressionMethod.cmTempFile
+        CompressMethod = MWCompressMethod.mwDeflate
+        DateAttribute = ZTVXSuite.ztvDateAttribute.daFileDate
         Password = ""
-        DeflateType = 1
+        DeflateType = MWDeflateType.mwFast
         Attrib = New ArchiveAttribute(True)
         AttribEx = New ArchiveAttribute(False)
         Split = New SplitInfo

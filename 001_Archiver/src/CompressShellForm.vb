@@ -186,7 +186,7 @@ Public Class CompressShellForm
         End If
         ' Attrib and AttribEx are set as opposites, so one checkbox both admits system and hidden
         ' files and stops excluding them.
-        ActiveArchive.StoredDirNamesProperty = 6
+        ActiveArchive.StoredDirNamesProperty = ZTVXSuite.ztvStoredDirNames.sdExplorer_Auto
         ActiveArchive.StoreEmptySubDirProperty = chkIncludeEmpty.Checked
         ActiveArchive.AttribProperty.fsSysFileProperty = chkIncludeSyst.Checked
         ActiveArchive.AttribProperty.fsHiddenProperty = chkIncludeSyst.Checked

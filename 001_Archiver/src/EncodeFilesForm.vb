@@ -27,12 +27,12 @@ Public Class EncodeFilesForm
 		eInfo.ArchiveFileProperty = Me.txtArchiveFileName.Text
 		eInfo.EncodeFileProperty = Me.txtEncodeFileName.Text
 		' Only the last three characters are compared, case-sensitively; anything other than
-		' "uue", including "xxe", selects method 9.
+		' "uue", including "xxe", selects cmXXEncode.
 		Dim ext As String = Me.txtEncodeFileName.Text.Substring(Me.txtEncodeFileName.Text.Length - 3)
 		If ext = "uue" Then
-			eInfo.CompressMethodProperty = 8
+			eInfo.CompressMethodProperty = ZTVXSuite.ztvCompressMethod.cmUUEncode
         Else
-            eInfo.CompressMethodProperty = 9
+            eInfo.CompressMethodProperty = ZTVXSuite.ztvCompressMethod.cmXXEncode
         End If
 		eInfo.WriteTableToFileProperty = Me.cbWriteTable.Checked
 		If Not Me.txtSplit.Text = "" Then

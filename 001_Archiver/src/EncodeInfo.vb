@@ -1,13 +1,13 @@
 ''' <summary>
 ''' Plain settings holder; every property stores its value unchecked. Defaults are 0
-''' KBytesPerVolume, CompressMethod 8 and WriteTableToFile False, and both file names start as
-''' Nothing.
+''' KBytesPerVolume, CompressMethod cmUUEncode and WriteTableToFile False, and both file names
+''' start as Nothing.
 ''' </summary>
 Public Class EncodeInfo
     Private ArchiveFile As String
     Private EncodeFile As String
     Private KBytesPerVolume As Integer = 0
-    Private CompressMethod As Integer = 8
+    Private CompressMethod As Integer = ZTVXSuite.ztvCompressMethod.cmUUEncode
     Private WriteTableToFile As Boolean = False
 
     Public Property ArchiveFileProperty() As String

@@ -85,7 +85,7 @@ Public Class EncryptArchiveForm
     End Sub
 
     Private Sub Encr_OnDiskSpanFileExists(ByVal e As Object) Handles Encr.OnDiskSpanFileExists
-        If MsgBox("OnDiskSpanFileExists Event" + Chr(10) + Chr(10) + "Overwrite file " + e.fileName, MsgBoxStyle.Information + MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then e.overwriteMode = 0
+        If MsgBox("OnDiskSpanFileExists Event" + Chr(10) + Chr(10) + "Overwrite file " + e.fileName, MsgBoxStyle.Information + MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then e.overwriteMode = ZTVXSuite.ztvOverwriteMode.omOverwrite
     End Sub
 
     Private Sub Encr_OnDiskWriteProtectErr(ByVal e As Object) Handles Encr.OnDiskWriteProtectErr

@@ -219,7 +219,7 @@ Public Class MultiExtractForm
                                             "Can not decompress the specified archive !" & vbNewLine & "Make sure that the specified file is an archive", _
                                             MsgBoxStyle.Critical, _
                                             "There is an error while decompressing...")
-            Case 26517
+            Case ztvErrorCodes.M_INVALIDPW
                 ' The incorrect password message is shown only while TryPassAgain is True. After
                 ' InputFailled it stays silent.
                 If CBool(TryPassAgain) Then

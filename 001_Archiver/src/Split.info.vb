@@ -8,10 +8,10 @@ Public Class SplitInfo
         SetSplit()
     End Sub
     ''' <summary>
-    ''' Also called to return an existing instance to the defaults: PartType 9, PartSize 0.
+    ''' Also called to return an existing instance to the defaults: PartType ptNoSplit, PartSize 0.
     ''' </summary>
     Public Sub SetSplit()
-        PartType = 9
+        PartType = ZTVXSuite.ztvPartType.ptNoSplit
         PartSize = 0
     End Sub
     Property PartTypeProperty() As Integer

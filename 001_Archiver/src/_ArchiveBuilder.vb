@@ -64,13 +64,13 @@ Public Class _ArchiveBuilder
         With Compressor
 
             .ArchiveFile = ArchiveName
-            .Switch = 3
+            .Switch = ztvSwitch.swDelete
             ' Specs are cleared so entries from a previous operation are not deleted along with
             ' FileName.
             .ExcludeSpec.Clear()
             .FileSpec.Clear()
             .FileSpec.Add(FileName)
-            .DeleteOptions = 0
+            .DeleteOptions = ztvDeleteOptions.doFinal
             Return .Compress
         End With
     End Function
@@ -96,7 +96,7 @@ Public Class _ArchiveBuilder
             .CompressMethod = ActiveArchive.CompressMethodProperty
             ' Folders are searched into their subfolders when "Include subfolders" was chosen.
             .RecurseDirs = ActiveArchive.SubFoldersProperty
-            .Switch = 0
+            .Switch = ztvSwitch.swAdd
             .StoreEmptySubDirs = ActiveArchive.StoreEmptySubDirProperty
             .CompressionMethod = ActiveArchive.CompressionMethodProperty
             .IncludeHiddenDirs = ActiveArchive.HiddenFoldersProperty
@@ -179,7 +179,7 @@ Public Class _ArchiveBuilder
         ' Val reads only the leading numeric part of the text and returns a Double, so "1440abc"
         ' gives 1440, "1.44" gives 1.44 and non-numeric text gives 0.
         ZipSplitter.PartSize = Val(ActiveArchive.SplitProperty.PartSizeProperty)
-        ZipSplitter.CustomSizeType = 1
+        ZipSplitter.CustomSizeType = ztvCustomSizeType.stKB
     End Sub
 
     Private Sub Deflate(ByVal Compressor As Object)
@@ -617,7 +617,7 @@ Public Class _ArchiveBuilder
         If MsgBox("Confirm overwrite" + vbLf + vbLf + _
         "Overwrite file " + e.fileName, MsgBoxStyle.Information + MsgBoxStyle.OkCancel, "Confirm overwrite") = MsgBoxResult.Ok Then
             ' Only OK writes overwriteMode; on Cancel the control's value is left as it was.
-            e.overwriteMode = 0
+            e.overwriteMode = ztvOverwriteMode.omOverwrite
         End If
 
         ProgrForm.time.Enabled = True
@@ -680,7 +680,7 @@ Public Class _ArchiveBuilder
         ' eCode here and ECode below name the same member, because late-bound member lookup in VB
         ' is case-insensitive. This one code gets a short message with no file name and returns
         ' early. Every other code shows the file name and the number.
-        If e.eCode = 25268 Then
+        If e.eCode = ztvErrorCodes.E_NOTHINGTODO Then
             MsgBox("The archive already contains such files")
             Exit Sub
         End If

@@ -29,15 +29,15 @@ Partial Public Class _ArchiveEncryption
         Encrypt.FileSpec.Clear()
         Encrypt.FileSpec.Add(EncryptName)
         Encrypt.Password = Password
-        ' An empty password always selects method 0, whatever Enc holds.
+        ' An empty password always selects emNone, whatever Enc holds.
         If Password = "" Then
-            Encrypt.EncryptionMethodUsed = CType(0, ZTVXSuite.ztvEncryptionMethod)
+            Encrypt.EncryptionMethodUsed = ZTVXSuite.ztvEncryptionMethod.emNone
         Else
             Encrypt.EncryptionMethodUsed = CType(Enc, ZTVXSuite.ztvEncryptionMethod)
         End If
         ' Only the named entry is packed, not the contents of subfolders.
         Encrypt.RecurseDirs = False
-        Encrypt.Switch = CType(0, ZTVXSuite.ztvSwitch)
+        Encrypt.Switch = ZTVXSuite.ztvSwitch.swAdd
         ' Str puts a leading space before non-negative numbers, so a count of 3 shows as "Files
         ' Encrypted:  3".
         MsgBox("Files Encrypted: " & Str(Encrypt.Compress()))

@@ -167,7 +167,7 @@ Public Class _Decompress
     Event OnGetPassWord(ByVal FileName As String, ByRef Password As String, ByRef TryAgain As Boolean)
 
     ''' <summary>
-    ''' Code 0 and unlisted codes close the progress window. Code 26517 only shows its message and
+    ''' Code 0 and unlisted codes close the progress window. M_INVALIDPW only shows its message and
     ''' leaves the window open. No branch disposes this form or raises OnFinish.
     ''' </summary>
     Private Sub DoError(ByVal FileName As String, ByVal ExtendedMsg As String, ByVal VolumeID As String, ByVal ECode As Long)
@@ -176,7 +176,7 @@ Public Class _Decompress
                 MsgBox(FileName & ChrW(13) & ChrW(10) & "Can not decompress the specified archive !" & ChrW(13) & ChrW(10) & "Make sure that the specified file is an archive", MsgBoxStyle.Critical, "There is an error while decompressing...")
                 ProgrForm.time.Enabled = False
                 ProgrForm.Dispose()
-            ElseIf ECode = 26517 Then
+            ElseIf ECode = ZTVXSuite.ztvErrorCodes.M_INVALIDPW Then
                 MsgBox("The password is incorrect !" & ChrW(13) & ChrW(10) & "Please input a valid password.", MsgBoxStyle.Critical, "No valid password !")
             Else
                 ' Str puts a leading space before a non-negative number; for example Str(5) gives
