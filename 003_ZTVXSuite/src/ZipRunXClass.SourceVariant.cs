@@ -85,72 +85,85 @@ namespace ZTVXSuite
         public ZTVXSuite.IZipRunXEvents_OnElapsedTimeEventHandler m_OnElapsedTimeDelegate;
         
         /// <summary>
-        /// Each forwarder invokes its field directly. On a given helper, only the field assigned by
+        /// Each forwarder invokes its field only when it is set. On a given helper, only the field assigned by
         /// the add_ method that created it is non-null.
         /// </summary>
         public void OnExtractActivate(string Source)
         {
-            this.m_OnExtractActivateDelegate(Source);
+            if (this.m_OnExtractActivateDelegate != null)
+                this.m_OnExtractActivateDelegate(Source);
         }
         
         public void OnExtractDeactivate(string Source)
         {
-            this.m_OnExtractDeactivateDelegate(Source);
+            if (this.m_OnExtractDeactivateDelegate != null)
+                this.m_OnExtractDeactivateDelegate(Source);
         }
         
         public void OnExtractBegin(string Source)
         {
-            this.m_OnExtractBeginDelegate(Source);
+            if (this.m_OnExtractBeginDelegate != null)
+                this.m_OnExtractBeginDelegate(Source);
         }
         
         public void OnExtractEnd(string Source)
         {
-            this.m_OnExtractEndDelegate(Source);
+            if (this.m_OnExtractEndDelegate != null)
+                this.m_OnExtractEndDelegate(Source);
         }
         
         public void OnExtractFileExists(string Source)
         {
-            this.m_OnExtractFileExistsDelegate(Source);
+            if (this.m_OnExtractFileExistsDelegate != null)
+                this.m_OnExtractFileExistsDelegate(Source);
         }
         
         public void OnNextVolume(string Source)
         {
-            this.m_OnNextVolumeDelegate(Source);
+            if (this.m_OnNextVolumeDelegate != null)
+                this.m_OnNextVolumeDelegate(Source);
         }
         
         public void OnGetPassword(string Source)
         {
-            this.m_OnGetPasswordDelegate(Source);
+            if (this.m_OnGetPasswordDelegate != null)
+                this.m_OnGetPasswordDelegate(Source);
         }
         
         public void OnActivate(string Source)
         {
-            this.m_OnActivateDelegate(Source);
+            if (this.m_OnActivateDelegate != null)
+                this.m_OnActivateDelegate(Source);
         }
         
         public void OnDeactivate(string Source)
         {
-            this.m_OnDeactivateDelegate(Source);
+            if (this.m_OnDeactivateDelegate != null)
+                this.m_OnDeactivateDelegate(Source);
         }
         
         public void OnError(string Source)
         {
-            this.m_OnErrorDelegate(Source);
+            if (this.m_OnErrorDelegate != null)
+                this.m_OnErrorDelegate(Source);
         }
         
         public void OnExtractProgress(string Source)
         {
-            this.m_OnExtractProgressDelegate(Source);
+            if (this.m_OnExtractProgressDelegate != null)
+                this.m_OnExtractProgressDelegate(Source);
         }
         
         public void OnRemoveTempfile(string Source)
         {
-            this.m_OnRemoveTempfileDelegate(Source);
+            if (this.m_OnRemoveTempfileDelegate != null)
+                this.m_OnRemoveTempfileDelegate(Source);
         }
         
         public void OnElapsedTime(string Source)
         {
-            this.m_OnElapsedTimeDelegate(Source);
+            if (this.m_OnElapsedTimeDelegate != null)
+                this.m_OnElapsedTimeDelegate(Source);
         }
     }
 }
