@@ -57,9 +57,14 @@ Public Class Archive
         End Get
         Set(ByVal value As String)
             ' Drops the last line feed and the character before it. For example, "a" & vbCrLf
-            ' gives "a". The value must contain a line feed after position 0, or the length is
-            ' negative and Substring throws.
-            Comment = value.Substring(0, value.LastIndexOf(vbLf) - 1)
+            ' gives "a". This happens only when the line feed ends the value and is not at
+            ' position 0; any other value is kept whole.
+            Dim LastLf As Integer = value.LastIndexOf(vbLf)
+            If LastLf > 0 AndAlso LastLf = value.Length - 1 Then
+                Comment = value.Substring(0, LastLf - 1)
+            Else
+                Comment = value
+            End If
         End Set
     End Property
     Property EncryptedProperty() As Boolean
