@@ -31,8 +31,8 @@ Partial Public Class EditFavorites
         Dim numberItem As Integer
 
         regKey = Registry.CurrentUser
-        ' A missing key makes OpenSubKey return Nothing, and the chained call then throws.
-        parentKey = regKey.OpenSubKey("Software", True).OpenSubKey("LS_Archiver", True).OpenSubKey("Favorites", True)
+        ' The key is there: frmMain.controlFavorites creates it before the favourites dialog opens.
+        parentKey = regKey.OpenSubKey("Software\LS_Archiver\Favorites", True)
         valueNames = parentKey.GetValueNames
 
         numberItem = -1
@@ -60,6 +60,7 @@ Partial Public Class EditFavorites
                 End If
             Next
         End If
+        parentKey.Close()
     End Sub
 
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
@@ -85,7 +86,7 @@ Partial Public Class EditFavorites
         Dim i As Integer
 
         regKey = Registry.CurrentUser
-        parentKey = regKey.OpenSubKey("Software", True).OpenSubKey("LS_Archiver", True).OpenSubKey("Favorites", True)
+        parentKey = regKey.OpenSubKey("Software\LS_Archiver\Favorites", True)
         valueNames = parentKey.GetValueNames
 
         If valueNames.Length > 0 Then
@@ -99,6 +100,7 @@ Partial Public Class EditFavorites
                 End If
             Next
         End If
+        parentKey.Close()
     End Sub
 
     Private Sub btnEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEdit.Click
