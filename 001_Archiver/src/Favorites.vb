@@ -25,7 +25,7 @@ Public Class Favorites
         key = Registry.CurrentUser
         ' write
         max = 0
-        subKey = key.OpenSubKey("Software", True).OpenSubKey("LS_Archiver", True).OpenSubKey("Favorites", True)
+        subKey = key.OpenSubKey("Software\LS_Archiver\Favorites", True)
         Values = subKey.GetValueNames()
         If Values.Length > 0 Then
             For i As Integer = 0 To Values.Length - 1 Step 1
@@ -34,6 +34,7 @@ Public Class Favorites
                 If (Values(i)(0) <> "D") Then
                     If (DirectoryName = subKey.GetValue(Values(i))) Then
                         MsgBox("Such directory already exists", MsgBoxStyle.Information, "Adding to favorite")
+                        subKey.Close()
                         Exit Sub
                     Else
                         If (Int(Values(i)) > max) Then
@@ -52,6 +53,7 @@ Public Class Favorites
 
         subKey.SetValue(Str(max), DirectoryName)
         subKey.SetValue(FullDescription, Description)
+        subKey.Close()
 
 
     End Sub
