@@ -89,6 +89,7 @@ Public Class FindArchivesForm
         'tworzenie formatki Opcji
         optionsForm = New SearchOptionsForm(Searcher)
         optionsForm.ShowDialog()
+        optionsForm.Dispose()
     End Sub
 
     Private Sub Searcher_ItemFound(ByVal file As FileInfo) Handles Searcher.ItemFound
