@@ -46,7 +46,16 @@ Public Class FindFilesInArchiveForm
         ElseIf TabPageSize.Focus Then
             ' Size is typed in kb and scaled by 1000, so 5 becomes 5000. SelectedIndex is -1 while
             ' no list item is picked.
-            If rbAllSizes.Checked = True Then RaiseEvent SelectAll() Else RaiseEvent ShowBySize(Convert.ToInt32(txtSize.Text) * 1000, cbTypeOfCompare.SelectedIndex)
+            Dim kb As Integer
+            If rbAllSizes.Checked = True Then
+                RaiseEvent SelectAll()
+            ElseIf Integer.TryParse(txtSize.Text, kb) AndAlso kb <= Integer.MaxValue \ 1000 AndAlso kb >= Integer.MinValue \ 1000 Then
+                RaiseEvent ShowBySize(kb * 1000, cbTypeOfCompare.SelectedIndex)
+            Else
+                ' The dialog stays open so the size can be corrected.
+                txtSize.Focus()
+                Return
+            End If
 
         End If
 
