@@ -66,7 +66,7 @@ Public Class MergeFilesForm
                              "Arc files|*.arc|" & _
                              "Cab files|*.cab|" & _
                              "Jar files|*.jar|" & _
-                             "Lha,Lzh files|*.lha,*.lzh|" & _
+                             "Lha,Lzh files|*.lha;*.lzh|" & _
                              "Tar files|*.tar|" & _
                              "GZip files|*.gz|" & _
                              "Black Hole files|*.bh"
@@ -98,7 +98,7 @@ Public Class MergeFilesForm
         End If
 
         Dim sfd As New SaveFileDialog
-        Dim styp As String = "*" & txtArchive.Text.Substring(txtArchive.Text.LastIndexOf("."))
+        Dim styp As String = "*" & If(txtArchive.Text.Contains("."), txtArchive.Text.Substring(txtArchive.Text.LastIndexOf(".")), "")
         Select Case Operation
             Case 1
                 sfd.Filter = "ZIP file|*.zip|" & _
