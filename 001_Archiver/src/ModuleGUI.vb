@@ -221,17 +221,20 @@ Module ModuleGUI
         ByVal dwFileAttributes As Integer, ByRef psfi As SHFILEINFO, _
         ByVal cbFileInfo As Integer, ByVal uFlagsn As SHGFI) As Integer
 
+        Private Declare Function DestroyIcon Lib "user32" (ByVal hIcon As IntPtr) As Boolean
+
 #Region "Icon Struct"
         ''' <summary>
         ''' Structure Used to Manage File Info
         ''' </summary>
         ''' <remarks></remarks>
+        <StructLayout(LayoutKind.Sequential, CharSet:=CharSet.Auto)> _
         Private Structure SHFILEINFO
             Public hIcon As IntPtr   ' : icon
             Public iIcon As Integer 'index of icon
             Public dwAttributes As Integer 'SFGAO_ flags
-            <MarshalAs(UnmanagedType.LPStr)> Public szDisplayName As String
-            <MarshalAs(UnmanagedType.LPStr)> Public szTypeName As String
+            <MarshalAs(UnmanagedType.ByValTStr, SizeConst:=260)> Public szDisplayName As String
+            <MarshalAs(UnmanagedType.ByValTStr, SizeConst:=80)> Public szTypeName As String
 
             ''' <summary>
             ''' A Structure cannot declare a parameterless constructor, so B only selects this
@@ -274,9 +277,10 @@ Module ModuleGUI
             ' need not exist on disk.
             SHGetFileInfo(Path, SHGFI_ICON, FileInfo, FileInfo_Size, Flags)
 
-            ' Icon.FromHandle does not take ownership, so disposing the returned Icon leaves the
-            ' shell's icon handle in place.
-            NewIcon = Icon.FromHandle(FileInfo.hIcon)
+            ' Icon.FromHandle does not take ownership, so the icon is copied and the shell's icon
+            ' handle is destroyed.
+            NewIcon = CType(Icon.FromHandle(FileInfo.hIcon).Clone(), Icon)
+            DestroyIcon(FileInfo.hIcon)
 
             'Save Icon if SaveIconPath is not empty
             If SaveIconPath <> "" Then
@@ -313,7 +317,9 @@ Module ModuleGUI
             Dim tBitmap As New Bitmap(SourceImage)
 
             'Convert Bitmap to Icon (Add Reference to System.Drawing)
-            NewIcon = Icon.FromHandle(tBitmap.GetHicon)
+            Dim hIcon As IntPtr = tBitmap.GetHicon
+            NewIcon = CType(Icon.FromHandle(hIcon).Clone(), Icon)
+            DestroyIcon(hIcon)
 
             'Clean Up
             tBitmap.Dispose()
@@ -357,19 +363,22 @@ Module ModuleGUI
             Dim result As Integer = -1
             Select Case sortType
                 Case 0 'String Compare
-                    ' Returning here skips the descending flip, so a "..." row in x comes first in
+                    ' Returning here skips the descending flip, so a "..." row comes first in
                     ' either direction.
-                    If CType(x, ListViewItem).SubItems(col).Text = "..." Then
-                        Return -1
+                    Dim xParent As Boolean = CType(x, ListViewItem).SubItems(col).Text = "..."
+                    Dim yParent As Boolean = CType(y, ListViewItem).SubItems(col).Text = "..."
+                    If xParent Or yParent Then
+                        Return CInt(xParent) - CInt(yParent)
                     Else
                         result = String.Compare(CType(x, ListViewItem).SubItems(col).Text, _
                                                        CType(y, ListViewItem).SubItems(col).Text)
                     End If
                 Case 1 'Integer
-                    ' A single-space cell in either item sorts x first, again before the flip.
-                    If (CType(x, ListViewItem).SubItems(col).Text = " " Or _
-                     CType(y, ListViewItem).SubItems(col).Text = " ") Then
-                        Return -1
+                    ' A single-space cell sorts first, again before the flip.
+                    Dim xBlankSize As Boolean = CType(x, ListViewItem).SubItems(col).Text = " "
+                    Dim yBlankSize As Boolean = CType(y, ListViewItem).SubItems(col).Text = " "
+                    If xBlankSize Or yBlankSize Then
+                        Return CInt(xBlankSize) - CInt(yBlankSize)
                     End If
                     ' Int32.Parse throws FormatException on anything but a plain signed integer,
                     ' so size cells must hold bare digits.
@@ -383,9 +392,10 @@ Module ModuleGUI
                         result = 0
                     End If
                 Case 2 'Date
-                    If (CType(x, ListViewItem).SubItems(col).Text = " " Or _
-                      CType(y, ListViewItem).SubItems(col).Text = " ") Then
-                        Return -1
+                    Dim xBlankDate As Boolean = CType(x, ListViewItem).SubItems(col).Text = " "
+                    Dim yBlankDate As Boolean = CType(y, ListViewItem).SubItems(col).Text = " "
+                    If xBlankDate Or yBlankDate Then
+                        Return CInt(xBlankDate) - CInt(yBlankDate)
                     End If
                     ' Convert.ToDateTime reads the current culture's format, so date cells must be
                     ' written in that format.
