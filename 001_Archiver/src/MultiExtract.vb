@@ -52,6 +52,7 @@ Public Class MultiExtract
     ''' A single "*.*" mask selects every entry, so each archive is extracted whole.
     ''' </summary>
     Public Sub MultiExtractExecute(ByRef F As Form, ByRef ZipTV As AxZTVXSuite.AxZipTVX, ByVal DefaultExtractDir As String)
+        DecompressedArchiveNR = 0
         FileType = New FileInfo
         FileType.SetName("*.*")
         Files.add(FileType)
