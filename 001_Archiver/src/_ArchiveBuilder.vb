@@ -162,8 +162,9 @@ Public Class _ArchiveBuilder
                     MsgBoxStyle.Information, _
                     "Compressing files...")
 
-            ' The count is reset after the summary so the next Compress starts from zero.
+            ' The counts are reset after the summary so the next Compress starts from zero.
             FilesCompressed = 0
+            TotalFiles = 0
 
             ' This runs after every archive, whatever its type, once the summary has been shown.
             ActiveArchive.SplitProperty.SetSplit()
