@@ -127,7 +127,7 @@ Public Class _Decompress
                     Case MsgBoxResult.Yes
                         OverwriteMode = ZTVXSuite.ztvOverwriteMode.zotUnConditional
                     Case MsgBoxResult.No
-                        OverwriteMode = ZTVXSuite.ztvOverwriteMode.zotOverLarge
+                        OverwriteMode = ZTVXSuite.ztvOverwriteMode.ztvOmNeverOverwrite
                 End Select
             End If
         Else
