@@ -6,6 +6,11 @@ Public Class _Merge
     ''' </summary>
     Private TotalFileCount As Integer
 
+    ''' <summary>
+    ''' Set while GlueArchive runs when the control reports an error or the join is cancelled.
+    ''' </summary>
+    Private GlueFailed As Boolean
+
     Public Sub New()
         MyBase.New()
 
@@ -24,9 +29,12 @@ Public Class _Merge
         ZipM.ArcType = ZTVXSuite.ztvArcType.ztvArcTypeSEA_GLUE
         ZipM.OutArchiveFile = OutputFile
 
+        GlueFailed = False
         result = ZipM.GlueArchive
 
-        MsgBox("Total files added: " & Str(TotalFileCount), MsgBoxStyle.Information, "LS Archiver")
+        If Not GlueFailed Then
+            MsgBox("Total files added: " & Str(TotalFileCount), MsgBoxStyle.Information, "LS Archiver")
+        End If
     End Sub
 
     Private Sub ZipM_OnGetFileCount(ByVal sender As Object, ByVal e As AxZTVXSuite.IZipSplitGlueXEvents_OnGetFileCountEvent) Handles ZipM.OnGetFileCount
@@ -43,6 +51,7 @@ Public Class _Merge
     End Sub
 
     Private Sub ZipM_OnError(ByVal sender As Object, ByVal e As AxZTVXSuite.IZipSplitGlueXEvents_OnErrorEvent) Handles ZipM.OnError
+        GlueFailed = True
         MsgBox(e.fileName + vbCrLf + vbCrLf + ("Error#: ") + Str(e.eCode) + vbCrLf + ("Error: ") + ZipM.GetZtvStr(e.eCode) + vbCrLf + vbCrLf + "Extended: " + e.extendedMsg + vbCrLf + vbCrLf + ("OnError event..."))
     End Sub
 
@@ -60,6 +69,7 @@ Public Class _Merge
 
             If (sRetVal = "") Then
                 e.cancel = True
+                GlueFailed = True
             Else
                 e.volumeName = sRetVal
             End If

@@ -82,6 +82,7 @@ Public Class ToolsTests
             IO.File.Delete(Native(dir & "\parts.z02"))
             RunTool(1, parts, dir & "\again.zip")
             Assert.Contains("parts.z02", boxes.Texts(1))
+            Assert.Equal(2, boxes.Texts.Count)
         End Using
         Assert.Equal(IO.File.ReadAllBytes(Native(whole)), IO.File.ReadAllBytes(Native(dir & "\merged.zip")))
         Assert.False(IO.File.Exists(Native(dir & "\again.zip")))
