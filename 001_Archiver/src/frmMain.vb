@@ -428,14 +428,21 @@ Public Class frmMain
     ''' name.
     ''' </summary>
     Private Sub GoToLaunchFile()
-        If ArchiveFilesList.FocusedItem.SubItems(ColumnType.Index).Text = "Directory" Or ArchiveFilesList.FocusedItem.SubItems(ColumnName.Index).Text = "..." Then
+        If GetItemInfo(ArchiveFilesList.FocusedItem, 0) = "Directory" Or ArchiveFilesList.FocusedItem.SubItems(ColumnName.Index).Text = "..." Then
             Browser.SetViewPath(ArchiveFilesList.FocusedItem.SubItems(ColumnName.Index).Text & "\")
             ListAllArchiveFiles()
         Else
             FilesLauncher.ArchiveFile = ModuleGUI.ActiveArchive.ArchiveNameProperty
-            FilesLauncher.Execute(ArchiveFilesList.FocusedItem.SubItems(ColumnPath.Index).Text & ArchiveFilesList.FocusedItem.SubItems(0).Text)
+            FilesLauncher.Execute(GetItemInfo(ArchiveFilesList.FocusedItem, 1) & ArchiveFilesList.FocusedItem.SubItems(0).Text)
         End If
     End Sub
+
+    ''' <summary>
+    ''' Reads the type (field 0) or path (field 1) stored with the item, whether or not its column is shown.
+    ''' </summary>
+    Private Function GetItemInfo(ByVal item As ListViewItem, ByVal field As Integer) As String
+        Return CType(item.Tag, String())(field)
+    End Function
 
     Private Sub GoToFavorites()
         controlFavorites()
@@ -472,7 +479,7 @@ Public Class frmMain
     Private Sub ArchiveFilesList_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ArchiveFilesList.KeyDown
         Select Case e.KeyCode
             Case Keys.Enter
-                If ArchiveFilesList.Focus() = True Then
+                If ArchiveFilesList.Focus() = True AndAlso Not ArchiveFilesList.FocusedItem Is Nothing Then
                     GoToLaunchFile()
                 End If
 
@@ -530,8 +537,8 @@ Public Class frmMain
         For i As Integer = 0 To ArchiveFilesList.Items.Count - 1
             If ArchiveFilesList.Items(i).Selected = True And ArchiveFilesList.Items(i).SubItems(ColumnName.Index).Text <> "..." Then
                 tempFile = New FileInfo
-                fileName = ArchiveFilesList.Items(i).SubItems(ColumnPath.Index).Text & ArchiveFilesList.Items(i).SubItems(0).Text
-                If ArchiveFilesList.Items(i).SubItems(ColumnType.Index).Text = "Directory" Then fileName = fileName & "\*.*"
+                fileName = GetItemInfo(ArchiveFilesList.Items(i), 1) & ArchiveFilesList.Items(i).SubItems(0).Text
+                If GetItemInfo(ArchiveFilesList.Items(i), 0) = "Directory" Then fileName = fileName & "\*.*"
                 tempFile.SetName(fileName)
                 archiveFileList.add(tempFile)
             End If
@@ -638,6 +645,7 @@ Public Class frmMain
     ''' method again, so the retry reads the freshly written defaults.
     ''' </summary>
     Public Sub LoadSettings()
+        Static defaultsTried As Boolean = False
         Try
             Dim ini As New IniFile(iniFileName, True)
             Dim cmd As ApplicationConfig.Command
@@ -715,8 +723,12 @@ Public Class frmMain
             End If
         Catch ex As Exception
             MsgBox("LS Archiver failed to load the sonfiguration." & vbLf & "Trying to load defaults", MsgBoxStyle.Information, "Failed to load configurations")
-            ModuleGUI.loadDefaultIniFile()
-            LoadSettings()
+            If Not defaultsTried Then
+                defaultsTried = True
+                ModuleGUI.loadDefaultIniFile()
+                LoadSettings()
+                defaultsTried = False
+            End If
         End Try
         ' Cleared so that a later configForm_PerformChanges reloads the list only when its own
         ' commands set this flag.
@@ -792,6 +804,7 @@ Public Class frmMain
             imglFilesLargeIcons.Images.Add(ModuleGUI.clsIcon.GetDefaultIcon(fileext, ModuleGUI.clsIcon.IconSize.LargeIcon, ""))
         End If
         tmpList = New ListViewItem(file.GetName(), fileIndex)
+        tmpList.Tag = New String() {file.GetFileType, file.GetPath}
 
         ' Sub-items are added only for enabled columns and in the same order SetArchiveView adds
         ' the headers. This keeps each value under its own header when some columns are hidden.
@@ -992,11 +1005,13 @@ Public Class frmMain
         Dim regHandle As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser
         Dim regKey As Microsoft.Win32.RegistryKey = regHandle.OpenSubKey("Software", False)
         Dim keys() As String = regKey.GetSubKeyNames
+        regKey.Close()
         Dim i, j As Integer
         For i = 0 To keys.Length - 1
             If keys(i) = "LS_Archiver" Then
                 regKey = regHandle.OpenSubKey("Software\LS_Archiver", False)
                 Dim subkeys() As String = regKey.GetSubKeyNames
+                regKey.Close()
                 For j = 0 To subkeys.Length - 1
                     If subkeys(j) = "Favorites" Then
                         Exit Sub
@@ -1006,9 +1021,10 @@ Public Class frmMain
         Next
         regHandle.Close()
         regKey = regHandle.OpenSubKey("Software", True)
-        regKey.CreateSubKey("LS_Archiver")
+        regKey.CreateSubKey("LS_Archiver").Close()
+        regKey.Close()
         regKey = regHandle.OpenSubKey("Software\LS_Archiver", True)
-        regKey.CreateSubKey("Favorites")
+        regKey.CreateSubKey("Favorites").Close()
         regKey.Close()
         regHandle.Close()
     End Sub

@@ -150,9 +150,15 @@ Public Class ToolsTests
             Using boxes As New CreateTests.Dialogs
                 Dim main As New frmMain
                 main.Show()
+                ' Enter in the list while no archive is open.
+                GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main.ArchiveFilesList, {New KeyEventArgs(Keys.Enter)})
                 ModuleGUI.ActiveArchive.ArchiveNameProperty = archive
                 main.GoToFinalizeOpen()
                 DoubleClick(main, "docs")
+                ' The Type and Path columns hidden, as the configuration hides them.
+                For Each column As Integer In {1, 8}
+                    Call New ApplicationConfig.ArchiveFilesColumnCmd(column, False).execute(main)
+                Next
                 boxes.Password = "wrong"
                 DoubleClick(main, "b.txt")
                 Assert.False(IO.File.Exists(Native(dir & "\opened")))
