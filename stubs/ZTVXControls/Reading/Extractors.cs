@@ -65,14 +65,15 @@ namespace ZTVXControls
                     {
                         try
                         {
-                            data = e.Open(password);
+                            Stream open = e.Open(password);
                             if (e.Encrypted)
                             {
                                 var copy = new MemoryStream();
-                                data.CopyTo(copy);
+                                open.CopyTo(copy);
                                 copy.Position = 0;
-                                data = copy;
+                                open = copy;
                             }
+                            data = open;
                         }
                         catch (Exception) when (e.Encrypted && tries < 3)
                         {
