@@ -428,20 +428,21 @@ Public Class frmMain
     ''' name.
     ''' </summary>
     Private Sub GoToLaunchFile()
-        If GetItemInfo(ArchiveFilesList.FocusedItem, 0) = "Directory" Or ArchiveFilesList.FocusedItem.SubItems(ColumnName.Index).Text = "..." Then
+        If ItemFile(ArchiveFilesList.FocusedItem).GetFileType = "Directory" Or ArchiveFilesList.FocusedItem.SubItems(ColumnName.Index).Text = "..." Then
             Browser.SetViewPath(ArchiveFilesList.FocusedItem.SubItems(ColumnName.Index).Text & "\")
             ListAllArchiveFiles()
         Else
             FilesLauncher.ArchiveFile = ModuleGUI.ActiveArchive.ArchiveNameProperty
-            FilesLauncher.Execute(GetItemInfo(ArchiveFilesList.FocusedItem, 1) & ArchiveFilesList.FocusedItem.SubItems(0).Text)
+            FilesLauncher.Execute(ItemFile(ArchiveFilesList.FocusedItem).GetPath & ArchiveFilesList.FocusedItem.SubItems(0).Text)
         End If
     End Sub
 
     ''' <summary>
-    ''' Reads the type (field 0) or path (field 1) stored with the item, whether or not its column is shown.
+    ''' The archive entry a row was made from, so its type and path can be read whether or not their
+    ''' columns are shown.
     ''' </summary>
-    Private Function GetItemInfo(ByVal item As ListViewItem, ByVal field As Integer) As String
-        Return CType(item.Tag, String())(field)
+    Private Function ItemFile(ByVal item As ListViewItem) As FileInfo
+        Return CType(item.Tag, FileInfo)
     End Function
 
     Private Sub GoToFavorites()
@@ -537,8 +538,8 @@ Public Class frmMain
         For i As Integer = 0 To ArchiveFilesList.Items.Count - 1
             If ArchiveFilesList.Items(i).Selected = True And ArchiveFilesList.Items(i).SubItems(ColumnName.Index).Text <> "..." Then
                 tempFile = New FileInfo
-                fileName = GetItemInfo(ArchiveFilesList.Items(i), 1) & ArchiveFilesList.Items(i).SubItems(0).Text
-                If GetItemInfo(ArchiveFilesList.Items(i), 0) = "Directory" Then fileName = fileName & "\*.*"
+                fileName = ItemFile(ArchiveFilesList.Items(i)).GetPath & ArchiveFilesList.Items(i).SubItems(0).Text
+                If ItemFile(ArchiveFilesList.Items(i)).GetFileType = "Directory" Then fileName = fileName & "\*.*"
                 tempFile.SetName(fileName)
                 archiveFileList.add(tempFile)
             End If
@@ -804,7 +805,7 @@ Public Class frmMain
             imglFilesLargeIcons.Images.Add(ModuleGUI.clsIcon.GetDefaultIcon(fileext, ModuleGUI.clsIcon.IconSize.LargeIcon, ""))
         End If
         tmpList = New ListViewItem(file.GetName(), fileIndex)
-        tmpList.Tag = New String() {file.GetFileType, file.GetPath}
+        tmpList.Tag = file
 
         ' Sub-items are added only for enabled columns and in the same order SetArchiveView adds
         ' the headers. This keeps each value under its own header when some columns are hidden.
