@@ -1,7 +1,8 @@
 /* Stands in for shell32.dll (Windows): SHGetFileInfo and SHChangeNotify as the program declares
    them. SHGetFileInfo hands back a new blank placeholder icon, 16x16 for SHGFI_SMALLICON, else
    32x32, which the caller destroys with DestroyIcon (user32stub.c). On Mono an HICON is a
-   libgdiplus bitmap, so the icon is made with libgdiplus and Icon.FromHandle reads it. SHChangeNotify has no shell to tell, and does nothing. */
+   libgdiplus bitmap, so the icon is made with libgdiplus and Icon.FromHandle reads it.
+   SHChangeNotify has no shell to tell, and does nothing. */
 #include <dlfcn.h>
 #include <stdint.h>
 #include <stddef.h>
