@@ -67,6 +67,9 @@ Public Class FavouriteFoldersForm
                 ' path.
                 If Not valueNames(ct)(0) = "D" Then
                     folder = favoritesKey.GetValue(valueNames(ct))
+                    ' A favourite whose folder is gone (deleted, renamed, on a missing drive) lists
+                    ' nothing.
+                    If Not System.IO.Directory.Exists(folder) Then Continue For
                     ' Only slots 0 to 11 hold patterns.
                     For dt As Integer = 0 To 11
                         archivesFound = System.IO.Directory.GetFiles(folder, Exts.GetValue(dt))

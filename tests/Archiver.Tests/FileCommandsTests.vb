@@ -57,14 +57,22 @@ Public Class FileCommandsTests
         Dim dir As String = OpenTests.MakeTree()
         OpenTests.MakeZip(dir)
         Registry.CurrentUser.CreateSubKey("Software\LS_Archiver\Favorites").Close()
-        Dim add As New AddToFavorites(False)
-        add.Show()
-        add.txtAdd.Text = dir
-        add.txtDescription.Text = "tests"
-        add.btnOK.PerformClick()
+        For Each folder As String In {dir & "\gone", dir}
+            Dim add As New AddToFavorites(False)
+            add.Show()
+            add.txtAdd.Text = folder
+            add.txtDescription.Text = "tests"
+            add.btnOK.PerformClick()
+        Next
 
         Dim favourites As New FavouriteFoldersForm
+        ' The folder that is gone must not stop the form from loading.
+        Dim failure As Exception = Nothing
+        Dim record As New Threading.ThreadExceptionEventHandler(Sub(o, ev) failure = ev.Exception)
+        AddHandler Application.ThreadException, record
         favourites.Show()
+        RemoveHandler Application.ThreadException, record
+        Assert.Null(failure)
         Assert.Contains(favourites.ResultList.Items.Cast(Of ListViewItem), Function(i) i.SubItems(1).Text & i.Text = dir & "\a.zip")
         favourites.Dispose()
 
@@ -74,9 +82,10 @@ Public Class FileCommandsTests
         Dim row As ListViewItem = edit.lvEdit.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = dir)
         Assert.Equal("tests", row.SubItems(1).Text)
         row.Selected = True
+        edit.lvEdit.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = dir & "\gone").Selected = True
         edit.btnDelete.PerformClick()
         edit.ShowFavorites()
-        Assert.DoesNotContain(edit.lvEdit.Items.Cast(Of ListViewItem), Function(i) i.Text = dir)
+        Assert.DoesNotContain(edit.lvEdit.Items.Cast(Of ListViewItem), Function(i) i.Text.StartsWith(dir))
         edit.Dispose()
     End Sub
 
