@@ -49,6 +49,11 @@ Public Class SearchOptionsForm
         bBrowse.Enabled = False
     End Sub
     Private Sub bOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bOk.Click
+        ' Scanning a drive with none picked keeps the dialog open, with the list focused.
+        If rbScanDrive.Checked And cbDrive.SelectedIndex = -1 Then
+            cbDrive.Focus()
+            Return
+        End If
 
         Searcher.IncludeHiddenFolders(cbHidden.Checked)
         ' The three mode buttons share GroupBox1, so only one branch below runs.
