@@ -44,6 +44,8 @@ Public Class _ArchiveBuilder
                 Compressor = Bh
             Case "lha"
                 Compressor = Lha
+            Case "cab"
+                Compressor = Cab
             Case "gz"
                 Compressor = GZip
             Case "tar"

@@ -105,6 +105,27 @@ namespace AxZTVXSuite
         }
 
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
+        public virtual ZTVXSuite.ztvDeleteOptions DeleteOptions
+        {
+            get
+            {
+                if ((this.ocx == null))
+                {
+                    throw new AxHost.InvalidActiveXStateException("DeleteOptions", AxHost.ActiveXInvokeKind.PropertyGet);
+                }
+                return this.ocx.DeleteOptions;
+            }
+            set
+            {
+                if ((this.ocx == null))
+                {
+                    throw new AxHost.InvalidActiveXStateException("DeleteOptions", AxHost.ActiveXInvokeKind.PropertySet);
+                }
+                this.ocx.DeleteOptions = value;
+            }
+        }
+
+        [DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
         public virtual StdVCL.IStrings ExcludeSpec
         {
             get

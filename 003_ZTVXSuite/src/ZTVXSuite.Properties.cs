@@ -287,6 +287,7 @@ namespace ZTVXSuite
         ZTVXSuite.ztvCompressMethod CompressMethod { get; set; }
         ZTVXSuite.ztvCompressionMethod CompressionMethod { get; set; }
         ZTVXSuite.ztvDateAttribute DateAttribute { get; set; }
+        ZTVXSuite.ztvDeleteOptions DeleteOptions { get; set; }
         StdVCL.IStrings ExcludeSpec { get; set; }
         StdVCL.IStrings FileSpec { get; set; }
         bool IncludeHiddenDirs { get; set; }
@@ -303,6 +304,7 @@ namespace ZTVXSuite
         public virtual extern ZTVXSuite.ztvCompressMethod CompressMethod { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
         public virtual extern ZTVXSuite.ztvCompressionMethod CompressionMethod { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
         public virtual extern ZTVXSuite.ztvDateAttribute DateAttribute { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        public virtual extern ZTVXSuite.ztvDeleteOptions DeleteOptions { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
         public virtual extern StdVCL.IStrings ExcludeSpec { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
         public virtual extern StdVCL.IStrings FileSpec { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
         public virtual extern bool IncludeHiddenDirs { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }

@@ -151,6 +151,8 @@ Public Class CreateTests
         cab.UseShellExecute = False
         cab.RedirectStandardOutput = True
         Assert.Equal("a.txt b.txt", Diagnostics.Process.Start(cab).StandardOutput.ReadToEnd().Trim().Replace(vbLf, " "))
+        Assert.Equal(1, ModuleGUI.ActiveArchive.Delete(Nothing, "a.txt"))
+        Assert.Equal("b.txt", Diagnostics.Process.Start(cab).StandardOutput.ReadToEnd().Trim())
     End Sub
 
     <Fact>
