@@ -139,6 +139,13 @@ Public Class CompressShellForm
         End If
     End Sub
 
+    ''' <summary>
+    ''' Only "Custom" (index 8) takes a typed size, so only it enables the box.
+    ''' </summary>
+    Private Sub cmbSpann_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbSpann.SelectedIndexChanged
+        txtVSize.Enabled = (cmbSpann.SelectedIndex = 8)
+    End Sub
+
     Private Sub btnPass_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPass.Click
         Dim SetPass As New frmSetPassword
         SetPass.EncryptProperty = cmbZEncrypt.SelectedIndex
@@ -193,6 +200,11 @@ Public Class CompressShellForm
         ActiveArchive.AttribExProperty.fsSysFileProperty = (Not chkIncludeSyst.Checked)
         ActiveArchive.AttribExProperty.fsHiddenProperty = (Not chkIncludeSyst.Checked)
         ActiveArchive.SubFoldersProperty = chkIncludeSub.Checked
+        ' With Custom spanning and no number in the size box, the dialog stays open.
+        If cmbSpann.SelectedIndex = 8 And Not IsNumeric(txtVSize.Text) Then
+            txtVSize.Focus()
+            Return
+        End If
         ' Hidden before Archivate so the dialog is not shown while compressing.
         Hide()
         ' Index 8 is "Custom", the only entry that reads txtVSize. The label beside it says

@@ -310,17 +310,17 @@ Module Main
     End Sub
 
     ''' <summary>
-    ''' Cuts at the last dot, so "C:\a\doc.txt" gives "C:\a\doc". Returns Nothing when there is no
-    ''' dot.
+    ''' Cuts at the last dot of the name, so "C:\a\doc.txt" gives "C:\a\doc". A name with no dot is
+    ''' returned whole, so "C:\a.b\doc" gives "C:\a.b\doc".
     ''' </summary>
     Public Function FileWithoutExt(ByVal FileName As String) As String
         Dim lastdef As Integer = FileName.LastIndexOf(".")
-        If lastdef >= 0 Then
+        If lastdef > FileName.LastIndexOf("\") Then
             FileWithoutExt = FileName.Substring(0, lastdef)
             Return FileWithoutExt
         Else
-            FileWithoutExt = ""
-            Return Nothing
+            FileWithoutExt = FileName
+            Return FileWithoutExt
         End If
     End Function
 

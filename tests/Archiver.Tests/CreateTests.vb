@@ -205,7 +205,15 @@ Public Class CreateTests
         Dim shell As New CompressShellForm
         shell.AddFiles(dir & "\src\docs")
         shell.AddFiles(dir & "\src\a.txt")
+        ' The verbs name the archive after the item: one with no extension keeps its whole name.
+        shell.SetArchiveName(FileWithoutExt(dir & "\src.d\README") & ".zip")
+        Assert.Equal(dir & "\src.d\README.zip", shell.txtPathName.Text)
         shell.SetArchiveName(dir & "\src.zip")
+        ' Custom spanning with no size typed: the dialog stays, with the size box to type in.
+        shell.cmbSpann.SelectedIndex = 8
+        shell.Compress()
+        Assert.True(shell.txtVSize.Enabled And Not shell.IsDisposed)
+        shell.cmbSpann.SelectedIndex = 9
         Using New Dialogs
             shell.Compress()
         End Using
