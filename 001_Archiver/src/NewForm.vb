@@ -93,6 +93,11 @@ Partial Public Class NewForm
             ModuleGUI.ActiveArchive.AttribExProperty.fsSysFileProperty = Not cbSystemFiles.Checked
             ModuleGUI.ActiveArchive.AttribExProperty.fsHiddenProperty = Not cbSystemFiles.Checked
             ModuleGUI.ActiveArchive.SubFoldersProperty = cbSubfolders.Checked
+            ' With Custom spanning and no number in the size box, the dialog stays open.
+            If cboSplit.SelectedIndex = 8 And Not IsNumeric(txtSize.Text) Then
+                txtSize.Focus()
+                Return
+            End If
             ' The dialog is hidden before archiving so it is not left on screen while Archivate
             ' runs.
             Me.Hide()

@@ -122,6 +122,13 @@ Public Class CreateTests
         random.NextBytes(noise)
         IO.File.WriteAllBytes(dir.Replace("\", "/") & "/src/noise.bin", noise)
         Dim path As String = NewArchive(dir, "zip")
+        ' File > New with Custom spanning and no size typed: the dialog stays open.
+        Dim form As New NewForm(True)
+        form.Show()
+        form.cboSplit.SelectedIndex = 8
+        form.btnAdd.PerformClick()
+        Assert.True(form.Visible)
+        form.Dispose()
         ModuleGUI.ActiveArchive.SplitProperty.PartTypeProperty = ZTVXSuite.ztvPartType.ptOtherSize
         ModuleGUI.ActiveArchive.SplitProperty.PartSizeProperty = 1
         Using New Dialogs
