@@ -331,12 +331,16 @@ Partial Public Class NewForm
         thrd = New System.Threading.Thread(AddressOf DoLoadLv)
         thrd.SetApartmentState(System.Threading.ApartmentState.STA)
         IconsLoaded.Reset()
-        thrd.Start()
+        ' The thread gets its own copy of the items, taken here on the form's thread.
+        thrd.Start(lv1.Items.Cast(Of System.Windows.Forms.ListViewItem).ToArray())
     End Sub
-    Private Sub DoLoadLv()
-        For Each lvi As System.Windows.Forms.ListViewItem In lv1.Items
-            lvi.ImageIndex = ExpTreeLib.SystemImageListManager.GetIconIndex( _
+    Private Sub DoLoadLv(ByVal items As Object)
+        For Each lvi As System.Windows.Forms.ListViewItem In items
+            Dim index As Integer = ExpTreeLib.SystemImageListManager.GetIconIndex( _
                              lvi.Tag, False)
+            ' The list belongs to the form's thread, so the icon is set there; BeginInvoke does not
+            ' wait, so a selection waiting on IconsLoaded cannot block it.
+            If Not lv1.IsDisposed Then lv1.BeginInvoke(New MethodInvoker(Sub() lvi.ImageIndex = index))
         Next
         IconsLoaded.Set()
     End Sub
