@@ -17,10 +17,16 @@ Public Class EncodeFilesForm
 	End Sub
 
     Private WithEvents EncodeArchive1 As _EncodeArchive
+    Private EncodeFailed As Boolean
 
 #Region "Form Events"
 
 	Private Sub btnCompress_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCompress.Click
+		' A split size that is not a number keeps the form open, with the cursor in the box.
+		If Not Me.txtSplit.Text = "" And Not IsNumeric(Me.txtSplit.Text) Then
+			Me.txtSplit.Focus()
+			Return
+		End If
 		' A fresh encoder per click, so the WithEvents handlers bind to this instance.
 		Me.EncodeArchive1 = New _EncodeArchive
 		Dim eInfo As New EncodeInfo
@@ -28,7 +34,7 @@ Public Class EncodeFilesForm
 		eInfo.EncodeFileProperty = Me.txtEncodeFileName.Text
 		' Only the last three characters are compared, case-sensitively; anything other than
 		' "uue", including "xxe", selects cmXXEncode.
-		Dim ext As String = Me.txtEncodeFileName.Text.Substring(Me.txtEncodeFileName.Text.Length - 3)
+		Dim ext As String = Strings.Right(Me.txtEncodeFileName.Text, 3)
 		If ext = "uue" Then
 			eInfo.CompressMethodProperty = ZTVXSuite.ztvCompressMethod.cmUUEncode
         Else
@@ -47,11 +53,13 @@ Public Class EncodeFilesForm
 	End Sub
 
 	Private Sub EncodeArchive1_OnError(ByVal e) Handles EncodeArchive1.OnError
+		EncodeFailed = True
 		MsgBox("Error in file " + e.fileName + vbLf + "Code  " & e.eCode & vbLf + "Message  " + e.extendedMsg, MsgBoxStyle.Critical)
     End Sub
 
     Private Sub EncodeArchive1_OnActivate() Handles EncodeArchive1.OnActivate
         Me.prbEncode.Value = 0
+        EncodeFailed = False
     End Sub
 
     Private Sub EncodeArchive1_OnBegin(ByVal FileName As String) Handles EncodeArchive1.OnBegin
@@ -60,7 +68,8 @@ Public Class EncodeFilesForm
 
     Private Sub EncodeArchive1_OnDeactivate() Handles EncodeArchive1.OnDeactivate
         Me.prbEncode.Value = 100
-        MsgBox("File was succesefull encoded")
+        ' No success message after an error.
+        If Not EncodeFailed Then MsgBox("File was succesefull encoded")
     End Sub
 
     ''' <summary>

@@ -121,6 +121,17 @@ Public Class ToolsTests
             Next
             Assert.Equal("File was succesefull encoded", boxes.Texts(0))
             Assert.Equal("Error in file " & dir & "\missing.zip" & vbLf & "Code  25192" & vbLf & "Message  File not found", boxes.Texts(1))
+            ' A split size that is no number keeps the form open; an empty destination is reported.
+            Dim again As New EncodeFilesForm
+            again.Show()
+            again.txtArchiveFileName.Text = archive
+            again.txtSplit.Text = "one"
+            again.btnCompress.PerformClick()
+            Assert.False(again.IsDisposed)
+            again.txtSplit.Text = ""
+            again.btnCompress.PerformClick()
+            Assert.StartsWith("Error in file " & vbLf, boxes.Texts(2))
+            Assert.Equal(3, boxes.Texts.Count)
         End Using
         Assert.Equal(0, Run("sh", "-c ""cat a.uue a.u0* | uudecode -o decoded.zip""", dir))
         Assert.Equal(IO.File.ReadAllBytes(Native(archive)), IO.File.ReadAllBytes(Native(dir & "\decoded.zip")))

@@ -91,7 +91,7 @@ namespace ZTVXControls.Tools
                 ev?.OnEnd(ArchiveFile, true);
                 return 1;
             }
-            catch (Exception e) when (e is IOException || e is UnauthorizedAccessException)
+            catch (Exception e) when (e is IOException || e is UnauthorizedAccessException || e is ArgumentException)
             {
                 ev?.OnError(OutFileName, e.Message, "", (int)ztvErrorCodes.E_FCREATE);
                 return 0;
