@@ -103,10 +103,7 @@ namespace ZTVXSuite
         E_NODECODE,
         E_NOPASSWORD,
         E_NOTHINGTODO,
-        /// <summary>
-        /// This value sits far outside the E_ band, unlike every other E_ code.
-        /// </summary>
-        E_REQUIREDEVENT = 2527,
+        E_REQUIREDEVENT = 25270,
         E_REQUIREDPROPERTY = 25271,
         E_QUOTESYNTAX = 25280,
         E_PARANSYNTAX,
