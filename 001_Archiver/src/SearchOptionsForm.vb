@@ -49,9 +49,12 @@ Public Class SearchOptionsForm
         bBrowse.Enabled = False
     End Sub
     Private Sub bOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bOk.Click
-        ' Scanning a drive with none picked keeps the dialog open, with the list focused.
+        ' Scanning a drive with none picked, or a folder with none browsed, keeps the dialog open.
         If rbScanDrive.Checked And cbDrive.SelectedIndex = -1 Then
             cbDrive.Focus()
+            Return
+        ElseIf rbSpecificFolder.Checked And path Is Nothing Then
+            bBrowse.Focus()
             Return
         End If
 

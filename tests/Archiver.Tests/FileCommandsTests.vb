@@ -129,10 +129,12 @@ Public Class FileCommandsTests
         IO.File.Copy((dir & "\a.zip").Replace("\", "/"), (dir & "\.hidden\h.zip").Replace("\", "/"))
         Assert.Equal({dir.Replace("\", "/") & "\a.zip"}, Find(dir, False))
         Assert.Equal(2, Find(dir, True).Length)
-        ' Scanning a drive with none picked: the options stay open.
+        ' Scanning a drive with none picked, or a folder with none browsed: the options stay open.
         Dim options As New SearchOptionsForm(New _ArchiveSearcher)
         options.Show()
         options.rbScanDrive.Checked = True
+        options.bOk.PerformClick()
+        options.rbSpecificFolder.Checked = True
         options.bOk.PerformClick()
         Assert.False(options.IsDisposed)
         options.Dispose()
